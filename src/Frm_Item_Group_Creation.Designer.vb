@@ -1,0 +1,359 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm_Item_Group_Creation
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_Item_Group_Creation))
+        Me.Cmd_Add = New System.Windows.Forms.Button
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox
+        Me.Cmd_exit = New System.Windows.Forms.Button
+        Me.Cmd_delete = New System.Windows.Forms.Button
+        Me.Cmd_update = New System.Windows.Forms.Button
+        Me.Cmd_Cancel = New System.Windows.Forms.Button
+        Me.Cmd_Save = New System.Windows.Forms.Button
+        Me.Cmd_Print1 = New System.Windows.Forms.Button
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.lbl_serial = New System.Windows.Forms.Label
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.txt_undergroup = New System.Windows.Forms.ComboBox
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.txt_primary = New System.Windows.Forms.ComboBox
+        Me.txt_comments = New System.Windows.Forms.TextBox
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.txt_itemgroup = New System.Windows.Forms.TextBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox
+        Me.cmd_print = New System.Windows.Forms.Button
+        Me.cmd_back = New System.Windows.Forms.Button
+        Me.Grid1 = New AxMSFlexGridLib.AxMSFlexGrid
+        Me.Button1 = New System.Windows.Forms.Button
+        Me.GroupBox2.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        Me.GroupBox3.SuspendLayout()
+        CType(Me.Grid1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Cmd_Add
+        '
+        Me.Cmd_Add.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Cmd_Add.Location = New System.Drawing.Point(28, 21)
+        Me.Cmd_Add.Name = "Cmd_Add"
+        Me.Cmd_Add.Size = New System.Drawing.Size(96, 30)
+        Me.Cmd_Add.TabIndex = 0
+        Me.Cmd_Add.Text = "&Add"
+        Me.Cmd_Add.UseVisualStyleBackColor = True
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.BackColor = System.Drawing.Color.Silver
+        Me.GroupBox2.Controls.Add(Me.Cmd_exit)
+        Me.GroupBox2.Controls.Add(Me.Cmd_delete)
+        Me.GroupBox2.Controls.Add(Me.Cmd_update)
+        Me.GroupBox2.Controls.Add(Me.Cmd_Cancel)
+        Me.GroupBox2.Controls.Add(Me.Cmd_Save)
+        Me.GroupBox2.Controls.Add(Me.Cmd_Add)
+        Me.GroupBox2.Controls.Add(Me.Cmd_Print1)
+        Me.GroupBox2.Location = New System.Drawing.Point(-2, 376)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Size = New System.Drawing.Size(806, 65)
+        Me.GroupBox2.TabIndex = 5
+        Me.GroupBox2.TabStop = False
+        '
+        'Cmd_exit
+        '
+        Me.Cmd_exit.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Cmd_exit.Location = New System.Drawing.Point(673, 21)
+        Me.Cmd_exit.Name = "Cmd_exit"
+        Me.Cmd_exit.Size = New System.Drawing.Size(96, 30)
+        Me.Cmd_exit.TabIndex = 5
+        Me.Cmd_exit.Text = "E&xit"
+        Me.Cmd_exit.UseVisualStyleBackColor = True
+        '
+        'Cmd_delete
+        '
+        Me.Cmd_delete.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Cmd_delete.Location = New System.Drawing.Point(544, 21)
+        Me.Cmd_delete.Name = "Cmd_delete"
+        Me.Cmd_delete.Size = New System.Drawing.Size(96, 30)
+        Me.Cmd_delete.TabIndex = 4
+        Me.Cmd_delete.Text = "&Delete"
+        Me.Cmd_delete.UseVisualStyleBackColor = True
+        '
+        'Cmd_update
+        '
+        Me.Cmd_update.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Cmd_update.Location = New System.Drawing.Point(415, 21)
+        Me.Cmd_update.Name = "Cmd_update"
+        Me.Cmd_update.Size = New System.Drawing.Size(96, 30)
+        Me.Cmd_update.TabIndex = 3
+        Me.Cmd_update.Text = "&Edit"
+        Me.Cmd_update.UseVisualStyleBackColor = True
+        '
+        'Cmd_Cancel
+        '
+        Me.Cmd_Cancel.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Cmd_Cancel.Location = New System.Drawing.Point(286, 21)
+        Me.Cmd_Cancel.Name = "Cmd_Cancel"
+        Me.Cmd_Cancel.Size = New System.Drawing.Size(96, 30)
+        Me.Cmd_Cancel.TabIndex = 2
+        Me.Cmd_Cancel.Text = "&Cancel"
+        Me.Cmd_Cancel.UseVisualStyleBackColor = True
+        '
+        'Cmd_Save
+        '
+        Me.Cmd_Save.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Cmd_Save.Location = New System.Drawing.Point(157, 21)
+        Me.Cmd_Save.Name = "Cmd_Save"
+        Me.Cmd_Save.Size = New System.Drawing.Size(96, 30)
+        Me.Cmd_Save.TabIndex = 1
+        Me.Cmd_Save.Text = "&Save"
+        Me.Cmd_Save.UseVisualStyleBackColor = True
+        '
+        'Cmd_Print1
+        '
+        Me.Cmd_Print1.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Cmd_Print1.Location = New System.Drawing.Point(544, 21)
+        Me.Cmd_Print1.Name = "Cmd_Print1"
+        Me.Cmd_Print1.Size = New System.Drawing.Size(96, 30)
+        Me.Cmd_Print1.TabIndex = 6
+        Me.Cmd_Print1.Text = "Print"
+        Me.Cmd_Print1.UseVisualStyleBackColor = True
+        Me.Cmd_Print1.Visible = False
+        '
+        'Label1
+        '
+        Me.Label1.BackColor = System.Drawing.Color.Silver
+        Me.Label1.Font = New System.Drawing.Font("Times New Roman", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(3, 6)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(802, 52)
+        Me.Label1.TabIndex = 2
+        Me.Label1.Text = "Item Group Creation"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.GroupBox1.Controls.Add(Me.lbl_serial)
+        Me.GroupBox1.Controls.Add(Me.Label4)
+        Me.GroupBox1.Controls.Add(Me.txt_undergroup)
+        Me.GroupBox1.Controls.Add(Me.Label5)
+        Me.GroupBox1.Controls.Add(Me.txt_primary)
+        Me.GroupBox1.Controls.Add(Me.txt_comments)
+        Me.GroupBox1.Controls.Add(Me.Label3)
+        Me.GroupBox1.Controls.Add(Me.txt_itemgroup)
+        Me.GroupBox1.Controls.Add(Me.Label2)
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Location = New System.Drawing.Point(-2, -7)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(804, 392)
+        Me.GroupBox1.TabIndex = 4
+        Me.GroupBox1.TabStop = False
+        '
+        'lbl_serial
+        '
+        Me.lbl_serial.BackColor = System.Drawing.SystemColors.InactiveBorder
+        Me.lbl_serial.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_serial.Location = New System.Drawing.Point(234, 149)
+        Me.lbl_serial.Name = "lbl_serial"
+        Me.lbl_serial.Size = New System.Drawing.Size(103, 22)
+        Me.lbl_serial.TabIndex = 13
+        Me.lbl_serial.Visible = False
+        '
+        'Label4
+        '
+        Me.Label4.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.Location = New System.Drawing.Point(349, 206)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(89, 17)
+        Me.Label4.TabIndex = 12
+        Me.Label4.Text = "Under Group :"
+        Me.Label4.Visible = False
+        '
+        'txt_undergroup
+        '
+        Me.txt_undergroup.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.txt_undergroup.FormattingEnabled = True
+        Me.txt_undergroup.Location = New System.Drawing.Point(442, 203)
+        Me.txt_undergroup.Name = "txt_undergroup"
+        Me.txt_undergroup.Size = New System.Drawing.Size(163, 21)
+        Me.txt_undergroup.TabIndex = 2
+        Me.txt_undergroup.Visible = False
+        '
+        'Label5
+        '
+        Me.Label5.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label5.Location = New System.Drawing.Point(121, 206)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(103, 17)
+        Me.Label5.TabIndex = 10
+        Me.Label5.Text = "Primary :"
+        '
+        'txt_primary
+        '
+        Me.txt_primary.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.txt_primary.FormattingEnabled = True
+        Me.txt_primary.Items.AddRange(New Object() {"Yes", "No"})
+        Me.txt_primary.Location = New System.Drawing.Point(226, 203)
+        Me.txt_primary.Name = "txt_primary"
+        Me.txt_primary.Size = New System.Drawing.Size(111, 21)
+        Me.txt_primary.TabIndex = 1
+        '
+        'txt_comments
+        '
+        Me.txt_comments.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txt_comments.Location = New System.Drawing.Point(226, 234)
+        Me.txt_comments.MaxLength = 254
+        Me.txt_comments.Name = "txt_comments"
+        Me.txt_comments.Size = New System.Drawing.Size(379, 21)
+        Me.txt_comments.TabIndex = 3
+        '
+        'Label3
+        '
+        Me.Label3.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.Location = New System.Drawing.Point(121, 237)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(103, 17)
+        Me.Label3.TabIndex = 5
+        Me.Label3.Text = "Comments :"
+        '
+        'txt_itemgroup
+        '
+        Me.txt_itemgroup.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txt_itemgroup.Location = New System.Drawing.Point(226, 174)
+        Me.txt_itemgroup.MaxLength = 70
+        Me.txt_itemgroup.Name = "txt_itemgroup"
+        Me.txt_itemgroup.Size = New System.Drawing.Size(379, 21)
+        Me.txt_itemgroup.TabIndex = 0
+        '
+        'Label2
+        '
+        Me.Label2.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.Location = New System.Drawing.Point(121, 177)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(103, 17)
+        Me.Label2.TabIndex = 3
+        Me.Label2.Text = "Item Group :"
+        '
+        'GroupBox3
+        '
+        Me.GroupBox3.Controls.Add(Me.cmd_print)
+        Me.GroupBox3.Controls.Add(Me.cmd_back)
+        Me.GroupBox3.Controls.Add(Me.Grid1)
+        Me.GroupBox3.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBox3.ForeColor = System.Drawing.Color.Blue
+        Me.GroupBox3.Location = New System.Drawing.Point(-2, 54)
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.Size = New System.Drawing.Size(799, 383)
+        Me.GroupBox3.TabIndex = 6
+        Me.GroupBox3.TabStop = False
+        Me.GroupBox3.Text = "List of Item Group"
+        Me.GroupBox3.Visible = False
+        '
+        'cmd_print
+        '
+        Me.cmd_print.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmd_print.ForeColor = System.Drawing.Color.Black
+        Me.cmd_print.Location = New System.Drawing.Point(586, 337)
+        Me.cmd_print.Name = "cmd_print"
+        Me.cmd_print.Size = New System.Drawing.Size(100, 27)
+        Me.cmd_print.TabIndex = 2
+        Me.cmd_print.Text = "&Print"
+        Me.cmd_print.UseVisualStyleBackColor = True
+        '
+        'cmd_back
+        '
+        Me.cmd_back.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmd_back.ForeColor = System.Drawing.Color.Black
+        Me.cmd_back.Location = New System.Drawing.Point(692, 337)
+        Me.cmd_back.Name = "cmd_back"
+        Me.cmd_back.Size = New System.Drawing.Size(99, 27)
+        Me.cmd_back.TabIndex = 1
+        Me.cmd_back.Text = "&Back"
+        Me.cmd_back.UseVisualStyleBackColor = True
+        '
+        'Grid1
+        '
+        Me.Grid1.Location = New System.Drawing.Point(6, 19)
+        Me.Grid1.Name = "Grid1"
+        Me.Grid1.OcxState = CType(resources.GetObject("Grid1.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Grid1.Size = New System.Drawing.Size(785, 316)
+        Me.Grid1.TabIndex = 0
+        '
+        'Button1
+        '
+        Me.Button1.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button1.Location = New System.Drawing.Point(693, 68)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(79, 26)
+        Me.Button1.TabIndex = 15
+        Me.Button1.Text = "&List"
+        Me.Button1.UseVisualStyleBackColor = True
+        '
+        'Frm_Item_Group_Creation
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(799, 437)
+        Me.Controls.Add(Me.GroupBox3)
+        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.GroupBox2)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "Frm_Item_Group_Creation"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Item Group Creation"
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.GroupBox3.ResumeLayout(False)
+        CType(Me.Grid1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Cmd_Add As System.Windows.Forms.Button
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Cmd_exit As System.Windows.Forms.Button
+    Friend WithEvents Cmd_delete As System.Windows.Forms.Button
+    Friend WithEvents Cmd_update As System.Windows.Forms.Button
+    Friend WithEvents Cmd_Cancel As System.Windows.Forms.Button
+    Friend WithEvents Cmd_Save As System.Windows.Forms.Button
+    Friend WithEvents Cmd_Print1 As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txt_primary As System.Windows.Forms.ComboBox
+    Friend WithEvents txt_comments As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txt_itemgroup As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txt_undergroup As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Grid1 As AxMSFlexGridLib.AxMSFlexGrid
+    Friend WithEvents cmd_print As System.Windows.Forms.Button
+    Friend WithEvents cmd_back As System.Windows.Forms.Button
+    Friend WithEvents lbl_serial As System.Windows.Forms.Label
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+End Class

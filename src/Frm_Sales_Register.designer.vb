@@ -1,0 +1,54 @@
+Partial Class Frm_Sales_Register
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Cmd_exit As System.Windows.Forms.Button
+    Friend WithEvents Cmd_delete As System.Windows.Forms.Button
+    Friend WithEvents Cmd_update As System.Windows.Forms.Button
+    Friend WithEvents Cmd_Cancel As System.Windows.Forms.Button
+    Friend WithEvents Cmd_Save As System.Windows.Forms.Button
+    Friend WithEvents Cmd_Add As System.Windows.Forms.Button
+    Friend WithEvents Cmd_Print As System.Windows.Forms.Button
+    Friend WithEvents Grid2 As AxMSFlexGridLib.AxMSFlexGrid
+    Friend WithEvents Grid1 As AxMSFlexGridLib.AxMSFlexGrid
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cmd_remove As System.Windows.Forms.Button
+    Friend WithEvents cmd_insert As System.Windows.Forms.Button
+    Friend WithEvents dtp_Date As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txt_voucher_no As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cmb_customer As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txt_customer_name As System.Windows.Forms.TextBox
+    Friend WithEvents txt_Address As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents dtp_expiration_date As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txt_narration As System.Windows.Forms.TextBox
+    Friend WithEvents Frm_list As System.Windows.Forms.GroupBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lst_item_code As System.Windows.Forms.ListBox
+    Friend WithEvents txt_search As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_error As System.Windows.Forms.Label
+    Friend WithEvents txt_grid As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_amount As System.Windows.Forms.Label
+    Friend WithEvents lbl_total As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents lbl_qty As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txt_shipping As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Grid2 As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_serial As System.Windows.Forms.Label
+    Friend WithEvents cmb_Voucher As System.Windows.Forms.ComboBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmd_datewise As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,51 @@
+Partial Class MDI
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ContentsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IndexMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SearchMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AboutMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents startupmenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents usermenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OPTIONMENU As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuoption As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents changepasswordmenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents backupmenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents acreport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents mnu_newcompany As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MNU_COMPANY As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuopencompany As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnueditcompany As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnumaster As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Mnu_account As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnucustomer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnu_vendor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_item As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_stock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnu_ledger As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuentry As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_sale As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnupurchase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnureport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuclosecompany As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuexit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuaccount As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AccountGroupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_item_creation As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents item_group As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StockCenterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StockGroupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_currrency As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaleMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaleReturnMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MNU_PURCHASE_ORDER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MNU_PURCHASE_RETURN As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_cash As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewUserMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ModifyUserMenu As System.Windows.Forms.ToolStripMenuItem
+End Class
