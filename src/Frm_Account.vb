@@ -371,10 +371,10 @@ ErrHandler:
         Call FillDataSetCBSE(Company_Name, company_address, Company_ID, Company_Code, Bank_Name_1, Branch_1, A_C_No_1, Bank_Add_1, Bank_Name_2, Branch_2, A_C_No_2, Bank_Add_2, Grid1, ReportData)
 
         ' The report is built from Grid1's contents, so it prints whatever the list last loaded.
-        My.Forms.Form3.MainTableBindingSource.DataSource = ReportData
-        My.Forms.Form3.DetailTableBindingSource.DataSource = ReportData
+        My.Forms.Frm_Reporter.MainTableBindingSource.DataSource = ReportData
+        My.Forms.Frm_Reporter.DetailTableBindingSource.DataSource = ReportData
 
-        My.Forms.Form3.ShowDialog(Me)
+        My.Forms.Frm_Reporter.ShowDialog(Me)
     End Sub
 
     Private Sub Printer_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles Printer.PrintPage

@@ -376,10 +376,10 @@ Err_Handler:
         ds = New CRDataSet
         Call FillDataSetCBSE("Receipt Voucher", txt_voucher_no.Text, dtp_Date.Value.Date, lbl_qty.Text, lbl_amount.Text, txt_narration.Text, "", "", cmb_currency.Text, pName, pAddress, Label8.Text, Grid1, ds)
 
-        Form5.MainTableBindingSource.DataSource = ds
-        Form5.DetailTableBindingSource.DataSource = ds
+        Frm_Reporter.MainTableBindingSource.DataSource = ds
+        Frm_Reporter.DetailTableBindingSource.DataSource = ds
         Grid1.Rows = Grid1.Rows + 1
-        Form5.ShowDialog(Me)
+        Frm_Reporter.ShowDialog(Me)
     End Sub
 
     Private Function Trans_Summery() As Boolean

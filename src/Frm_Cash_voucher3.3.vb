@@ -416,10 +416,10 @@ L0:
         Dim vcash As New CRDataSet
         Call FillDataSetCBSE("Payment Voucher", txt_voucher_no.Text, dtp_Date.Value.Date, lbl_qty.Text, lbl_amount.Text, txt_narration.Text, "", cmb_currency.Text, cmb_currency.Text, pname, sstreet, Label8.Text, Grid1, vcash)
 
-        Form5.MainTableBindingSource.DataSource = vcash
-        Form5.DetailTableBindingSource.DataSource = vcash
+        Frm_Reporter.MainTableBindingSource.DataSource = vcash
+        Frm_Reporter.DetailTableBindingSource.DataSource = vcash
         Grid1.Rows = Grid1.Rows + 1
-        Form5.ShowDialog(Me)
+        Frm_Reporter.ShowDialog(Me)
 
     End Sub
     Private Function Trans_Summery() As Boolean

@@ -458,10 +458,10 @@ L0:
         If Me.Grid1.Rows > 2 Then Call Grid1.RemoveItem(Grid1.Rows - 1)
         Dim Ds As CRDataSet = New CRDataSet
         Call FillDataSetCBSE("Credit Note", txt_voucher_no.Text, dtp_Date.Value.Date, lbl_qty.Text, lbl_amount.Text, txt_narration.Text, "", "", cmb_currency.Text, Company_Name, Address, Label8.Text, Grid1, Ds)
-        Form5.MainTableBindingSource.DataSource = Ds
-        Form5.DetailTableBindingSource.DataSource = Ds
+        Frm_Reporter.MainTableBindingSource.DataSource = Ds
+        Frm_Reporter.DetailTableBindingSource.DataSource = Ds
         Grid1.Rows = Grid1.Rows + 1
-        Form5.ShowDialog(Me)
+        Frm_Reporter.ShowDialog(Me)
     End Sub
     Private Function Trans_Summery() As Boolean
 

@@ -534,13 +534,13 @@ L0:
         FillDataSetCBSE(Rpt_Head, txt_voucher_no.Text, VoucherDate, lbl_qty.Text, lbl_amount.Text, txt_narration.Text, "", "", cmb_currency.Text, ComName, Street, Label8.Text, Grid1, RecAffected)
 
 
-        Form5.MainTableBindingSource.DataSource = RecAffected
-        Form5.DetailTableBindingSource.DataSource = RecAffected
+        Frm_Reporter.MainTableBindingSource.DataSource = RecAffected
+        Frm_Reporter.DetailTableBindingSource.DataSource = RecAffected
 
         ' Restores the blank entry row that was removed for printing.
         Grid1.Rows = Grid1.Rows + 1
 
-        Form5.ShowDialog(Me)
+        Frm_Reporter.ShowDialog(Me)
     End Sub
 
     Private Function Trans_Summery() As Boolean

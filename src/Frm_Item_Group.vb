@@ -145,9 +145,9 @@ FINAL:
         Dim fheader As String = ""
         Dim Status As String = ""
         FillDataSetCBSE(CompanyName, CompanyAddress, CompanyID, TaxId, ReportName, Address, Period, FAddress, Header, fheader, Status, Label1.Text, Grid1, dataSet)
-        RVIRECORD.MainTableBindingSource.DataSource = dataSet
-        RVIRECORD.DetailTableBindingSource.DataSource = dataSet
-        RVIRECORD.ShowDialog(Me)
+        Frm_Reporter.MainTableBindingSource.DataSource = dataSet
+        Frm_Reporter.DetailTableBindingSource.DataSource = dataSet
+        Frm_Reporter.ShowDialog(Me)
     End Sub
 
     Private Sub TextBox1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -360,9 +360,9 @@ L0:
         
         Call FillDataSetCBSE(CBSE_Name, CBSE_Address, CBSE_sno, CBSE_Nature, Dummy1, Dummy2, Dummy3, _
         Dummy4, Dummy5, Dummy6, Dummy7, Dummy8, Grid1, list)
-        Form2.MainTableBindingSource.DataSource = list
-        Form2.DetailTableBindingSource.DataSource = list
-        Form2.ShowDialog(Me)
+        Frm_Reporter.MainTableBindingSource.DataSource = list
+        Frm_Reporter.DetailTableBindingSource.DataSource = list
+        Frm_Reporter.ShowDialog(Me)
     End Sub
 
     ''' <summary>

@@ -498,11 +498,11 @@ L0:
         ALL_Report_name = "Journal Voucher"
         FillDataSetCBSE(ALL_Report_name, txt_voucher_no.Text, dtp_Date.Value.Date, lbl_qty.Text, lbl_amount.Text, txt_narration.Text, "", "", cmb_currency.Text, company, Cmp_Address, Label8.Text, Grid1, S_ds)
 
-        Form5.MainTableBindingSource.DataSource = S_ds
-        Form5.DetailTableBindingSource.DataSource = S_ds
+        Frm_Reporter.MainTableBindingSource.DataSource = S_ds
+        Frm_Reporter.DetailTableBindingSource.DataSource = S_ds
 
         Grid1.Rows = Grid1.Rows + 1
-        Form5.ShowDialog(Me)
+        Frm_Reporter.ShowDialog(Me)
     End Sub
     ''' <summary>
     ''' Writes one JOURNAL summary row per voucher line through Summery_Saving, keyed by the serial.

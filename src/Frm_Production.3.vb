@@ -247,10 +247,10 @@ L:      MsgBox(Err.Description, MsgBoxStyle.Critical, CStr(Err.Number))
             ' the report reads them from this table.
             DS.DataTable1.AddDataTable1Row(rows, Grid2.get_TextMatrix(rows, 1), Grid2.get_TextMatrix(rows, 2), Grid2.get_TextMatrix(rows, 3), Grid2.get_TextMatrix(rows, 5), Grid2.get_TextMatrix(rows, 6), Grid2.get_TextMatrix(rows, 6), "", "", "", "", "", BARLABEL.Font.Size, BarCode_Color, BARSTRING, BARLABEL.Font.Name)
         Next
-        RVPRoduction.MainTableBindingSource.DataSource = DS
-        RVPRoduction.DetailTableBindingSource.DataSource = DS
-        RVPRoduction.DataTable1BindingSource.DataSource = DS
-        RVPRoduction.ShowDialog(Me)
+        Frm_Reporter.MainTableBindingSource.DataSource = DS
+        Frm_Reporter.DetailTableBindingSource.DataSource = DS
+        Frm_Reporter.DataTable1BindingSource.DataSource = DS
+        Frm_Reporter.ShowDialog(Me)
     End Sub
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' The last row is the blank entry row and is never removed.

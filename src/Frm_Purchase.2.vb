@@ -53,10 +53,10 @@ Partial Public Class Frm_Purchase
         If Barlabel.Visible = True Then BARSTRING = Barlabel.Text Else BARSTRING = ""
         Call FillDataSet_new(txt_voucher_no.Text, cmb_customer.Text, txt_customer_name.Text, txt_Address.Text, cmb_Sale_Type.Text, dtp_Date.Value.Date & "", cmb_store.Text, S_COM_NAME, lbl_qty.Text, Com_Address, lbl_amount.Text, txt_narration.Text, Grid1, cr, Grid2, lbl_total.Text, "Purchase Order", cmb_currency.Text, Barlabel.Font.Name)
         ' All three report sources bind to the same filled dataset.
-        PVOUCHERS.MainTableBindingSource.DataSource = cr
-        PVOUCHERS.DetailTableBindingSource.DataSource = cr
-        PVOUCHERS.DataTable1BindingSource.DataSource = cr
-        PVOUCHERS.ShowDialog(Me)
+        Frm_Reporter.MainTableBindingSource.DataSource = cr
+        Frm_Reporter.DetailTableBindingSource.DataSource = cr
+        Frm_Reporter.DataTable1BindingSource.DataSource = cr
+        Frm_Reporter.ShowDialog(Me)
     End Sub
     Private Sub cmb_store_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Call sendKeyss(e)

@@ -216,10 +216,10 @@ Partial Public Class Frm_Purchase_Register
             BARSTRING = ""
         End If
         FillDataSet_new(txt_voucher_no.Text, cmb_customer.Text, txt_customer_name.Text, txt_Address.Text, cmb_Sale_Type.Text, dtp_Date.Value.Date, cmb_store.Text, Str_company_Name, lbl_qty.Text, Str_company_add1, lbl_amount.Text, txt_narration.Text, Grid1, ds, Grid2, lbl_total.Text, "Purchase Register", cmb_currency.Text, BARLABEL.Font.Name)
-        PVOUCHERS.MainTableBindingSource.DataSource = ds
-        PVOUCHERS.DetailTableBindingSource.DataSource = ds
-        PVOUCHERS.DataTable1BindingSource.DataSource = ds
-        PVOUCHERS.ShowDialog(Me)
+        Frm_Reporter.MainTableBindingSource.DataSource = ds
+        Frm_Reporter.DetailTableBindingSource.DataSource = ds
+        Frm_Reporter.DataTable1BindingSource.DataSource = ds
+        Frm_Reporter.ShowDialog(Me)
 
     End Sub
     Private Function Trans_Summery2() As Boolean

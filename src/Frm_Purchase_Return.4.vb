@@ -287,11 +287,11 @@ ErrHandler:
 
         Call FillDataSet_new(txt_voucher_no.Text, cmb_customer.Text, txt_customer_name.Text, txt_Address.Text, cmb_Sale_Type.Text, dtp_Date.Value.Date, _
         cmb_store.Text, Company_Name, lbl_qty.Text, address, lbl_amount.Text, txt_narration.Text, Grid1, objDataSet, Grid2, lbl_total.Text, "Purchase Return", cmb_currency.Text, BARLABEL.Font.Name)
-        PVOUCHERS.MainTableBindingSource.DataSource = objDataSet
-        PVOUCHERS.DetailTableBindingSource.DataSource = objDataSet
-        PVOUCHERS.DataTable1BindingSource.DataSource = objDataSet
+        Frm_Reporter.MainTableBindingSource.DataSource = objDataSet
+        Frm_Reporter.DetailTableBindingSource.DataSource = objDataSet
+        Frm_Reporter.DataTable1BindingSource.DataSource = objDataSet
 
-        PVOUCHERS.ShowDialog(Me)
+        Frm_Reporter.ShowDialog(Me)
 
     End Sub
     ''' <summary>

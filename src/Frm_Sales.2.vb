@@ -200,10 +200,10 @@ Partial Public Class Frm_Sales
         If BARLABEL.Visible = True Then BARSTRING = BARLABEL.Text Else BARSTRING = ""
         Dim MyDataSet As New CRDataSet
         FillDataSet_new(txt_voucher_no.Text, cmb_customer.Text, txt_customer_name.Text, txt_Address.Text, cmb_Sale_Type.Text, dtp_Date.Value.Date, cmb_store.Text, ComapnyName, lbl_qty.Text, CompanyAdd, lbl_amount.Text, txt_narration.Text, Grid1, MyDataSet, Grid2, lbl_total.Text, "Sale Order", Cmb_Currency.Text, BARLABEL.Font.Name)
-        SPVOUCHERS.MainTableBindingSource.DataSource = MyDataSet
-        SPVOUCHERS.DetailTableBindingSource.DataSource = MyDataSet
-        SPVOUCHERS.DataTable1BindingSource.DataSource = MyDataSet
-        SPVOUCHERS.ShowDialog(Me)
+        Frm_Reporter.MainTableBindingSource.DataSource = MyDataSet
+        Frm_Reporter.DetailTableBindingSource.DataSource = MyDataSet
+        Frm_Reporter.DataTable1BindingSource.DataSource = MyDataSet
+        Frm_Reporter.ShowDialog(Me)
     End Sub
 
     Private Sub txt_grid_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_grid.TextChanged

@@ -209,10 +209,10 @@ Partial Public Class Frm_Sales_Register
             BARSTRING = ""
         End If
         Call FillDataSet_new(txt_voucher_no.Text, cmb_customer.Text, txt_customer_name.Text, txt_Address.Text, cmb_Sale_Type.Text, dtp_Date.Value.Date, cmb_store.Text, COMPANYNAME, lbl_qty.Text, ADDRESS, lbl_amount.Text, txt_narration.Text, Grid1, DSR, Grid2, lbl_total.Text, "Sale Register", CmB_cURRENCY.Text, BARLABEL.Font.Name)
-        SPVOUCHERS.MainTableBindingSource.DataSource = DSR
-        SPVOUCHERS.DetailTableBindingSource.DataSource = DSR
-        SPVOUCHERS.DataTable1BindingSource.DataSource = DSR
-        SPVOUCHERS.ShowDialog(Me)
+        Frm_Reporter.MainTableBindingSource.DataSource = DSR
+        Frm_Reporter.DetailTableBindingSource.DataSource = DSR
+        Frm_Reporter.DataTable1BindingSource.DataSource = DSR
+        Frm_Reporter.ShowDialog(Me)
     End Sub
 
     Function Calculate_Credit_Limit(ByRef PARTYNAME As String) As Double

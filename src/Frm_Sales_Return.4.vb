@@ -258,10 +258,10 @@ AbortTrans:
                         cmb_Sale_Type.Text, dtp_Date.Value.Date, cmb_store.Text, com_name, lbl_qty.Text, _
                         com_add, lbl_amount.Text, txt_narration.Text, Grid1, cds, Grid2, lbl_total.Text, _
                         "SALE RETURN", cmb_currency.Text, BARLABEL.Font.Name)
-        SPVOUCHERS.MainTableBindingSource.DataSource = cds
-        SPVOUCHERS.DetailTableBindingSource.DataSource = cds
-        SPVOUCHERS.DataTable1BindingSource.DataSource = cds
-        SPVOUCHERS.ShowDialog(Me)
+        Frm_Reporter.MainTableBindingSource.DataSource = cds
+        Frm_Reporter.DetailTableBindingSource.DataSource = cds
+        Frm_Reporter.DataTable1BindingSource.DataSource = cds
+        Frm_Reporter.ShowDialog(Me)
     End Sub
     Private Function Trans_Summery() As Boolean
         On Error GoTo AbortTrans

@@ -342,10 +342,10 @@ Error_Renamed:
         'filling main report table 
         FillDataSet(P_name, C_Address, C_id, emailid, trname, addr1, addr2, addr3, addr4, addr5, addr6, phone_fax, Grid1, M_d)
 
-        Form7.MainTableBindingSource.DataSource = M_d
-        Form7.DetailTableBindingSource.DataSource = M_d
+        Frm_Reporter.MainTableBindingSource.DataSource = M_d
+        Frm_Reporter.DetailTableBindingSource.DataSource = M_d
 
-        Form7.ShowDialog(Me)
+        Frm_Reporter.ShowDialog(Me)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -298,9 +298,9 @@ ERR1:    MsgBox(Err.Description)
         Dim Balance_Format As String = ""
         FillDataSet(CompName, CompAdress, Compid, Rpt_Name, Qty_Format, Rate_format, Amt_Format, Debit_Format, Credit_Format, Balance_Format, Label9.Text, Label8.Text, Me.Grid1, Storeds)
         ' Both report tables are bound to the same dataset.
-        RVSTOCK.MainTableBindingSource.DataSource = Storeds
-        RVSTOCK.DetailTableBindingSource.DataSource = Storeds
-        RVSTOCK.ShowDialog(Me)
+        Frm_Reporter.MainTableBindingSource.DataSource = Storeds
+        Frm_Reporter.DetailTableBindingSource.DataSource = Storeds
+        Frm_Reporter.ShowDialog(Me)
 
     End Sub
 

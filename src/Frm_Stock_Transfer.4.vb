@@ -84,11 +84,11 @@ errhandle:
             BARSTRING = ""
         End If
         Call FillDataSet_new(cmb_customer.Text, Trans_To.Text, txt_voucher_no.Text, dtp_Date.Value.Date, txt_narration.Text, "", CompanyName, CompanyID, Val(lbl_qty.Text), CompanyCountry, Val(lbl_amount.Text), txt_narration.Text, Grid1, DS, Grid2, lbl_total.Text, "Stock Transfer", cmb_currency.Text, BARLABEL.Font.Name)
-        RVSTKRT.MainTableBindingSource.DataSource = DS
-        RVSTKRT.DetailTableBindingSource.DataSource = DS
-        RVSTKRT.DataTable1BindingSource.DataSource = DS
+        Frm_Reporter.MainTableBindingSource.DataSource = DS
+        Frm_Reporter.DetailTableBindingSource.DataSource = DS
+        Frm_Reporter.DataTable1BindingSource.DataSource = DS
 
-        RVSTKRT.ShowDialog(Me)
+        Frm_Reporter.ShowDialog(Me)
     End Sub
 
     ''' <summary>

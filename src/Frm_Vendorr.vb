@@ -532,9 +532,9 @@ L0:
             dt.DetailTable.AddDetailTableRow(x, R_str(i, 1), R_str(i, 2), R_str(i, 3), R_str(i, 4), R_str(i, 5), R_str(i, 6), R_str(i, 7), R_str(i, 8), R_str(i, 9), R_str(i, 10), R_str(i, 11), R_str(i, 12))
         Next
         dt.EnforceConstraints = True
-        RVVENDOR.MainTableBindingSource.DataSource = dt
-        RVVENDOR.DetailTableBindingSource.DataSource = dt
-        RVVENDOR.ShowDialog(Me)
+        Frm_Reporter.MainTableBindingSource.DataSource = dt
+        Frm_Reporter.DetailTableBindingSource.DataSource = dt
+        Frm_Reporter.ShowDialog(Me)
     End Sub
     Private Function Trans_Summery() As Boolean
         Trans_Summery = False

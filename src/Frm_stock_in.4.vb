@@ -34,10 +34,10 @@ Partial Public Class Frm_stock_in
         End If
         Call FillDataSet_new(cmb_customer.Text, ComboBox1.Text, txt_voucher_no.Text, dtp_Date.Value.Date, txt_narration.Text, "", Comp_Name, Comp_id, Val(lbl_qty.Text), Comp_Address, Val(lbl_amount.Text), txt_narration.Text, Grid1, DS, Grid2, lbl_total.Text, "Material In", cmb_currency.Text, BARLABEL.Font.Name)
 
-        RVSTKRT.MainTableBindingSource.DataSource = DS
-        RVSTKRT.DetailTableBindingSource.DataSource = DS
-        RVSTKRT.DataTable1BindingSource.DataSource = DS
-        RVSTKRT.ShowDialog(Me)
+        Frm_Reporter.MainTableBindingSource.DataSource = DS
+        Frm_Reporter.DetailTableBindingSource.DataSource = DS
+        Frm_Reporter.DataTable1BindingSource.DataSource = DS
+        Frm_Reporter.ShowDialog(Me)
     End Sub
 
     ''' <summary>

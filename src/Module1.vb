@@ -1320,6 +1320,20 @@ err_Renamed:
 #End Region
 
 #Region "function check rights"
+    ' User_Rights' button codes under the names the forms use: 1 save, 2 edit, 3 modify, 4 delete, 5 print.
+    Public Enum Enum1
+        Save = 1
+        Update = 2
+        Delete = 4
+        Print = 5
+    End Enum
+    Public Enum ERPUsers
+        ALTER = 2
+    End Enum
+    Public Enum enm_Privilege
+        Add = 1
+        Delete = 4
+    End Enum
     Public Function User_Rights(ByVal Button_ID As Integer) As Boolean
         User_Rights = False
         Dim var_temp As String

@@ -406,9 +406,9 @@ Public Class PLREPORT
         Label8.Text = stracname1
         Label7.Text = stracname
 
-        RVPL1.MainTableBindingSource.DataSource = tblcrdetail
-        RVPL1.DetailTableBindingSource.DataSource = tblcrdetail
-        RVPL1.ShowDialog(Me)
+        Frm_Reporter.MainTableBindingSource.DataSource = tblcrdetail
+        Frm_Reporter.DetailTableBindingSource.DataSource = tblcrdetail
+        Frm_Reporter.ShowDialog(Me)
 
     End Sub
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
@@ -457,9 +457,9 @@ Public Class PLREPORT
         Call FillDataSet(strccnm, strccd, strcName, strfinanceyear, strRName, strprnby, Strboby, strveuby, strfrto, "", stracname, stracname1, Grid2, tblcrdetail)
         Label8.Text = stracname1
         Label7.Text = stracname
-        RVPL2.MainTableBindingSource.DataSource = tblcrdetail
-        RVPL2.DetailTableBindingSource.DataSource = tblcrdetail
-        RVPL2.ShowDialog(Me)
+        Frm_Reporter.MainTableBindingSource.DataSource = tblcrdetail
+        Frm_Reporter.DetailTableBindingSource.DataSource = tblcrdetail
+        Frm_Reporter.ShowDialog(Me)
     End Sub
     Private Sub GroupBox3_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupBox3.Enter
 

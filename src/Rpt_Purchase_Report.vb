@@ -228,9 +228,9 @@ Public Class Rpt_Purchase_Report
      Heading1, Heading2, Heading3, Heading4, Header1, Header2, Label11.Text, _
      Label10.Text, Grid1, myDS)
     ' Both bindings get the same dataset that FillDataSet filled from the grid.
-    RVPURCHASE.MainTableBindingSource.DataSource = myDS
-    RVPURCHASE.DetailTableBindingSource.DataSource = myDS
-    RVPURCHASE.ShowDialog(Me)
+    Frm_Reporter.MainTableBindingSource.DataSource = myDS
+    Frm_Reporter.DetailTableBindingSource.DataSource = myDS
+    Frm_Reporter.ShowDialog(Me)
   End Sub
 
   Private Sub Cmd_Back_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Back.Click
