@@ -457,6 +457,30 @@ L0:
             Exit Sub
         End If
 
+        ' From the welcome screen no company is open (str_path = ""): Finish makes one first, a
+        ' folder COMPnnnn holding a copy of the blank company database and its Companys row, as
+        ' Frm_Restorer does for a restored company. The writes below then go to the new company.
+        Dim Creating As Boolean = (CP = "")
+        If Creating Then
+            str_path = Application.StartupPath
+            Conn.Close()
+            OpenConnection()
+            Dim snod As Integer
+            Cmd = New OdbcCommand("select Max(S_no) as ver1 from Companys", Conn)
+            Reader = Cmd.ExecuteReader
+            If Reader.Read Then snod = CInt(Val(Reader.Item("Ver1") & "") + 1)
+            Str_Company_ID = "COMP" & Format(snod, "0###")
+            System.IO.Directory.CreateDirectory(Application.StartupPath & "\" & Str_Company_ID)
+            FileCopy(Application.StartupPath & "\Blank\Fineaccounts.mdb", Application.StartupPath & "\" & Str_Company_ID & "\Fineaccounts.mdb")
+            Cmd = New OdbcCommand("Insert into Companys(S_no,Company_id,Company_Name,Folder_Name) values (?,?,?,?)", Conn)
+            Cmd.Parameters.AddWithValue("@S_no", snod)
+            Cmd.Parameters.AddWithValue("@Company_id", Trim(txtlegalname.Text))
+            Cmd.Parameters.AddWithValue("@Company_Name", Trim(txtcompanyname.Text))
+            Cmd.Parameters.AddWithValue("@Folder_Name", Str_Company_ID)
+            Cmd.ExecuteReader()
+            CP = Application.StartupPath & "\" & Str_Company_ID
+        End If
+
         ' Companys is updated in the startup-folder database, matched on Folder_Name =
         ' Str_Company_ID. str_path must be restored and the connection reopened before the company
         ' tables are written.
@@ -496,6 +520,16 @@ L0:
         Cmd = New OdbcCommand(SQL, Conn)
 
         Cmd.ExecuteReader()
+
+        If Creating Then
+            ' Back to the welcome screen's state: the master database, no company open.
+            Conn.Close()
+            str_path = Application.StartupPath
+            OpenConnection()
+            str_path = ""
+            Me.Close()
+            Exit Sub
+        End If
 
         ' The main window title shows the saved name and the financial year start.
         MDI.Text = "Financial Accounting (Enterprise Edition) (" & Trim(txtcompanyname.Text) & " -F.Y. From " & CDate(dtpFinancial.Value.Date) & ")"

@@ -74,7 +74,7 @@ Public Class Frm_Licences
 
         With Registry.LocalMachine.OpenSubKey("SOFTWARE", True)
 
-            .CreateSubKey("Barcode Financial Accounting")
+            .CreateSubKey("Financial Accounting Enterprise Edition")
             .Close()
         End With
 

@@ -44,14 +44,18 @@ Public Class Frm_welcome
     End Sub
 
     Public Sub cmd_newcompany_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_newcompany.Click
-        ' Opacity 0 hides this form while it still owns the dialog; nothing here restores it.
+        ' Opacity 0 hides this form while it still owns the dialog; it comes back when the dialog
+        ' closes, and the dialog is disposed so that the next one starts blank.
         Me.Opacity = 0
-        Frm_CreateCompany.ShowDialog(Me)
+        Frm_Edit_Company.ShowDialog(Me)
+        Frm_Edit_Company.Dispose()
+        Me.Opacity = 100
     End Sub
 
     Private Sub cmd_openocompany_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_openocompany.Click
         Me.Opacity = 0
         Frm_Login.ShowDialog(Me)
+        Frm_Login.Dispose()
     End Sub
 
     Private Sub cmdhelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdhelp.Click
@@ -68,10 +72,12 @@ myerrorhand:
     Private Sub cmddeltecompany_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmddeltecompany.Click
         Me.Hide()
         Frm_bkp_Company.ShowDialog(Me)
+        Frm_bkp_Company.Dispose()
     End Sub
 
     Private Sub cmdbackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdbackup.Click
         Frm_Delete_Company_BACKUP.ShowDialog(Me)
+        Frm_Delete_Company_BACKUP.Dispose()
     End Sub
 
     Private Sub GroupBox3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox3.Enter

@@ -79,9 +79,11 @@ Partial Public Class MDI
         Frm_Change_Password.Refresh()
     End Sub
     Private Sub TileHorizontalToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles backupmenu.Click
-        Frm_Backup.MdiParent = Me
-        Frm_Backup.Show()
-        Frm_Backup.Refresh()
+        frM_backup_login.str_Frompath = str_path
+        frM_backup_login.Label1.Text = "Company - " & Str_Company_Name
+        frM_backup_login.MdiParent = Me
+        frM_backup_login.Show()
+        frM_backup_login.Refresh()
     End Sub
 
     Private Sub ArrangeIconsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles startupmenu.Click
@@ -249,14 +251,14 @@ Partial Public Class MDI
         ' Show_Status is cleared before the accounts form is shown, as it is for the sales
         ' register.
         Show_Status = ""
-        Frm_Accounts_new.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
-        Frm_Accounts_new.Show()    'Display the form.
-        Frm_Accounts_new.Refresh()
+        Frm_Accounts_l.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Accounts_l.Show()    'Display the form.
+        Frm_Accounts_l.Refresh()
     End Sub
     Private Sub mnucustomer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnucustomer.Click
-        Frm_Customer.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
-        Frm_Customer.Show()    'Display the form.
-        Frm_Customer.Refresh()
+        Frm_Vendorr.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Vendorr.Show()    'Display the form.
+        Frm_Vendorr.Refresh()
     End Sub
     Private Sub LedgerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
@@ -337,6 +339,26 @@ Partial Public Class MDI
         Frm_welcome.Str_Exit = "NO"
         Me.Text = "Financial Accounting (Enterprise Edition)"
         Frm_welcome.ShowDialog(Me)
+    End Sub
+
+    Private Sub RestoreMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RestoreMenu.Click
+        Frm_Restorer.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Restorer.Show()    'Display the form.
+        Frm_Restorer.Refresh()
+    End Sub
+    Private Sub DataConnectivityMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataConnectivityMenu.Click
+        frmMain.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        frmMain.Show()    'Display the form.
+        frmMain.Refresh()
+    End Sub
+
+    ''' <summary>
+    ''' Closes every child window, as closing or switching the company needs.
+    ''' </summary>
+    Private Sub Close_All_forms()
+        For Each ChildForm As Form In Me.MdiChildren
+            ChildForm.Close()
+        Next
     End Sub
 
     Private Sub CurrencyConvertorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CurrencyConvertormenu.Click

@@ -3,6 +3,19 @@ Imports Financial_Accounting.Module1
 Partial Public Class MDI
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' Applies the rights stored for the user who logs in (User_Permission.Permission).
+    ''' </summary>
+    Public Sub Permission(ByVal User_ID As String)
+        OpenConnection()
+        Cmd = New Odbc.OdbcCommand("Select Permission from User_Permission where User_ID = ?", Conn)
+        Cmd.Parameters.AddWithValue("User_ID", User_ID)
+        Reader = Cmd.ExecuteReader
+        FormPermission = ""
+        If Reader.Read Then FormPermission = Reader("Permission") & ""
+        Permission_Create(FormPermission)
+    End Sub
+
     'Check Permission ID=1
     Public Sub Permission_Create(ByVal str_permission As String)
         ' Each character of str_permission is one flag, counted from 1 and read one at a time with
