@@ -1,4 +1,5 @@
 Imports System.Data.Odbc
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Frm_Debit
     Inherits System.Windows.Forms.Form
 
@@ -44,6 +45,57 @@ Partial Public Class Frm_Debit
     Friend WithEvents cmb_currency As System.Windows.Forms.ComboBox
     Friend WithEvents Label35 As System.Windows.Forms.Label
     Public Adding As Boolean
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Cmd_exit As System.Windows.Forms.Button
+    Friend WithEvents Cmd_Print As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cmd_remove As System.Windows.Forms.Button
+    Friend WithEvents cmd_insert As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lst_item_code As System.Windows.Forms.ListBox
+    Friend WithEvents txt_search As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_error As System.Windows.Forms.Label
+    Friend WithEvents txt_grid As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_total As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Txt_Grid_text As System.Windows.Forms.TextBox
+    Friend WithEvents cmd_back As System.Windows.Forms.Button
+    Friend WithEvents txt_amt_to As System.Windows.Forms.TextBox
+    Friend WithEvents txt_amt_from As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents DTP2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Dim Identifier As Integer
+    Dim Filter As Integer
 #End Region
 
     Dim Conv_Rate As Double
