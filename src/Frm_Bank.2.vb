@@ -386,16 +386,16 @@ L0:
     Private Sub dtp1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Call sendKeyss(e)
     End Sub
-    Private Sub dtp1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtp1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtp1.ValueChanged
     End Sub
     Private Sub DTP2_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Call sendKeyss(e)
     End Sub
     Private Sub DTP2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
-    Private Sub Label20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label20.Click
     End Sub
-    Private Sub Label18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label18.Click
     End Sub
     
     Private Sub cmd_orderno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -469,7 +469,7 @@ L0:
     Private Sub txt_amt_from_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Call sendKeyss(e)
     End Sub
-    Private Sub txt_amt_from_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_amt_from_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_amt_from.KeyPress
         Call Check_Numeric(txt_amt_from, e)
     End Sub
     Private Sub txt_amt_from_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -477,9 +477,9 @@ L0:
     Private Sub txt_amt_to_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Call sendKeyss(e)
     End Sub
-    Private Sub txt_amt_to_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_amt_to_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_amt_to.KeyPress
         Call Check_Numeric(txt_amt_to, e)
     End Sub
-    Private Sub txt_amt_to_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_amt_to_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_amt_to.TextChanged
     End Sub
 End Class

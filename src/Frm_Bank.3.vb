@@ -29,7 +29,7 @@ Partial Public Class Frm_Bank
         Call sendKeyss(e)
     End Sub
 
-    Private Sub Rpt_voucher_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Rpt_voucher_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Rpt_voucher.TextChanged
 
     End Sub
 
@@ -148,7 +148,7 @@ Partial Public Class Frm_Bank
     Private Sub Grid3_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Call Show_Record(Grid3.TextMatrix(Grid3.Row, 6))
     End Sub
-    Private Sub Grid3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Grid3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Grid3.Enter
 
     End Sub
     Private Sub Grid3_KeyDownEvent(ByVal sender As System.Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyDownEvent)

@@ -5,10 +5,10 @@ Imports VB = Microsoft.VisualBasic
 Partial Public Class Frm_Cash_voucher3
     Inherits System.Windows.Forms.Form
 
-    Private Sub txt_amt_to_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_amt_to_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_amt_to.KeyPress
         Call Check_Numeric(txt_amt_to, e)
     End Sub
-    Private Sub txt_amt_to_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_amt_to_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_amt_to.TextChanged
 
     End Sub
     Private Sub Grid3_Setting()
@@ -40,7 +40,7 @@ Partial Public Class Frm_Cash_voucher3
     Private Sub Rpt_voucher_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Call sendKeyss(e)
     End Sub
-    Private Sub Rpt_voucher_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Rpt_voucher_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Rpt_voucher.TextChanged
 
     End Sub
 

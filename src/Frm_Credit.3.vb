@@ -391,7 +391,7 @@ L0:
     Private Sub dtp1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         sendKeyss(e)
     End Sub
-    Private Sub dtp1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dtp1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtp1.ValueChanged
 
     End Sub
     Private Sub DTP2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
@@ -400,10 +400,10 @@ L0:
     Private Sub DTP2_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 
     End Sub
-    Private Sub Label20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label20.Click
 
     End Sub
-    Private Sub Label18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label18.Click
 
     End Sub
     Private Sub cmd_orderno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -506,7 +506,7 @@ L0:
         sendKeyss(e)
     End Sub
 
-    Private Sub txt_amt_from_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_amt_from_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_amt_from.KeyPress
         Check_Numeric(txt_amt_from, e)
     End Sub
 

@@ -8,10 +8,10 @@ Partial Public Class Frm_Credit
         sendKeyss(e)
     End Sub
 
-    Private Sub txt_amt_to_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_amt_to_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_amt_to.KeyPress
         Call Check_Numeric(txt_amt_to, e)
     End Sub
-    Private Sub txt_amt_to_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_amt_to_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_amt_to.TextChanged
 
     End Sub
     Private Sub Grid3_Setting()
@@ -44,7 +44,7 @@ Partial Public Class Frm_Credit
     Private Sub Rpt_voucher_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Call sendKeyss(e)
     End Sub
-    Private Sub Rpt_voucher_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Rpt_voucher_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Rpt_voucher.TextChanged
 
     End Sub
     Private Sub Button2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
@@ -182,7 +182,7 @@ Partial Public Class Frm_Credit
     Private Sub Grid3_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         Call Show_Record()
     End Sub
-    Private Sub Grid3_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Grid3_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid3.Enter
 
     End Sub
     Private Sub Grid3_KeyDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxMSFlexGridLib.DMSFlexGridEvents_KeyDownEvent)

@@ -382,4 +382,29 @@ Partial Public Class MDI
         Help.ShowHelp(Me, hpAdvancedCHM.HelpNamespace)
     End Sub
 
+    Private Sub mnu_cash_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_cash.Click
+        Frm_Cash_voucher3.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Cash_voucher3.Show()    'Display the form.
+        Frm_Cash_voucher3.Refresh()
+    End Sub
+    Private Sub mnu_bank_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_bank.Click
+        Frm_Bank.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Bank.Show()    'Display the form.
+        Frm_Bank.Refresh()
+    End Sub
+    Private Sub mnu_journal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_journal.Click
+        Frm_Journal_voucher3.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Journal_voucher3.Show()    'Display the form.
+        Frm_Journal_voucher3.Refresh()
+    End Sub
+    Private Sub mnu_debit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_debit.Click
+        Frm_Debit.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Debit.Show()    'Display the form.
+        Frm_Debit.Refresh()
+    End Sub
+    Private Sub mnu_credit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_credit.Click
+        Frm_Credit.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Credit.Show()    'Display the form.
+        Frm_Credit.Refresh()
+    End Sub
 End Class
