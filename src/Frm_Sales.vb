@@ -8,6 +8,7 @@ Partial Public Class Frm_Sales
     Dim Symbology As String
 
     Dim Chk_Delete As Boolean
+    Public Adding As Boolean
 
     Friend WithEvents cmd_orderno As System.Windows.Forms.Button
     Friend WithEvents cmd_amount As System.Windows.Forms.Button
@@ -30,6 +31,8 @@ Partial Public Class Frm_Sales
     Friend WithEvents cmb_store As System.Windows.Forms.ComboBox
     Friend WithEvents BARLABEL As System.Windows.Forms.Label
     Friend WithEvents Cmb_Currency As System.Windows.Forms.ComboBox
+    Friend WithEvents CMD_READ As System.Windows.Forms.Button
+    Friend WithEvents txt_barread As System.Windows.Forms.TextBox
 
     ''' <summary>
     ''' Totals quantity (column 3) and amount (column 6) over every Grid1 row below the header. The
@@ -549,6 +552,54 @@ err_handle:
 
         End If
 
+    End Sub
+
+    Private Sub Cmd_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Cancel.Click
+        Frm_list.Visible = False
+        button_setting(3)
+        GroupBox3.Visible = False
+        Clear_All()
+        GroupBox1.Enabled = False
+        Cmd_Add.Focus()
+    End Sub
+    Private Sub Clear_All()
+        cmb_Voucher.Text = ""
+        txt_customer_name.Text = ""
+        cmb_customer.Text = ""
+        txt_Address.Text = ""
+        cmb_Sale_Type.Text = ""
+        txt_voucher_no.Text = ""
+        dtp_Date.MaxDate = #12/31/9998#
+        dtp_Date.MinDate = #1/1/1753#
+        dtp_Date.Value = Get_Todays_date()
+        dtp_expiration_date.Value = Get_Todays_date()
+        txt_narration.Text = ""
+        Grid1.Rows = 1
+        Grid1.Rows = 2
+        Grid2.Rows = 1
+        Grid2.Rows = 2
+        lbl_amount.Text = ""
+        lbl_serial.Text = ""
+        lbl_qty.Text = ""
+        cmb_store.Text = ""
+        lbl_total.Text = ""
+    End Sub
+    ''' <summary>
+    ''' Modes 1 to 5 set the five action buttons as Frm_Sales_Register does.
+    ''' </summary>
+    Sub button_setting(ByVal button_n0 As Int32)
+        Select Case button_n0
+            Case 1
+                Cmd_Add.Enabled = False : Cmd_Save.Enabled = True : Cmd_Cancel.Enabled = True : Cmd_update.Enabled = False : Cmd_delete.Enabled = False
+            Case 2
+                Cmd_Add.Enabled = True : Cmd_Save.Enabled = False : Cmd_Cancel.Enabled = True : Cmd_update.Enabled = True : Cmd_delete.Enabled = True
+            Case 3
+                Cmd_Add.Enabled = True : Cmd_Save.Enabled = False : Cmd_Cancel.Enabled = False : Cmd_update.Enabled = True : Cmd_delete.Enabled = False
+            Case 4
+                Cmd_Add.Enabled = False : Cmd_Save.Enabled = True : Cmd_Cancel.Enabled = True : Cmd_update.Enabled = False : Cmd_delete.Enabled = True
+            Case 5
+                Cmd_Add.Enabled = True : Cmd_Save.Enabled = False : Cmd_Cancel.Enabled = True : Cmd_update.Enabled = True : Cmd_delete.Enabled = False
+        End Select
     End Sub
 
 End Class

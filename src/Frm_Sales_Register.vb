@@ -25,6 +25,7 @@ Partial Public Class Frm_Sales_Register
 
 
     Dim Chk_status As Boolean
+    Dim Filter As Integer
     Dim Get_Voucher_no As Integer
 
     Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox

@@ -1,5 +1,4 @@
 Imports System.Data.Odbc
-Imports System.String
 Imports VB = Microsoft.VisualBasic
 Partial Public Class Frm_Sales_Return
     Inherits System.Windows.Forms.Form
@@ -21,6 +20,7 @@ Partial Public Class Frm_Sales_Return
     Dim Isshow As Boolean
     Dim Symbology As String
     Dim Conv_Rate As Double
+    Dim Identifier As Integer
     Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox

@@ -382,4 +382,11 @@ Partial Public Class MDI
         Help.ShowHelp(Me, hpAdvancedCHM.HelpNamespace)
     End Sub
 
+    Private Sub SaleReturnMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaleReturnMenu.Click
+        Show_Status = ""
+        Frm_Sales_Return.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Sales_Return.Show()    'Display the form.
+        Frm_Sales_Return.Refresh()
+    End Sub
+
 End Class
