@@ -110,7 +110,7 @@ Partial Public Class Frm_Sales
         cmb_Voucher.Focus()
     End Sub
 
-    Private Sub cmd_back_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmd_back_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_back.Click
         Grid3.Visible = False
         cmd_back.Visible = False
         ' Filter selects which search field takes focus again: values 1 to 5. Any other value
@@ -130,16 +130,16 @@ Partial Public Class Frm_Sales
 
     End Sub
 
-    Private Sub Grid3_DblClick(ByVal sender As Object, ByVal e As System.EventArgs) 
+    Private Sub Grid3_DblClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid3.DblClick
         Call Show_Record()
 
     End Sub
 
-    Private Sub Grid3_Enter(ByVal sender As Object, ByVal e As System.EventArgs) 
+    Private Sub Grid3_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid3.Enter
 
     End Sub
 
-    Private Sub Grid3_KeyDownEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyDownEvent) 
+    Private Sub Grid3_KeyDownEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyDownEvent) Handles Grid3.KeyDownEvent
         ' Key code 13 is Enter, which opens the selected row just like a double-click.
         If e.keyCode = 13 Then Call Show_Record()
 
@@ -163,7 +163,7 @@ Partial Public Class Frm_Sales
         Next
     End Sub
 
-    Private Sub cmb_Sale_Type_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cmb_Sale_Type_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmb_Sale_Type.KeyDown
         sendKeyss(e)
 
     End Sub
@@ -210,10 +210,10 @@ Partial Public Class Frm_Sales
 
     End Sub
 
-    Private Sub cmb_store_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cmb_store_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmb_store.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub cmb_store_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmb_store_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_store.SelectedIndexChanged
         
     End Sub
 
@@ -260,7 +260,7 @@ Partial Public Class Frm_Sales
 
     End Sub
 
-    Private Sub CMD_READ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) 
+    Private Sub CMD_READ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_READ.Click
 
         ' A blank or whitespace-only scan does nothing.
         If Trim(txt_barread.Text) = "" Then Exit Sub
@@ -452,22 +452,22 @@ Partial Public Class Frm_Sales
 
     End Sub
 
-    Private Sub txt_barread_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_barread_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_barread.GotFocus
         txt_barread.SelectAll()
 
     End Sub
 
-    Private Sub txt_barread_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txt_barread_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_barread.KeyDown
         ' Enter in the scan box runs the same lookup as the Read button.
         If e.KeyCode = Keys.Enter Then CMD_READ_Click(CMD_READ, e)
 
     End Sub
 
-    Private Sub txt_barread_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_barread_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_barread.KeyPress
 
     End Sub
 
-    Private Sub txt_barread_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_barread_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_barread.TextChanged
 
     End Sub
 
@@ -483,7 +483,7 @@ Partial Public Class Frm_Sales
         Return Rate
     End Function
 
-    Private Sub Cmb_Currency_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Cmb_Currency_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Cmb_Currency.KeyDown
         sendKeyss(e)
     End Sub
 End Class

@@ -103,6 +103,14 @@ Partial Public Class Frm_Sales
                 txt_voucher_no.ReadOnly = True
                 OpenConnection()
                 SQL = "Select Voucher_NO From Sale_Order_Master"
+                Cmd = New Odbc.OdbcCommand(SQL, Conn)
+                Reader = Cmd.ExecuteReader
+                ' The next number is Start_From, or one past the highest order number when that is
+                ' higher, between the prefix and the postfix.
+                While Reader.Read
+                    If Val(Reader.Item("Voucher_NO") & "") >= Number Then Number = Val(Reader.Item("Voucher_NO") & "") + 1
+                End While
+                txt_voucher_no.Text = Precode & Number & Postfix
             End If
         End If
     End Sub
@@ -219,7 +227,7 @@ Partial Public Class Frm_Sales
     ''' <summary>
     ''' Clears the search filter and re-enables the entry area before resetting the form.
     ''' </summary>
-    Private Sub cmd_close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmd_close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_close.Click
 
         GroupBox2.Enabled = True
         GroupBox3.Visible = False
@@ -317,135 +325,135 @@ err_handle:
     End Sub
     Private Sub txt_narration_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_narration.TextChanged
     End Sub
-    Private Sub dtp1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub dtp1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtp1.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub dtp1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dtp1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtp1.ValueChanged
 
     End Sub
-    Private Sub DTP2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DTP2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DTP2.KeyDown
         sendKeyss(e)
 
     End Sub
-    Private Sub DTP2_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DTP2_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DTP2.ValueChanged
 
     End Sub
-    Private Sub Label20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label20.Click
 
     End Sub
-    Private Sub Label18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label18.Click
 
     End Sub
     ''' <summary>
     ''' Each criteria button hides the GroupBox4 menu and shows its own panel; the matching back
     ''' buttons below do the reverse.
     ''' </summary>
-    Private Sub cmd_orderno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmd_orderno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_orderno.Click
         GroupBox4.Visible = False
         GroupBox5.Visible = True
         Rpt_voucher.Focus()
 
     End Sub
-    Private Sub cmd_datewise_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmd_datewise_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_datewise.Click
         GroupBox4.Visible = False
         GroupBox6.Visible = True
         dtp1.Focus()
     End Sub
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         GroupBox4.Visible = True
         GroupBox5.Visible = False
         cmd_orderno.Focus()
     End Sub
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         GroupBox4.Visible = True
         GroupBox6.Visible = False
         cmd_orderno.Focus()
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_amount.Click
         GroupBox4.Visible = False
         GroupBox7.Visible = True
         txt_amt_from.Focus()
 
     End Sub
-    Private Sub cmd_customer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmd_customer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_customer.Click
         GroupBox4.Visible = False
         GroupBox8.Visible = True
         TextBox2.Focus()
     End Sub
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         GroupBox4.Visible = True
         GroupBox8.Visible = False
         cmd_orderno.Focus()
 
     End Sub
-    Private Sub Cmd_item_wise_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Cmd_item_wise_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_item_wise.Click
         GroupBox4.Visible = False
         GroupBox9.Visible = True
         TextBox1.Focus()
     End Sub
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         GroupBox4.Visible = True
         GroupBox9.Visible = False
         cmd_orderno.Focus()
 
     End Sub
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         GroupBox4.Visible = True
         GroupBox7.Visible = False
         cmd_amount.Focus()
     End Sub
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub TextBox1_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox1_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
 
     End Sub
-    Private Sub DateTimePicker4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DateTimePicker4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DateTimePicker4.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub DateTimePicker4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DateTimePicker4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker4.ValueChanged
 
     End Sub
-    Private Sub DateTimePicker3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DateTimePicker3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DateTimePicker3.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub DateTimePicker3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DateTimePicker3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker3.ValueChanged
 
     End Sub
-    Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
 
     End Sub
-    Private Sub DateTimePicker2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DateTimePicker2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DateTimePicker2.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub DateTimePicker2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DateTimePicker2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker2.ValueChanged
 
     End Sub
-    Private Sub DateTimePicker1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DateTimePicker1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DateTimePicker1.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub DateTimePicker1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DateTimePicker1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker1.ValueChanged
 
     End Sub
-    Private Sub txt_amt_from_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txt_amt_from_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_amt_from.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub txt_amt_from_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_amt_from_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_amt_from.KeyPress
         Check_Numeric(txt_amt_from, e)
     End Sub
-    Private Sub txt_amt_from_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_amt_from_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_amt_from.TextChanged
 
     End Sub
-    Private Sub txt_amt_to_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txt_amt_to_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_amt_to.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub txt_amt_to_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_amt_to_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_amt_to.KeyPress
         Check_Numeric(txt_amt_to, e)
     End Sub
-    Private Sub txt_amt_to_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_amt_to_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_amt_to.TextChanged
 
     End Sub
     ''' <summary>
@@ -477,14 +485,14 @@ err_handle:
         End With
 
     End Sub
-    Private Sub Rpt_voucher_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Rpt_voucher_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Rpt_voucher.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub Rpt_voucher_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Rpt_voucher_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Rpt_voucher.TextChanged
 
 
     End Sub
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' Val of an empty or non-numeric entry is 0, so this also catches a blank box.
         If Val(Rpt_voucher.Text) = 0 Then
             MsgBox("Please enter Voucher No.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
@@ -495,7 +503,7 @@ err_handle:
         Filter = 1
         Display_Records()
     End Sub
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
 
 
         Filter = 2
@@ -503,7 +511,7 @@ err_handle:
         Display_Records()
 
     End Sub
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         If Trim(TextBox1.Text) = "" Then
             MsgBox("Please enter Item code.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
             TextBox1.Focus()
@@ -513,7 +521,7 @@ err_handle:
         Filter = 3
         Display_Records()
     End Sub
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         If Trim(TextBox2.Text) = "" Then
             MsgBox("Please enter Account Number.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
             TextBox2.Focus()
@@ -523,7 +531,7 @@ err_handle:
         Filter = 4
         Display_Records()
     End Sub
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Filter = 5
         Display_Records()
     End Sub
@@ -543,11 +551,16 @@ err_handle:
             End If
 
             OpenConnection()
-            ' Only the order whose S_no is in lbl_serial is deleted. The form is then cleared
-            ' through Cmd_Cancel_Click.
+            ' The order whose S_no is in lbl_serial is deleted with its lines and tax rows. The
+            ' form is then cleared through Cmd_Cancel_Click.
             SQL = "Delete from Sale_Order_Master where s_no = " & Val(lbl_serial.Text) & ""
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
             Cmd.ExecuteReader()
+            For Each Table As String In New String() {"Sale_Order_Details", "Sale_Tax_Details"}
+                Cmd = New Odbc.OdbcCommand("Delete From " & Table & " where S_No = ?", Conn)
+                Cmd.Parameters.AddWithValue("@S_No", Val(lbl_serial.Text))
+                Cmd.ExecuteReader()
+            Next
             Cmd_Cancel_Click(Cmd_Cancel, New System.EventArgs)
 
         End If
