@@ -21,7 +21,7 @@ Partial Public Class Frm_Purchase
     Friend WithEvents txt_barread As System.Windows.Forms.TextBox
     Friend WithEvents cmb_currency As System.Windows.Forms.ComboBox
 
-    Private Sub Cmd_Print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Cmd_Print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Print.Click
         If Cmd_Save.Enabled = True Then
             If MsgBox("You have not saved the records yet." & vbCrLf & _
                       "Do you want to continue print anyway?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Financial Accounting (Enterprise Edition)") = vbNo Then
@@ -58,7 +58,7 @@ Partial Public Class Frm_Purchase
         Frm_Reporter.DataTable1BindingSource.DataSource = cr
         Frm_Reporter.ShowDialog(Me)
     End Sub
-    Private Sub cmb_store_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cmb_store_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmb_store.KeyDown
         Call sendKeyss(e)
     End Sub
     Function Get_Max_Sno() As Double
@@ -74,20 +74,20 @@ Partial Public Class Frm_Purchase
         Get_Max_Sno = Get_Max_Sno + 1
     End Function
 
-    Private Sub txt_grid_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_grid_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_grid.TextChanged
 
     End Sub
 
 
-    Private Sub lbl_serial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lbl_serial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbl_serial.Click
 
     End Sub
 
-    Private Sub Grid1_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Grid1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid1.Enter
 
     End Sub
 
-    Private Sub txt_voucher_no_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_voucher_no_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_voucher_no.KeyPress
             ' The length limit is set again on every key press: 10 characters for CODE11, 15 for
             ' any other symbology.
             If Symbology = "CODE11" Then txt_voucher_no.MaxLength = 10 Else txt_voucher_no.MaxLength = 15
@@ -96,24 +96,24 @@ Partial Public Class Frm_Purchase
 
     End Sub
 
-    Private Sub txt_voucher_no_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_voucher_no_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_voucher_no.LostFocus
 
     End Sub
 
-    Private Sub txt_voucher_no_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_voucher_no_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_voucher_no.TextChanged
         ' The barcode label is rebuilt on every change, so it always matches the order number.
         Call SETBarcode(Symbology, txt_voucher_no, Barlabel, Me)
     End Sub
 
-    Private Sub Grid2_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Grid2_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid2.Enter
 
     End Sub
 
-    Private Sub dtp_Date_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtp_Date_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtp_Date.ValueChanged
 
     End Sub
 
-    Private Sub CMD_READ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CMD_READ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_READ.Click
         ' Blank or whitespace-only input is ignored, and no query runs.
         If Trim(txt_barread.Text) = "" Then Exit Sub
         Call OpenConnection()
@@ -144,32 +144,32 @@ Partial Public Class Frm_Purchase
         End If
     End Sub
 
-    Private Sub CMD_READ_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CMD_READ_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CMD_READ.KeyDown
         If e.KeyCode = Keys.Enter Then CMD_READ_Click(CMD_READ, e)
     End Sub
 
-    Private Sub txt_barread_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txt_barread_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_barread.KeyDown
         If e.KeyCode = Keys.Enter Then Call CMD_READ_Click(CMD_READ, e)
     End Sub
 
-    Private Sub txt_barread_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_barread_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_barread.TextChanged
 
     End Sub
 
-    Private Sub cmb_currency_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cmb_currency_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmb_currency.KeyDown
         Call sendKeyss(e)
     End Sub
 
-    Private Sub cmb_currency_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmb_currency_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_currency.SelectedIndexChanged
 
     End Sub
 
-    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         Grid2.Rows = Grid2.Rows + 1
     End Sub
 
 
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         ' The last row of Grid2 is the blank entry row and is never removed.
         If Grid2.Row = Grid2.Rows - 1 Then Exit Sub
         Grid2.RemoveItem(Grid2.Row)
@@ -179,11 +179,11 @@ Partial Public Class Frm_Purchase
         Grid2.Focus()
     End Sub
 
-    Private Sub lst_item_code_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lst_item_code_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lst_item_code.SelectedIndexChanged
 
     End Sub
 
-    Private Sub Txt_Grid2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Txt_Grid2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt_Grid2.TextChanged
 
     End Sub
 End Class

@@ -29,6 +29,13 @@ Partial Public Class Frm_Purchase_Register
     Dim Symbology As String
 
     Dim Conv_Rate As Double
+    Dim Identifier As Integer
+
+    ' Grid1 (items) and Grid2 (bill sundries) column numbers, their counts and the qty width.
+    Const Col As Integer = 7, Col_No As Integer = 0, Col_Code_Name As Integer = 1, Col_Description As Integer = 2
+    Const Col_Qty As Integer = 3, Col_Qty_Size As Integer = 1600, Col_UOM As Integer = 4, Col_price As Integer = 5, Col_Amount As Integer = 6
+    Const Col2 As Integer = 7, Col2_No As Integer = 0, Col2_Sun As Integer = 1, Col2_Per As Integer = 2, Col2_sun_name As Integer = 3
+    Const Col2_Nature As Integer = 4, Col2_Amt As Integer = 5, Col2_By_Per As Integer = 6
 
     ''' <summary>
     ''' This runs on every activation, not once, so the tax-type list is cleared first to keep

@@ -25,6 +25,7 @@ Partial Public Class Frm_Purchase_Return
     Dim Isshow As Boolean
     Dim Symbology As String
     Dim Conv_Rate As String
+    Dim Identifier As Integer
     ''' <summary>
     ''' This runs on every activation, not only the first. Clearing the items first keeps the
     ''' purchase tax names from being added again each time.

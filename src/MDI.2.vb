@@ -382,4 +382,22 @@ Partial Public Class MDI
         Help.ShowHelp(Me, hpAdvancedCHM.HelpNamespace)
     End Sub
 
+    Private Sub PurchaseOrderMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseOrderMenu.Click
+        Frm_Purchase.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Purchase.Show()    'Display the form.
+        Frm_Purchase.Refresh()
+    End Sub
+    Private Sub MNU_PURCHASE_ORDER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNU_PURCHASE_ORDER.Click
+        Show_Status = ""
+        Frm_Purchase_Register.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Purchase_Register.Show()    'Display the form.
+        Frm_Purchase_Register.Refresh()
+    End Sub
+    Private Sub MNU_PURCHASE_RETURN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNU_PURCHASE_RETURN.Click
+        Show_Status = ""
+        Frm_Purchase_Return.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Purchase_Return.Show()    'Display the form.
+        Frm_Purchase_Return.Refresh()
+    End Sub
+
 End Class
