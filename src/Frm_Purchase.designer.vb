@@ -62,10 +62,1138 @@ Partial Class Frm_Purchase
     Friend WithEvents DateTimePicker2 As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label18 As System.Windows.Forms.Label
     Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
 
     'NOTE: The following procedure is required by the Windows Form Designer
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox
+        Me.Frm_list = New System.Windows.Forms.GroupBox
+        Me.txt_grid = New System.Windows.Forms.TextBox
+        Me.Txt_Grid2 = New System.Windows.Forms.TextBox
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.lbl_serial = New System.Windows.Forms.Label
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.cmb_Voucher = New System.Windows.Forms.ComboBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.txt_voucher_no = New System.Windows.Forms.TextBox
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.dtp_Date = New System.Windows.Forms.DateTimePicker
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.dtp_expiration_date = New System.Windows.Forms.DateTimePicker
+        Me.Barlabel = New System.Windows.Forms.Label
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.cmb_customer = New System.Windows.Forms.ComboBox
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.txt_customer_name = New System.Windows.Forms.TextBox
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.txt_Address = New System.Windows.Forms.TextBox
+        Me.Label32 = New System.Windows.Forms.Label
+        Me.cmb_Sale_Type = New System.Windows.Forms.ComboBox
+        Me.Label33 = New System.Windows.Forms.Label
+        Me.cmb_store = New System.Windows.Forms.ComboBox
+        Me.Label35 = New System.Windows.Forms.Label
+        Me.cmb_currency = New System.Windows.Forms.ComboBox
+        Me.Label34 = New System.Windows.Forms.Label
+        Me.txt_barread = New System.Windows.Forms.TextBox
+        Me.CMD_READ = New System.Windows.Forms.Button
+        Me.Grid1 = New AxMSFlexGridLib.AxMSFlexGrid
+        Me.cmd_insert = New System.Windows.Forms.Button
+        Me.cmd_remove = New System.Windows.Forms.Button
+        Me.Label15 = New System.Windows.Forms.Label
+        Me.lbl_qty = New System.Windows.Forms.Label
+        Me.Label14 = New System.Windows.Forms.Label
+        Me.lbl_amount = New System.Windows.Forms.Label
+        Me.Grid2 = New AxMSFlexGridLib.AxMSFlexGrid
+        Me.Button12 = New System.Windows.Forms.Button
+        Me.Button11 = New System.Windows.Forms.Button
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.txt_narration = New System.Windows.Forms.TextBox
+        Me.Label13 = New System.Windows.Forms.Label
+        Me.lbl_total = New System.Windows.Forms.Label
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.txt_search = New System.Windows.Forms.TextBox
+        Me.lst_item_code = New System.Windows.Forms.ListBox
+        Me.lbl_error = New System.Windows.Forms.Label
+        Me.Cmd_Add = New System.Windows.Forms.Button
+        Me.Cmd_Save = New System.Windows.Forms.Button
+        Me.Cmd_Cancel = New System.Windows.Forms.Button
+        Me.Cmd_update = New System.Windows.Forms.Button
+        Me.Cmd_delete = New System.Windows.Forms.Button
+        Me.Cmd_Print = New System.Windows.Forms.Button
+        Me.Cmd_exit = New System.Windows.Forms.Button
+        Me.Grid3 = New AxMSFlexGridLib.AxMSFlexGrid
+        Me.cmd_back = New System.Windows.Forms.Button
+        Me.GroupBox4 = New System.Windows.Forms.GroupBox
+        Me.GroupBox5 = New System.Windows.Forms.GroupBox
+        Me.GroupBox6 = New System.Windows.Forms.GroupBox
+        Me.GroupBox7 = New System.Windows.Forms.GroupBox
+        Me.GroupBox8 = New System.Windows.Forms.GroupBox
+        Me.GroupBox9 = New System.Windows.Forms.GroupBox
+        Me.Label11 = New System.Windows.Forms.Label
+        Me.cmd_orderno = New System.Windows.Forms.Button
+        Me.cmd_datewise = New System.Windows.Forms.Button
+        Me.Cmd_item_wise = New System.Windows.Forms.Button
+        Me.cmd_customer = New System.Windows.Forms.Button
+        Me.cmd_amount = New System.Windows.Forms.Button
+        Me.cmd_close = New System.Windows.Forms.Button
+        Me.Label16 = New System.Windows.Forms.Label
+        Me.Label17 = New System.Windows.Forms.Label
+        Me.Rpt_voucher = New System.Windows.Forms.TextBox
+        Me.Button2 = New System.Windows.Forms.Button
+        Me.Button3 = New System.Windows.Forms.Button
+        Me.Label19 = New System.Windows.Forms.Label
+        Me.Label18 = New System.Windows.Forms.Label
+        Me.dtp1 = New System.Windows.Forms.DateTimePicker
+        Me.Label20 = New System.Windows.Forms.Label
+        Me.DTP2 = New System.Windows.Forms.DateTimePicker
+        Me.Button5 = New System.Windows.Forms.Button
+        Me.Button4 = New System.Windows.Forms.Button
+        Me.Label23 = New System.Windows.Forms.Label
+        Me.Label22 = New System.Windows.Forms.Label
+        Me.txt_amt_from = New System.Windows.Forms.TextBox
+        Me.Label21 = New System.Windows.Forms.Label
+        Me.txt_amt_to = New System.Windows.Forms.TextBox
+        Me.Button7 = New System.Windows.Forms.Button
+        Me.Button6 = New System.Windows.Forms.Button
+        Me.Label26 = New System.Windows.Forms.Label
+        Me.Label27 = New System.Windows.Forms.Label
+        Me.TextBox2 = New System.Windows.Forms.TextBox
+        Me.Button8 = New System.Windows.Forms.Button
+        Me.Button1 = New System.Windows.Forms.Button
+        Me.Label31 = New System.Windows.Forms.Label
+        Me.Label30 = New System.Windows.Forms.Label
+        Me.TextBox1 = New System.Windows.Forms.TextBox
+        Me.Label29 = New System.Windows.Forms.Label
+        Me.DateTimePicker4 = New System.Windows.Forms.DateTimePicker
+        Me.Label28 = New System.Windows.Forms.Label
+        Me.DateTimePicker3 = New System.Windows.Forms.DateTimePicker
+        Me.Button10 = New System.Windows.Forms.Button
+        Me.Button9 = New System.Windows.Forms.Button
+        Me.GroupBox3.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        Me.GroupBox2.SuspendLayout()
+        Me.Frm_list.SuspendLayout()
+        Me.GroupBox4.SuspendLayout()
+        Me.GroupBox5.SuspendLayout()
+        Me.GroupBox6.SuspendLayout()
+        Me.GroupBox7.SuspendLayout()
+        Me.GroupBox8.SuspendLayout()
+        Me.GroupBox9.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'GroupBox3
+        '
+        Me.GroupBox3.Controls.Add(Me.Grid3)
+        Me.GroupBox3.Controls.Add(Me.cmd_back)
+        Me.GroupBox3.Controls.Add(Me.GroupBox4)
+        Me.GroupBox3.Controls.Add(Me.GroupBox5)
+        Me.GroupBox3.Controls.Add(Me.GroupBox6)
+        Me.GroupBox3.Controls.Add(Me.GroupBox7)
+        Me.GroupBox3.Controls.Add(Me.GroupBox8)
+        Me.GroupBox3.Controls.Add(Me.GroupBox9)
+        Me.GroupBox3.Visible = False
+        Me.GroupBox3.Location = New System.Drawing.Point(3, 46)
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.Size = New System.Drawing.Size(916, 480)
+        Me.GroupBox3.TabIndex = 0
+        Me.GroupBox3.TabStop = False
+        '
+        'Grid3
+        '
+        Me.Grid3.Visible = False
+        Me.Grid3.Location = New System.Drawing.Point(3, 46)
+        Me.Grid3.Name = "Grid3"
+        Me.Grid3.Size = New System.Drawing.Size(910, 385)
+        Me.Grid3.TabIndex = 0
+        '
+        'cmd_back
+        '
+        Me.cmd_back.Visible = False
+        Me.cmd_back.Location = New System.Drawing.Point(812, 440)
+        Me.cmd_back.Name = "cmd_back"
+        Me.cmd_back.Size = New System.Drawing.Size(95, 29)
+        Me.cmd_back.TabIndex = 1
+        Me.cmd_back.Text = "&Back"
+        '
+        'GroupBox4
+        '
+        Me.GroupBox4.Controls.Add(Me.Label11)
+        Me.GroupBox4.Controls.Add(Me.cmd_orderno)
+        Me.GroupBox4.Controls.Add(Me.cmd_datewise)
+        Me.GroupBox4.Controls.Add(Me.Cmd_item_wise)
+        Me.GroupBox4.Controls.Add(Me.cmd_customer)
+        Me.GroupBox4.Controls.Add(Me.cmd_amount)
+        Me.GroupBox4.Controls.Add(Me.cmd_close)
+        Me.GroupBox4.Location = New System.Drawing.Point(304, 141)
+        Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.Size = New System.Drawing.Size(303, 260)
+        Me.GroupBox4.TabIndex = 2
+        Me.GroupBox4.TabStop = False
+        '
+        'Label11
+        '
+        Me.Label11.Font = New System.Drawing.Font("Times New Roman", 18.0!, System.Drawing.FontStyle.Bold)
+        Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label11.Location = New System.Drawing.Point(3, 10)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(296, 33)
+        Me.Label11.TabIndex = 0
+        Me.Label11.Text = "Filter Records"
+        '
+        'cmd_orderno
+        '
+        Me.cmd_orderno.Location = New System.Drawing.Point(82, 50)
+        Me.cmd_orderno.Name = "cmd_orderno"
+        Me.cmd_orderno.Size = New System.Drawing.Size(137, 30)
+        Me.cmd_orderno.TabIndex = 1
+        Me.cmd_orderno.Text = "&Voucher No. wise"
+        '
+        'cmd_datewise
+        '
+        Me.cmd_datewise.Location = New System.Drawing.Point(82, 81)
+        Me.cmd_datewise.Name = "cmd_datewise"
+        Me.cmd_datewise.Size = New System.Drawing.Size(137, 30)
+        Me.cmd_datewise.TabIndex = 2
+        Me.cmd_datewise.Text = "&Date wise"
+        '
+        'Cmd_item_wise
+        '
+        Me.Cmd_item_wise.Location = New System.Drawing.Point(82, 112)
+        Me.Cmd_item_wise.Name = "Cmd_item_wise"
+        Me.Cmd_item_wise.Size = New System.Drawing.Size(137, 30)
+        Me.Cmd_item_wise.TabIndex = 3
+        Me.Cmd_item_wise.Text = "&Item wise"
+        '
+        'cmd_customer
+        '
+        Me.cmd_customer.Location = New System.Drawing.Point(82, 143)
+        Me.cmd_customer.Name = "cmd_customer"
+        Me.cmd_customer.Size = New System.Drawing.Size(137, 30)
+        Me.cmd_customer.TabIndex = 4
+        Me.cmd_customer.Text = "A&ccount wise"
+        '
+        'cmd_amount
+        '
+        Me.cmd_amount.Location = New System.Drawing.Point(82, 174)
+        Me.cmd_amount.Name = "cmd_amount"
+        Me.cmd_amount.Size = New System.Drawing.Size(137, 30)
+        Me.cmd_amount.TabIndex = 5
+        Me.cmd_amount.Text = "&Amount wise"
+        '
+        'cmd_close
+        '
+        Me.cmd_close.Location = New System.Drawing.Point(82, 213)
+        Me.cmd_close.Name = "cmd_close"
+        Me.cmd_close.Size = New System.Drawing.Size(137, 30)
+        Me.cmd_close.TabIndex = 6
+        Me.cmd_close.Text = "C&lose"
+        '
+        'GroupBox5
+        '
+        Me.GroupBox5.Controls.Add(Me.Label16)
+        Me.GroupBox5.Controls.Add(Me.Label17)
+        Me.GroupBox5.Controls.Add(Me.Rpt_voucher)
+        Me.GroupBox5.Controls.Add(Me.Button2)
+        Me.GroupBox5.Controls.Add(Me.Button3)
+        Me.GroupBox5.Visible = False
+        Me.GroupBox5.Location = New System.Drawing.Point(209, 134)
+        Me.GroupBox5.Name = "GroupBox5"
+        Me.GroupBox5.Size = New System.Drawing.Size(508, 261)
+        Me.GroupBox5.TabIndex = 3
+        Me.GroupBox5.TabStop = False
+        '
+        'Label16
+        '
+        Me.Label16.Font = New System.Drawing.Font("Times New Roman", 18.0!, System.Drawing.FontStyle.Bold)
+        Me.Label16.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label16.Location = New System.Drawing.Point(5, 10)
+        Me.Label16.Name = "Label16"
+        Me.Label16.Size = New System.Drawing.Size(499, 40)
+        Me.Label16.TabIndex = 0
+        Me.Label16.Text = "Voucher wise Records"
+        '
+        'Label17
+        '
+        Me.Label17.Location = New System.Drawing.Point(120, 84)
+        Me.Label17.Name = "Label17"
+        Me.Label17.Size = New System.Drawing.Size(100, 15)
+        Me.Label17.TabIndex = 1
+        Me.Label17.Text = "Voucher No. :"
+        '
+        'Rpt_voucher
+        '
+        Me.Rpt_voucher.Location = New System.Drawing.Point(225, 81)
+        Me.Rpt_voucher.Name = "Rpt_voucher"
+        Me.Rpt_voucher.Size = New System.Drawing.Size(150, 20)
+        Me.Rpt_voucher.TabIndex = 2
+        '
+        'Button2
+        '
+        Me.Button2.Location = New System.Drawing.Point(150, 199)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(94, 27)
+        Me.Button2.TabIndex = 3
+        Me.Button2.Text = "&Show"
+        '
+        'Button3
+        '
+        Me.Button3.Location = New System.Drawing.Point(260, 199)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(94, 27)
+        Me.Button3.TabIndex = 4
+        Me.Button3.Text = "&Close"
+        '
+        'GroupBox6
+        '
+        Me.GroupBox6.Controls.Add(Me.Label19)
+        Me.GroupBox6.Controls.Add(Me.Label18)
+        Me.GroupBox6.Controls.Add(Me.dtp1)
+        Me.GroupBox6.Controls.Add(Me.Label20)
+        Me.GroupBox6.Controls.Add(Me.DTP2)
+        Me.GroupBox6.Controls.Add(Me.Button5)
+        Me.GroupBox6.Controls.Add(Me.Button4)
+        Me.GroupBox6.Visible = False
+        Me.GroupBox6.Location = New System.Drawing.Point(209, 134)
+        Me.GroupBox6.Name = "GroupBox6"
+        Me.GroupBox6.Size = New System.Drawing.Size(508, 261)
+        Me.GroupBox6.TabIndex = 4
+        Me.GroupBox6.TabStop = False
+        '
+        'Label19
+        '
+        Me.Label19.Font = New System.Drawing.Font("Times New Roman", 18.0!, System.Drawing.FontStyle.Bold)
+        Me.Label19.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label19.Location = New System.Drawing.Point(5, 10)
+        Me.Label19.Name = "Label19"
+        Me.Label19.Size = New System.Drawing.Size(499, 40)
+        Me.Label19.TabIndex = 0
+        Me.Label19.Text = "Date wise Records"
+        '
+        'Label18
+        '
+        Me.Label18.Location = New System.Drawing.Point(120, 84)
+        Me.Label18.Name = "Label18"
+        Me.Label18.Size = New System.Drawing.Size(100, 15)
+        Me.Label18.TabIndex = 1
+        Me.Label18.Text = "From :"
+        '
+        'dtp1
+        '
+        Me.dtp1.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dtp1.Location = New System.Drawing.Point(225, 81)
+        Me.dtp1.Name = "dtp1"
+        Me.dtp1.Size = New System.Drawing.Size(150, 20)
+        Me.dtp1.TabIndex = 2
+        '
+        'Label20
+        '
+        Me.Label20.Location = New System.Drawing.Point(120, 112)
+        Me.Label20.Name = "Label20"
+        Me.Label20.Size = New System.Drawing.Size(100, 15)
+        Me.Label20.TabIndex = 3
+        Me.Label20.Text = "To :"
+        '
+        'DTP2
+        '
+        Me.DTP2.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.DTP2.Location = New System.Drawing.Point(225, 109)
+        Me.DTP2.Name = "DTP2"
+        Me.DTP2.Size = New System.Drawing.Size(150, 20)
+        Me.DTP2.TabIndex = 4
+        '
+        'Button5
+        '
+        Me.Button5.Location = New System.Drawing.Point(150, 199)
+        Me.Button5.Name = "Button5"
+        Me.Button5.Size = New System.Drawing.Size(94, 27)
+        Me.Button5.TabIndex = 5
+        Me.Button5.Text = "&Show"
+        '
+        'Button4
+        '
+        Me.Button4.Location = New System.Drawing.Point(260, 199)
+        Me.Button4.Name = "Button4"
+        Me.Button4.Size = New System.Drawing.Size(94, 27)
+        Me.Button4.TabIndex = 6
+        Me.Button4.Text = "&Close"
+        '
+        'GroupBox7
+        '
+        Me.GroupBox7.Controls.Add(Me.Label23)
+        Me.GroupBox7.Controls.Add(Me.Label22)
+        Me.GroupBox7.Controls.Add(Me.txt_amt_from)
+        Me.GroupBox7.Controls.Add(Me.Label21)
+        Me.GroupBox7.Controls.Add(Me.txt_amt_to)
+        Me.GroupBox7.Controls.Add(Me.Button7)
+        Me.GroupBox7.Controls.Add(Me.Button6)
+        Me.GroupBox7.Visible = False
+        Me.GroupBox7.Location = New System.Drawing.Point(209, 134)
+        Me.GroupBox7.Name = "GroupBox7"
+        Me.GroupBox7.Size = New System.Drawing.Size(508, 261)
+        Me.GroupBox7.TabIndex = 5
+        Me.GroupBox7.TabStop = False
+        '
+        'Label23
+        '
+        Me.Label23.Font = New System.Drawing.Font("Times New Roman", 18.0!, System.Drawing.FontStyle.Bold)
+        Me.Label23.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label23.Location = New System.Drawing.Point(5, 10)
+        Me.Label23.Name = "Label23"
+        Me.Label23.Size = New System.Drawing.Size(499, 40)
+        Me.Label23.TabIndex = 0
+        Me.Label23.Text = "Amount wise Records"
+        '
+        'Label22
+        '
+        Me.Label22.Location = New System.Drawing.Point(120, 84)
+        Me.Label22.Name = "Label22"
+        Me.Label22.Size = New System.Drawing.Size(100, 15)
+        Me.Label22.TabIndex = 1
+        Me.Label22.Text = "From :"
+        '
+        'txt_amt_from
+        '
+        Me.txt_amt_from.Location = New System.Drawing.Point(225, 81)
+        Me.txt_amt_from.Name = "txt_amt_from"
+        Me.txt_amt_from.Size = New System.Drawing.Size(150, 20)
+        Me.txt_amt_from.TabIndex = 2
+        '
+        'Label21
+        '
+        Me.Label21.Location = New System.Drawing.Point(120, 112)
+        Me.Label21.Name = "Label21"
+        Me.Label21.Size = New System.Drawing.Size(100, 15)
+        Me.Label21.TabIndex = 3
+        Me.Label21.Text = "To :"
+        '
+        'txt_amt_to
+        '
+        Me.txt_amt_to.Location = New System.Drawing.Point(225, 109)
+        Me.txt_amt_to.Name = "txt_amt_to"
+        Me.txt_amt_to.Size = New System.Drawing.Size(150, 20)
+        Me.txt_amt_to.TabIndex = 4
+        '
+        'Button7
+        '
+        Me.Button7.Location = New System.Drawing.Point(150, 199)
+        Me.Button7.Name = "Button7"
+        Me.Button7.Size = New System.Drawing.Size(94, 27)
+        Me.Button7.TabIndex = 5
+        Me.Button7.Text = "&Show"
+        '
+        'Button6
+        '
+        Me.Button6.Location = New System.Drawing.Point(260, 199)
+        Me.Button6.Name = "Button6"
+        Me.Button6.Size = New System.Drawing.Size(94, 27)
+        Me.Button6.TabIndex = 6
+        Me.Button6.Text = "&Close"
+        '
+        'GroupBox8
+        '
+        Me.GroupBox8.Controls.Add(Me.Label26)
+        Me.GroupBox8.Controls.Add(Me.Label27)
+        Me.GroupBox8.Controls.Add(Me.TextBox2)
+        Me.GroupBox8.Controls.Add(Me.Button8)
+        Me.GroupBox8.Controls.Add(Me.Button1)
+        Me.GroupBox8.Visible = False
+        Me.GroupBox8.Location = New System.Drawing.Point(209, 134)
+        Me.GroupBox8.Name = "GroupBox8"
+        Me.GroupBox8.Size = New System.Drawing.Size(508, 261)
+        Me.GroupBox8.TabIndex = 6
+        Me.GroupBox8.TabStop = False
+        '
+        'Label26
+        '
+        Me.Label26.Font = New System.Drawing.Font("Times New Roman", 18.0!, System.Drawing.FontStyle.Bold)
+        Me.Label26.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label26.Location = New System.Drawing.Point(5, 10)
+        Me.Label26.Name = "Label26"
+        Me.Label26.Size = New System.Drawing.Size(499, 40)
+        Me.Label26.TabIndex = 0
+        Me.Label26.Text = "Account wise Records"
+        '
+        'Label27
+        '
+        Me.Label27.Location = New System.Drawing.Point(120, 84)
+        Me.Label27.Name = "Label27"
+        Me.Label27.Size = New System.Drawing.Size(100, 15)
+        Me.Label27.TabIndex = 1
+        Me.Label27.Text = "Account No. :"
+        '
+        'TextBox2
+        '
+        Me.TextBox2.Location = New System.Drawing.Point(225, 81)
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.Size = New System.Drawing.Size(150, 20)
+        Me.TextBox2.TabIndex = 2
+        '
+        'Button8
+        '
+        Me.Button8.Location = New System.Drawing.Point(150, 199)
+        Me.Button8.Name = "Button8"
+        Me.Button8.Size = New System.Drawing.Size(94, 27)
+        Me.Button8.TabIndex = 3
+        Me.Button8.Text = "&Show"
+        '
+        'Button1
+        '
+        Me.Button1.Location = New System.Drawing.Point(260, 199)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(94, 27)
+        Me.Button1.TabIndex = 4
+        Me.Button1.Text = "&Close"
+        '
+        'GroupBox9
+        '
+        Me.GroupBox9.Controls.Add(Me.Label31)
+        Me.GroupBox9.Controls.Add(Me.Label30)
+        Me.GroupBox9.Controls.Add(Me.TextBox1)
+        Me.GroupBox9.Controls.Add(Me.Label29)
+        Me.GroupBox9.Controls.Add(Me.DateTimePicker4)
+        Me.GroupBox9.Controls.Add(Me.Label28)
+        Me.GroupBox9.Controls.Add(Me.DateTimePicker3)
+        Me.GroupBox9.Controls.Add(Me.Button10)
+        Me.GroupBox9.Controls.Add(Me.Button9)
+        Me.GroupBox9.Visible = False
+        Me.GroupBox9.Location = New System.Drawing.Point(209, 134)
+        Me.GroupBox9.Name = "GroupBox9"
+        Me.GroupBox9.Size = New System.Drawing.Size(508, 261)
+        Me.GroupBox9.TabIndex = 7
+        Me.GroupBox9.TabStop = False
+        '
+        'Label31
+        '
+        Me.Label31.Font = New System.Drawing.Font("Times New Roman", 18.0!, System.Drawing.FontStyle.Bold)
+        Me.Label31.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label31.Location = New System.Drawing.Point(5, 10)
+        Me.Label31.Name = "Label31"
+        Me.Label31.Size = New System.Drawing.Size(499, 40)
+        Me.Label31.TabIndex = 0
+        Me.Label31.Text = "Item wise Records"
+        '
+        'Label30
+        '
+        Me.Label30.Location = New System.Drawing.Point(120, 84)
+        Me.Label30.Name = "Label30"
+        Me.Label30.Size = New System.Drawing.Size(100, 15)
+        Me.Label30.TabIndex = 1
+        Me.Label30.Text = "Item Code :"
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New System.Drawing.Point(225, 81)
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New System.Drawing.Size(150, 20)
+        Me.TextBox1.TabIndex = 2
+        '
+        'Label29
+        '
+        Me.Label29.Location = New System.Drawing.Point(120, 112)
+        Me.Label29.Name = "Label29"
+        Me.Label29.Size = New System.Drawing.Size(100, 15)
+        Me.Label29.TabIndex = 3
+        Me.Label29.Text = "From :"
+        '
+        'DateTimePicker4
+        '
+        Me.DateTimePicker4.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.DateTimePicker4.Location = New System.Drawing.Point(225, 109)
+        Me.DateTimePicker4.Name = "DateTimePicker4"
+        Me.DateTimePicker4.Size = New System.Drawing.Size(150, 20)
+        Me.DateTimePicker4.TabIndex = 4
+        '
+        'Label28
+        '
+        Me.Label28.Location = New System.Drawing.Point(120, 140)
+        Me.Label28.Name = "Label28"
+        Me.Label28.Size = New System.Drawing.Size(100, 15)
+        Me.Label28.TabIndex = 5
+        Me.Label28.Text = "To :"
+        '
+        'DateTimePicker3
+        '
+        Me.DateTimePicker3.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.DateTimePicker3.Location = New System.Drawing.Point(225, 137)
+        Me.DateTimePicker3.Name = "DateTimePicker3"
+        Me.DateTimePicker3.Size = New System.Drawing.Size(150, 20)
+        Me.DateTimePicker3.TabIndex = 6
+        '
+        'Button10
+        '
+        Me.Button10.Location = New System.Drawing.Point(150, 199)
+        Me.Button10.Name = "Button10"
+        Me.Button10.Size = New System.Drawing.Size(94, 27)
+        Me.Button10.TabIndex = 7
+        Me.Button10.Text = "&Show"
+        '
+        'Button9
+        '
+        Me.Button9.Location = New System.Drawing.Point(260, 199)
+        Me.Button9.Name = "Button9"
+        Me.Button9.Size = New System.Drawing.Size(94, 27)
+        Me.Button9.TabIndex = 8
+        Me.Button9.Text = "&Close"
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.Frm_list)
+        Me.GroupBox1.Controls.Add(Me.txt_grid)
+        Me.GroupBox1.Controls.Add(Me.Txt_Grid2)
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.lbl_serial)
+        Me.GroupBox1.Controls.Add(Me.Label10)
+        Me.GroupBox1.Controls.Add(Me.cmb_Voucher)
+        Me.GroupBox1.Controls.Add(Me.Label2)
+        Me.GroupBox1.Controls.Add(Me.txt_voucher_no)
+        Me.GroupBox1.Controls.Add(Me.Label3)
+        Me.GroupBox1.Controls.Add(Me.dtp_Date)
+        Me.GroupBox1.Controls.Add(Me.Label7)
+        Me.GroupBox1.Controls.Add(Me.dtp_expiration_date)
+        Me.GroupBox1.Controls.Add(Me.Barlabel)
+        Me.GroupBox1.Controls.Add(Me.Label4)
+        Me.GroupBox1.Controls.Add(Me.cmb_customer)
+        Me.GroupBox1.Controls.Add(Me.Label5)
+        Me.GroupBox1.Controls.Add(Me.txt_customer_name)
+        Me.GroupBox1.Controls.Add(Me.Label6)
+        Me.GroupBox1.Controls.Add(Me.txt_Address)
+        Me.GroupBox1.Controls.Add(Me.Label32)
+        Me.GroupBox1.Controls.Add(Me.cmb_Sale_Type)
+        Me.GroupBox1.Controls.Add(Me.Label33)
+        Me.GroupBox1.Controls.Add(Me.cmb_store)
+        Me.GroupBox1.Controls.Add(Me.Label35)
+        Me.GroupBox1.Controls.Add(Me.cmb_currency)
+        Me.GroupBox1.Controls.Add(Me.Label34)
+        Me.GroupBox1.Controls.Add(Me.txt_barread)
+        Me.GroupBox1.Controls.Add(Me.CMD_READ)
+        Me.GroupBox1.Controls.Add(Me.Grid1)
+        Me.GroupBox1.Controls.Add(Me.cmd_insert)
+        Me.GroupBox1.Controls.Add(Me.cmd_remove)
+        Me.GroupBox1.Controls.Add(Me.Label15)
+        Me.GroupBox1.Controls.Add(Me.lbl_qty)
+        Me.GroupBox1.Controls.Add(Me.Label14)
+        Me.GroupBox1.Controls.Add(Me.lbl_amount)
+        Me.GroupBox1.Controls.Add(Me.Grid2)
+        Me.GroupBox1.Controls.Add(Me.Button12)
+        Me.GroupBox1.Controls.Add(Me.Button11)
+        Me.GroupBox1.Controls.Add(Me.Label8)
+        Me.GroupBox1.Controls.Add(Me.txt_narration)
+        Me.GroupBox1.Controls.Add(Me.Label13)
+        Me.GroupBox1.Controls.Add(Me.lbl_total)
+        Me.GroupBox1.Location = New System.Drawing.Point(0, -6)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(922, 536)
+        Me.GroupBox1.TabIndex = 1
+        Me.GroupBox1.TabStop = False
+        '
+        'Frm_list
+        '
+        Me.Frm_list.Controls.Add(Me.Label9)
+        Me.Frm_list.Controls.Add(Me.txt_search)
+        Me.Frm_list.Controls.Add(Me.lst_item_code)
+        Me.Frm_list.Controls.Add(Me.lbl_error)
+        Me.Frm_list.BackColor = System.Drawing.Color.Cyan
+        Me.Frm_list.Visible = False
+        Me.Frm_list.Location = New System.Drawing.Point(201, 110)
+        Me.Frm_list.Name = "Frm_list"
+        Me.Frm_list.Size = New System.Drawing.Size(437, 365)
+        Me.Frm_list.TabIndex = 0
+        Me.Frm_list.TabStop = False
+        '
+        'Label9
+        '
+        Me.Label9.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label9.Location = New System.Drawing.Point(3, 10)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(431, 20)
+        Me.Label9.TabIndex = 0
+        Me.Label9.Text = "Select an Item"
+        '
+        'txt_search
+        '
+        Me.txt_search.Location = New System.Drawing.Point(3, 31)
+        Me.txt_search.Name = "txt_search"
+        Me.txt_search.Size = New System.Drawing.Size(431, 20)
+        Me.txt_search.TabIndex = 1
+        '
+        'lst_item_code
+        '
+        Me.lst_item_code.Location = New System.Drawing.Point(3, 53)
+        Me.lst_item_code.Name = "lst_item_code"
+        Me.lst_item_code.Size = New System.Drawing.Size(431, 290)
+        Me.lst_item_code.TabIndex = 2
+        '
+        'lbl_error
+        '
+        Me.lbl_error.ForeColor = System.Drawing.Color.Red
+        Me.lbl_error.Visible = False
+        Me.lbl_error.Location = New System.Drawing.Point(3, 343)
+        Me.lbl_error.Name = "lbl_error"
+        Me.lbl_error.Size = New System.Drawing.Size(431, 20)
+        Me.lbl_error.TabIndex = 3
+        Me.lbl_error.Text = "Not in the list"
+        '
+        'txt_grid
+        '
+        Me.txt_grid.Visible = False
+        Me.txt_grid.Location = New System.Drawing.Point(86, 200)
+        Me.txt_grid.Name = "txt_grid"
+        Me.txt_grid.Size = New System.Drawing.Size(75, 20)
+        Me.txt_grid.TabIndex = 1
+        '
+        'Txt_Grid2
+        '
+        Me.Txt_Grid2.Visible = False
+        Me.Txt_Grid2.Location = New System.Drawing.Point(86, 420)
+        Me.Txt_Grid2.Name = "Txt_Grid2"
+        Me.Txt_Grid2.Size = New System.Drawing.Size(75, 20)
+        Me.Txt_Grid2.TabIndex = 2
+        '
+        'Label1
+        '
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Bold)
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label1.Location = New System.Drawing.Point(0, 10)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(922, 36)
+        Me.Label1.TabIndex = 3
+        Me.Label1.Text = "Purchase Order"
+        '
+        'lbl_serial
+        '
+        Me.lbl_serial.Visible = False
+        Me.lbl_serial.Location = New System.Drawing.Point(10, 20)
+        Me.lbl_serial.Name = "lbl_serial"
+        Me.lbl_serial.Size = New System.Drawing.Size(60, 20)
+        Me.lbl_serial.TabIndex = 4
+        '
+        'Label10
+        '
+        Me.Label10.Location = New System.Drawing.Point(10, 55)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(95, 15)
+        Me.Label10.TabIndex = 5
+        Me.Label10.Text = "Voucher Type :"
+        '
+        'cmb_Voucher
+        '
+        Me.cmb_Voucher.Location = New System.Drawing.Point(105, 52)
+        Me.cmb_Voucher.Name = "cmb_Voucher"
+        Me.cmb_Voucher.Size = New System.Drawing.Size(150, 21)
+        Me.cmb_Voucher.TabIndex = 6
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(10, 80)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(95, 15)
+        Me.Label2.TabIndex = 7
+        Me.Label2.Text = "Voucher No. :"
+        '
+        'txt_voucher_no
+        '
+        Me.txt_voucher_no.Location = New System.Drawing.Point(105, 77)
+        Me.txt_voucher_no.Name = "txt_voucher_no"
+        Me.txt_voucher_no.Size = New System.Drawing.Size(150, 20)
+        Me.txt_voucher_no.TabIndex = 8
+        '
+        'Label3
+        '
+        Me.Label3.Location = New System.Drawing.Point(10, 105)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(95, 15)
+        Me.Label3.TabIndex = 9
+        Me.Label3.Text = "Date :"
+        '
+        'dtp_Date
+        '
+        Me.dtp_Date.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dtp_Date.Location = New System.Drawing.Point(105, 102)
+        Me.dtp_Date.Name = "dtp_Date"
+        Me.dtp_Date.Size = New System.Drawing.Size(150, 20)
+        Me.dtp_Date.TabIndex = 10
+        '
+        'Label7
+        '
+        Me.Label7.Location = New System.Drawing.Point(10, 130)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(95, 15)
+        Me.Label7.TabIndex = 11
+        Me.Label7.Text = "Expiry Date :"
+        '
+        'dtp_expiration_date
+        '
+        Me.dtp_expiration_date.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dtp_expiration_date.Location = New System.Drawing.Point(105, 127)
+        Me.dtp_expiration_date.Name = "dtp_expiration_date"
+        Me.dtp_expiration_date.Size = New System.Drawing.Size(150, 20)
+        Me.dtp_expiration_date.TabIndex = 12
+        '
+        'Barlabel
+        '
+        Me.Barlabel.Location = New System.Drawing.Point(105, 152)
+        Me.Barlabel.Name = "Barlabel"
+        Me.Barlabel.Size = New System.Drawing.Size(220, 22)
+        Me.Barlabel.TabIndex = 13
+        '
+        'Label4
+        '
+        Me.Label4.Location = New System.Drawing.Point(335, 55)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(85, 15)
+        Me.Label4.TabIndex = 14
+        Me.Label4.Text = "Account No. :"
+        '
+        'cmb_customer
+        '
+        Me.cmb_customer.Location = New System.Drawing.Point(420, 52)
+        Me.cmb_customer.Name = "cmb_customer"
+        Me.cmb_customer.Size = New System.Drawing.Size(200, 21)
+        Me.cmb_customer.TabIndex = 15
+        '
+        'Label5
+        '
+        Me.Label5.Location = New System.Drawing.Point(335, 80)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(85, 15)
+        Me.Label5.TabIndex = 16
+        Me.Label5.Text = "Vendor Name :"
+        '
+        'txt_customer_name
+        '
+        Me.txt_customer_name.Location = New System.Drawing.Point(420, 77)
+        Me.txt_customer_name.Name = "txt_customer_name"
+        Me.txt_customer_name.Size = New System.Drawing.Size(200, 20)
+        Me.txt_customer_name.TabIndex = 17
+        '
+        'Label6
+        '
+        Me.Label6.Location = New System.Drawing.Point(335, 105)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(85, 15)
+        Me.Label6.TabIndex = 18
+        Me.Label6.Text = "Address :"
+        '
+        'txt_Address
+        '
+        Me.txt_Address.Multiline = True
+        Me.txt_Address.Location = New System.Drawing.Point(420, 102)
+        Me.txt_Address.Name = "txt_Address"
+        Me.txt_Address.Size = New System.Drawing.Size(200, 45)
+        Me.txt_Address.TabIndex = 19
+        '
+        'Label32
+        '
+        Me.Label32.Location = New System.Drawing.Point(630, 55)
+        Me.Label32.Name = "Label32"
+        Me.Label32.Size = New System.Drawing.Size(80, 15)
+        Me.Label32.TabIndex = 20
+        Me.Label32.Text = "Tax Type :"
+        '
+        'cmb_Sale_Type
+        '
+        Me.cmb_Sale_Type.Location = New System.Drawing.Point(710, 52)
+        Me.cmb_Sale_Type.Name = "cmb_Sale_Type"
+        Me.cmb_Sale_Type.Size = New System.Drawing.Size(197, 21)
+        Me.cmb_Sale_Type.TabIndex = 21
+        '
+        'Label33
+        '
+        Me.Label33.Location = New System.Drawing.Point(630, 80)
+        Me.Label33.Name = "Label33"
+        Me.Label33.Size = New System.Drawing.Size(80, 15)
+        Me.Label33.TabIndex = 22
+        Me.Label33.Text = "Store :"
+        '
+        'cmb_store
+        '
+        Me.cmb_store.Location = New System.Drawing.Point(710, 77)
+        Me.cmb_store.Name = "cmb_store"
+        Me.cmb_store.Size = New System.Drawing.Size(197, 21)
+        Me.cmb_store.TabIndex = 23
+        '
+        'Label35
+        '
+        Me.Label35.Location = New System.Drawing.Point(630, 105)
+        Me.Label35.Name = "Label35"
+        Me.Label35.Size = New System.Drawing.Size(80, 15)
+        Me.Label35.TabIndex = 24
+        Me.Label35.Text = "Currency :"
+        '
+        'cmb_currency
+        '
+        Me.cmb_currency.Location = New System.Drawing.Point(710, 102)
+        Me.cmb_currency.Name = "cmb_currency"
+        Me.cmb_currency.Size = New System.Drawing.Size(197, 21)
+        Me.cmb_currency.TabIndex = 25
+        '
+        'Label34
+        '
+        Me.Label34.Location = New System.Drawing.Point(630, 130)
+        Me.Label34.Name = "Label34"
+        Me.Label34.Size = New System.Drawing.Size(80, 15)
+        Me.Label34.TabIndex = 26
+        Me.Label34.Text = "Barcode :"
+        '
+        'txt_barread
+        '
+        Me.txt_barread.Location = New System.Drawing.Point(710, 127)
+        Me.txt_barread.Name = "txt_barread"
+        Me.txt_barread.Size = New System.Drawing.Size(140, 20)
+        Me.txt_barread.TabIndex = 27
+        '
+        'CMD_READ
+        '
+        Me.CMD_READ.Location = New System.Drawing.Point(852, 126)
+        Me.CMD_READ.Name = "CMD_READ"
+        Me.CMD_READ.Size = New System.Drawing.Size(55, 23)
+        Me.CMD_READ.TabIndex = 28
+        Me.CMD_READ.Text = "&Read"
+        '
+        'Grid1
+        '
+        Me.Grid1.Location = New System.Drawing.Point(10, 180)
+        Me.Grid1.Name = "Grid1"
+        Me.Grid1.Size = New System.Drawing.Size(897, 200)
+        Me.Grid1.TabIndex = 29
+        '
+        'cmd_insert
+        '
+        Me.cmd_insert.Location = New System.Drawing.Point(10, 382)
+        Me.cmd_insert.Name = "cmd_insert"
+        Me.cmd_insert.Size = New System.Drawing.Size(94, 26)
+        Me.cmd_insert.TabIndex = 30
+        Me.cmd_insert.Text = "&Insert Row"
+        '
+        'cmd_remove
+        '
+        Me.cmd_remove.Location = New System.Drawing.Point(104, 382)
+        Me.cmd_remove.Name = "cmd_remove"
+        Me.cmd_remove.Size = New System.Drawing.Size(96, 26)
+        Me.cmd_remove.TabIndex = 31
+        Me.cmd_remove.Text = "&Remove Row"
+        '
+        'Label15
+        '
+        Me.Label15.Location = New System.Drawing.Point(430, 386)
+        Me.Label15.Name = "Label15"
+        Me.Label15.Size = New System.Drawing.Size(60, 15)
+        Me.Label15.TabIndex = 32
+        Me.Label15.Text = "Qty :"
+        '
+        'lbl_qty
+        '
+        Me.lbl_qty.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lbl_qty.Location = New System.Drawing.Point(490, 382)
+        Me.lbl_qty.Name = "lbl_qty"
+        Me.lbl_qty.Size = New System.Drawing.Size(107, 23)
+        Me.lbl_qty.TabIndex = 33
+        '
+        'Label14
+        '
+        Me.Label14.Location = New System.Drawing.Point(603, 386)
+        Me.Label14.Name = "Label14"
+        Me.Label14.Size = New System.Drawing.Size(60, 15)
+        Me.Label14.TabIndex = 34
+        Me.Label14.Text = "Amount :"
+        '
+        'lbl_amount
+        '
+        Me.lbl_amount.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lbl_amount.Location = New System.Drawing.Point(663, 382)
+        Me.lbl_amount.Name = "lbl_amount"
+        Me.lbl_amount.Size = New System.Drawing.Size(244, 23)
+        Me.lbl_amount.TabIndex = 35
+        '
+        'Grid2
+        '
+        Me.Grid2.Location = New System.Drawing.Point(10, 412)
+        Me.Grid2.Name = "Grid2"
+        Me.Grid2.Size = New System.Drawing.Size(520, 115)
+        Me.Grid2.TabIndex = 36
+        '
+        'Button12
+        '
+        Me.Button12.Location = New System.Drawing.Point(535, 412)
+        Me.Button12.Name = "Button12"
+        Me.Button12.Size = New System.Drawing.Size(90, 26)
+        Me.Button12.TabIndex = 37
+        Me.Button12.Text = "Insert &Sundry"
+        '
+        'Button11
+        '
+        Me.Button11.Location = New System.Drawing.Point(535, 440)
+        Me.Button11.Name = "Button11"
+        Me.Button11.Size = New System.Drawing.Size(90, 26)
+        Me.Button11.TabIndex = 38
+        Me.Button11.Text = "Remove S&undry"
+        '
+        'Label8
+        '
+        Me.Label8.Location = New System.Drawing.Point(630, 412)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(80, 15)
+        Me.Label8.TabIndex = 39
+        Me.Label8.Text = "Narration :"
+        '
+        'txt_narration
+        '
+        Me.txt_narration.Multiline = True
+        Me.txt_narration.Location = New System.Drawing.Point(710, 412)
+        Me.txt_narration.Name = "txt_narration"
+        Me.txt_narration.Size = New System.Drawing.Size(197, 60)
+        Me.txt_narration.TabIndex = 40
+        '
+        'Label13
+        '
+        Me.Label13.Location = New System.Drawing.Point(630, 503)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Size = New System.Drawing.Size(80, 15)
+        Me.Label13.TabIndex = 41
+        Me.Label13.Text = "Grand Total :"
+        '
+        'lbl_total
+        '
+        Me.lbl_total.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lbl_total.Location = New System.Drawing.Point(710, 499)
+        Me.lbl_total.Name = "lbl_total"
+        Me.lbl_total.Size = New System.Drawing.Size(197, 23)
+        Me.lbl_total.TabIndex = 42
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.Controls.Add(Me.Cmd_Add)
+        Me.GroupBox2.Controls.Add(Me.Cmd_Save)
+        Me.GroupBox2.Controls.Add(Me.Cmd_Cancel)
+        Me.GroupBox2.Controls.Add(Me.Cmd_update)
+        Me.GroupBox2.Controls.Add(Me.Cmd_delete)
+        Me.GroupBox2.Controls.Add(Me.Cmd_Print)
+        Me.GroupBox2.Controls.Add(Me.Cmd_exit)
+        Me.GroupBox2.Location = New System.Drawing.Point(0, 528)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Size = New System.Drawing.Size(922, 65)
+        Me.GroupBox2.TabIndex = 2
+        Me.GroupBox2.TabStop = False
+        '
+        'Cmd_Add
+        '
+        Me.Cmd_Add.Location = New System.Drawing.Point(29, 19)
+        Me.Cmd_Add.Name = "Cmd_Add"
+        Me.Cmd_Add.Size = New System.Drawing.Size(103, 32)
+        Me.Cmd_Add.TabIndex = 0
+        Me.Cmd_Add.Text = "&Add"
+        '
+        'Cmd_Save
+        '
+        Me.Cmd_Save.Location = New System.Drawing.Point(155, 19)
+        Me.Cmd_Save.Name = "Cmd_Save"
+        Me.Cmd_Save.Size = New System.Drawing.Size(103, 32)
+        Me.Cmd_Save.TabIndex = 1
+        Me.Cmd_Save.Text = "&Save"
+        '
+        'Cmd_Cancel
+        '
+        Me.Cmd_Cancel.Location = New System.Drawing.Point(281, 19)
+        Me.Cmd_Cancel.Name = "Cmd_Cancel"
+        Me.Cmd_Cancel.Size = New System.Drawing.Size(103, 32)
+        Me.Cmd_Cancel.TabIndex = 2
+        Me.Cmd_Cancel.Text = "&Cancel"
+        '
+        'Cmd_update
+        '
+        Me.Cmd_update.Location = New System.Drawing.Point(407, 19)
+        Me.Cmd_update.Name = "Cmd_update"
+        Me.Cmd_update.Size = New System.Drawing.Size(103, 32)
+        Me.Cmd_update.TabIndex = 3
+        Me.Cmd_update.Text = "&Edit"
+        '
+        'Cmd_delete
+        '
+        Me.Cmd_delete.Location = New System.Drawing.Point(533, 19)
+        Me.Cmd_delete.Name = "Cmd_delete"
+        Me.Cmd_delete.Size = New System.Drawing.Size(103, 32)
+        Me.Cmd_delete.TabIndex = 4
+        Me.Cmd_delete.Text = "&Delete"
+        '
+        'Cmd_Print
+        '
+        Me.Cmd_Print.Location = New System.Drawing.Point(659, 19)
+        Me.Cmd_Print.Name = "Cmd_Print"
+        Me.Cmd_Print.Size = New System.Drawing.Size(103, 32)
+        Me.Cmd_Print.TabIndex = 5
+        Me.Cmd_Print.Text = "&Print"
+        '
+        'Cmd_exit
+        '
+        Me.Cmd_exit.Location = New System.Drawing.Point(785, 19)
+        Me.Cmd_exit.Name = "Cmd_exit"
+        Me.Cmd_exit.Size = New System.Drawing.Size(103, 32)
+        Me.Cmd_exit.TabIndex = 6
+        Me.Cmd_exit.Text = "E&xit"
+        '
+        'Frm_Purchase
+        '
+        Me.ClientSize = New System.Drawing.Size(922, 593)
+        Me.Controls.Add(Me.GroupBox3)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.GroupBox2)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.Name = "Frm_Purchase"
+        Me.Text = "Purchase Order"
+        Me.GroupBox3.ResumeLayout(False)
+        Me.GroupBox3.PerformLayout()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox2.PerformLayout()
+        Me.Frm_list.ResumeLayout(False)
+        Me.Frm_list.PerformLayout()
+        Me.GroupBox4.ResumeLayout(False)
+        Me.GroupBox4.PerformLayout()
+        Me.GroupBox5.ResumeLayout(False)
+        Me.GroupBox5.PerformLayout()
+        Me.GroupBox6.ResumeLayout(False)
+        Me.GroupBox6.PerformLayout()
+        Me.GroupBox7.ResumeLayout(False)
+        Me.GroupBox7.PerformLayout()
+        Me.GroupBox8.ResumeLayout(False)
+        Me.GroupBox8.PerformLayout()
+        Me.GroupBox9.ResumeLayout(False)
+        Me.GroupBox9.PerformLayout()
+        Me.ResumeLayout(False)
     End Sub
 
 End Class
