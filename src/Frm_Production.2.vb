@@ -7,6 +7,7 @@ Partial Public Class Frm_Production
     ''' dates, 4 account code, 5 amount range.
     ''' </summary>
     Dim Filter As Integer
+    Dim Identifier As Integer
     Dim Isshow As Boolean
     Dim Symbology As String
     ''' <summary>
@@ -60,7 +61,7 @@ Partial Public Class Frm_Production
     ''' Grid1 always keeps a trailing entry row. Adding a row renumbers every row except that last
     ''' one, so it stays unnumbered.
     ''' </summary>
-    Private Sub cmd_insert_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmd_insert_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_insert.Click
         Grid1.Rows = Grid1.Rows + 1
         ' The loop stops at Rows - 2 to skip the trailing row. SAVE_Details uses the same bound.
         For I = 1 To Grid1.Rows - 2
@@ -91,7 +92,7 @@ Partial Public Class Frm_Production
         Grand_Total()
     End Sub
 
-    Private Sub Txt_Grid2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Txt_Grid2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Txt_Grid2.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' A rate in column 2 of Grid2 must be below 100. For 100 or more the cell keeps its
             ' old value and the editor stays open.
@@ -110,16 +111,16 @@ Partial Public Class Frm_Production
             End If
         End If
     End Sub
-    Private Sub Txt_Grid2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Txt_Grid2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Grid2.KeyPress
         Check_Numeric(Txt_Grid2, e)
     End Sub
-    Private Sub txt_shipping_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txt_shipping_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_shipping.KeyDown
         If e.KeyCode = Keys.Enter Then
             Cmd_Save.Focus()
         End If
     End Sub
 
-    Private Sub cmb_Voucher_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cmb_Voucher_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmb_Voucher.KeyDown
         sendKeyss(e)
     End Sub
 
@@ -127,7 +128,7 @@ Partial Public Class Frm_Production
     ''' The voucher type decides who supplies the number. For "Manual" the typed number is kept. Any
     ''' other value, or no matching row, clears the box.
     ''' </summary>
-    Private Sub cmb_Voucher_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmb_Voucher_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_Voucher.SelectedIndexChanged
         OpenConnection()
         SQL = "Select * From Voucher_Creation where Voucher_Name='" & QuoteHandler(Trim$(cmb_Voucher.Text)) & "'"
         Cmd = New OdbcCommand(SQL, Conn)
@@ -141,7 +142,7 @@ Partial Public Class Frm_Production
         If Number = "Manual" Then Exit Sub
         txt_voucher_no.Text = ""
     End Sub
-    Private Sub Cmd_update_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Cmd_update_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cmd_update.Click
         If Not (User_Rights(2)) Then Exit Sub
         cmd_back.Visible = False
         GroupBox3.Visible = True
@@ -154,7 +155,7 @@ Partial Public Class Frm_Production
     End Sub
     Private Sub Grand_Total()
     End Sub
-    Private Sub Txt_Grid2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Txt_Grid2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Grid2.LostFocus
         Txt_Grid2_KeyDown(Txt_Grid2, e)
         Txt_Grid2.Visible = False
     End Sub
@@ -193,7 +194,7 @@ Partial Public Class Frm_Production
         Save_Tax_Detail()
         Call Go_For_Stock()
     End Sub
-    Private Sub cmd_close_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmd_close_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_close.Click
         GroupBox2.Enabled = True
         GroupBox3.Visible = False
         ' Clearing Filter makes the next search depend on a button setting it again.
@@ -265,125 +266,125 @@ Err_Handler:
         ' title.
         MsgBox(Err.Description, MsgBoxStyle.Information, Err.Number)
     End Sub
-    Private Sub txt_narration_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txt_narration_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_narration.KeyDown
         If e.KeyCode = Keys.Tab Or e.KeyCode = Keys.Enter Then
             Cmd_Save.Focus()
         Else
         End If
     End Sub
-    Private Sub txt_narration_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_narration_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_narration.TextChanged
     End Sub
-    Private Sub dtp1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub dtp1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtp1.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub dtp1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dtp1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtp1.ValueChanged
     End Sub
-    Private Sub DTP2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DTP2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DTP2.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub DTP2_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DTP2_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DTP2.ValueChanged
 
     End Sub
-    Private Sub Label20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label20.Click
     End Sub
-    Private Sub Label18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label18.Click
     End Sub
-    Private Sub cmd_orderno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmd_orderno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_orderno.Click
         GroupBox4.Visible = False
         GroupBox5.Visible = True
         Rpt_voucher.Focus()
     End Sub
-    Private Sub cmd_datewise_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmd_datewise_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_datewise.Click
         GroupBox4.Visible = False
         GroupBox6.Visible = True
         dtp1.Focus()
     End Sub
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         GroupBox4.Visible = True
         GroupBox5.Visible = False
         cmd_orderno.Focus()
     End Sub
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         GroupBox4.Visible = True
         GroupBox6.Visible = False
         cmd_orderno.Focus()
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_amount.Click
         GroupBox4.Visible = False
         GroupBox7.Visible = True
         txt_amt_from.Focus()
     End Sub
-    Private Sub cmd_customer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmd_customer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_customer.Click
         GroupBox4.Visible = False
         GroupBox8.Visible = True
         TextBox2.Focus()
     End Sub
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         GroupBox4.Visible = True
         GroupBox8.Visible = False
         cmd_orderno.Focus()
     End Sub
-    Private Sub Cmd_item_wise_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Cmd_item_wise_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_item_wise.Click
         GroupBox4.Visible = False
         GroupBox9.Visible = True
         TextBox1.Focus()
     End Sub
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         GroupBox4.Visible = True
         GroupBox9.Visible = False
         cmd_orderno.Focus()
     End Sub
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         GroupBox4.Visible = True
         GroupBox7.Visible = False
         cmd_amount.Focus()
     End Sub
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub TextBox1_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox1_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
     End Sub
-    Private Sub DateTimePicker4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DateTimePicker4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DateTimePicker4.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub DateTimePicker4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DateTimePicker4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker4.ValueChanged
 
     End Sub
-    Private Sub DateTimePicker3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DateTimePicker3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DateTimePicker3.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub DateTimePicker3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DateTimePicker3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker3.ValueChanged
     End Sub
-    Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
     End Sub
-    Private Sub DateTimePicker2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DateTimePicker2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DateTimePicker2.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub DateTimePicker2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DateTimePicker2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker2.ValueChanged
     End Sub
-    Private Sub DateTimePicker1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DateTimePicker1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DateTimePicker1.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub DateTimePicker1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DateTimePicker1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker1.ValueChanged
     End Sub
-    Private Sub txt_amt_from_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txt_amt_from_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_amt_from.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub txt_amt_from_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_amt_from_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_amt_from.KeyPress
         Check_Numeric(txt_amt_from, e)
     End Sub
-    Private Sub txt_amt_from_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_amt_from_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_amt_from.TextChanged
     End Sub
-    Private Sub txt_amt_to_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txt_amt_to_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_amt_to.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub txt_amt_to_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_amt_to_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_amt_to.KeyPress
         Check_Numeric(txt_amt_to, e)
     End Sub
-    Private Sub txt_amt_to_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_amt_to_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_amt_to.TextChanged
     End Sub
     ''' <summary>
     ''' The column order here must match the TextMatrix writes in Display_Records: 0 serial, 1
@@ -412,12 +413,12 @@ Err_Handler:
             .ColWidth(6) = 0
         End With
     End Sub
-    Private Sub Rpt_voucher_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Rpt_voucher_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Rpt_voucher.KeyDown
         sendKeyss(e)
     End Sub
-    Private Sub Rpt_voucher_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Rpt_voucher_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Rpt_voucher.TextChanged
     End Sub
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' Only the voucher, item and account searches insist on input. The date and amount
         ' searches run with whatever the controls hold.
         If Trim(Rpt_voucher.Text) = "" Then
@@ -428,11 +429,11 @@ Err_Handler:
         Filter = 1
         Display_Records()
     End Sub
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Filter = 2
         Display_Records()
     End Sub
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         If Trim(TextBox1.Text) = "" Then
             MsgBox("Please enter item code.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Financial Accounting (Enterprise Edition)")
             TextBox1.Focus()
@@ -441,7 +442,7 @@ Err_Handler:
         Filter = 3
         Display_Records()
     End Sub
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         If Trim(TextBox2.Text) = "" Then
             MsgBox("Please enter Account Number.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Financial Accounting (Enterprise Edition)")
             TextBox2.Focus()
@@ -450,11 +451,11 @@ Err_Handler:
         Filter = 4
         Display_Records()
     End Sub
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Filter = 5
         Display_Records()
     End Sub
-    Private Sub Cmd_delete_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Cmd_delete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cmd_delete.Click
         If Not (User_Rights(4)) Then Exit Sub
 
         ' Delete is refused when Check_Freez returns False for the entry's date.

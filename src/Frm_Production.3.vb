@@ -110,7 +110,7 @@ Partial Public Class Frm_Production
         cmb_Voucher.Focus()
 
     End Sub
-    Private Sub cmd_back_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmd_back_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmd_back.Click
         Grid3.Visible = False
         cmd_back.Visible = False
         ' Filter records which search field was in use, and focus returns to that field: 1
@@ -129,14 +129,14 @@ Partial Public Class Frm_Production
         End Select
 
     End Sub
-    Private Sub Grid3_DblClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Grid3_DblClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid3.DblClick
         Show_Record()
     End Sub
 
-    Private Sub Grid3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Grid3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Grid3.Enter
     End Sub
 
-    Private Sub Grid3_KeyDownEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyDownEvent)
+    Private Sub Grid3_KeyDownEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyDownEvent) Handles Grid3.KeyDownEvent
         ' Key code 13 is Enter, which opens the selected row the same way a double-click does.
         If e.keyCode = 13 Then
             Call Show_Record()
@@ -157,7 +157,7 @@ Partial Public Class Frm_Production
         Next
     End Sub
 
-    Private Sub cmb_Sale_Type_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub cmb_Sale_Type_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles cmb_Sale_Type.KeyDown
         sendKeyss(e)
     End Sub
     Private Function Trans_Summery112() As Boolean
@@ -195,7 +195,7 @@ Partial Public Class Frm_Production
 ' The error number is used as the message box title.
 L:      MsgBox(Err.Description, MsgBoxStyle.Critical, CStr(Err.Number))
     End Function
-    Private Sub Cmd_Print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Cmd_Print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Print.Click
         ' While Save is still enabled the screen holds unsaved changes, so printing needs
         ' confirmation.
         If Cmd_Save.Enabled = True Then
@@ -252,7 +252,7 @@ L:      MsgBox(Err.Description, MsgBoxStyle.Critical, CStr(Err.Number))
         Frm_Reporter.DataTable1BindingSource.DataSource = DS
         Frm_Reporter.ShowDialog(Me)
     End Sub
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         ' The last row is the blank entry row and is never removed.
         If Grid2.Row = Grid2.Rows - 1 Then
             Exit Sub
@@ -269,10 +269,10 @@ L:      MsgBox(Err.Description, MsgBoxStyle.Critical, CStr(Err.Number))
         Grid2.Focus()
     End Sub
 
-    Private Sub Grid1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Grid1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Grid1.Enter
     End Sub
 
-    Private Sub Grid2_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Grid2_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Grid2.Enter
     End Sub
     Private Sub Qty_multi_Rate1()
         ' Amount is quantity times rate for the current row: 2.5 at 40 gives 100.00 in Currformat.

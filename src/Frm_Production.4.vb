@@ -51,14 +51,14 @@ err_handler:
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, Err.Number)
 
     End Function
-    Private Sub txt_grid_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_grid_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_grid.TextChanged
 
     End Sub
 
-    Private Sub Txt_Grid2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Txt_Grid2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt_Grid2.TextChanged
 
     End Sub
-    Private Sub txt_voucher_no_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_voucher_no_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_voucher_no.KeyPress
         ' The length limit is reapplied on every keypress, so a change to Symbology takes effect
         ' on the next key.
         If Symbology = "CODE11" Then
@@ -76,16 +76,16 @@ err_handler:
         End If
     End Sub
 
-    Private Sub txt_voucher_no_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_voucher_no_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_voucher_no.LostFocus
         ' Val drops leading zeros, so "007" becomes "7". An empty box becomes "0".
         txt_voucher_no.Text = Val(txt_voucher_no.Text)
     End Sub
 
-    Private Sub txt_voucher_no_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_voucher_no_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_voucher_no.TextChanged
         SETBarcode(Symbology, txt_voucher_no, BARLABEL, Me)
     End Sub
 
-    Private Sub CMD_READ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CMD_READ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_READ.Click
         If Trim(txt_barread.Text) = "" Then
             Exit Sub
         End If
@@ -118,22 +118,22 @@ err_handler:
         Grand_Total()
     End Sub
 
-    Private Sub txt_barread_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txt_barread_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_barread.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter runs the same lookup as the button.
             CMD_READ_Click(Me.CMD_READ, e)
         End If
     End Sub
 
-    Private Sub txt_barread_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_barread_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_barread.TextChanged
 
     End Sub
 
-    Private Sub GroupBox2_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GroupBox2_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox2.Enter
 
     End Sub
 
-    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         If Trim(TextBox3.Text) = "" Then
             Exit Sub
         End If
@@ -159,25 +159,25 @@ err_handler:
         Show_Qty_Amount1()
     End Sub
 
-    Private Sub TextBox3_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox3_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox3.KeyDown
         If e.KeyCode = Keys.Enter Then
             Button13_Click(Me.Button13, e)
         End If
     End Sub
 
-    Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox3.TextChanged
 
     End Sub
 
-    Private Sub txt_grid_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_grid_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_grid.TextChanged
 
     End Sub
 
-    Private Sub txt_grid_TextChanged_2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_grid_TextChanged_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_grid.TextChanged
 
     End Sub
 
-    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         ' Adds a row and renumbers the serial column. For example, 4 rows become 5, rows 1 to 3
         ' are numbered, and the new last row stays blank.
         Grid2.Rows = Grid2.Rows + 1
@@ -187,15 +187,15 @@ err_handler:
 
     End Sub
 
-    Private Sub cmb_currency_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cmb_currency_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmb_currency.KeyDown
         sendKeyss(e)
     End Sub
 
-    Private Sub cmb_currency_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmb_currency_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_currency.SelectedIndexChanged
 
     End Sub
 
-    Private Sub lst_item_code_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lst_item_code_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lst_item_code.SelectedIndexChanged
 
     End Sub
 

@@ -7,11 +7,222 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 Partial Public Class Frm_Production
     Inherits System.Windows.Forms.Form
 
+    Private Sub Frm_Production_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        OpenConnection()
+        SQL = "Select * from Tax_Type where Tax_Type <> 'Purchase'"
+        Cmd = New Odbc.OdbcCommand(SQL, Conn)
+        Reader = Cmd.ExecuteReader
+        cmb_Sale_Type.Items.Clear()
+        While Reader.Read
+            cmb_Sale_Type.Items.Add(Reader("Tax_name") & "")
+        End While
+    End Sub
+
+    Private Sub Frm_Production_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            If Frm_list.Visible = True Then
+                Frm_list.Visible = False
+                GroupBox1.Focus()
+            End If
+        End If
+    End Sub
+
+    Private Sub Frm_Production_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Adding = True
+        dtp_Date.Value = Get_Todays_date()
+        dtp_expiration_date.Value = Get_Todays_date()
+        Grid_Setting()
+        grid2_setting()
+        button_setting(1)
+        GroupBox3.Location = New Point(0, 43)
+        Frm_list.Location = New Point(201, 110)
+
+        OpenConnection()
+        SQL = "Select * from Store_Creation"
+        Cmd = New Odbc.OdbcCommand(SQL, Conn)
+        Reader = Cmd.ExecuteReader
+        While Reader.Read
+            cmb_customer.Items.Add(Reader("Store_name") & "")
+        End While
+
+        OpenConnection()
+        SQL = "Select * from Voucher_Creation where Voucher_Type = 'Sales'"
+        Cmd = New Odbc.OdbcCommand(SQL, Conn)
+        Reader = Cmd.ExecuteReader
+        While Reader.Read
+            cmb_Voucher.Items.Add(Reader("Voucher_Name") & "")
+        End While
+
+        If OPEN_BARVALUE() <> "" Then
+            Symbology = BFONT
+            SETBarcode(Symbology, txt_voucher_no, BARLABEL, Me)
+            BARLABEL.ForeColor = BarFOR
+            BARLABEL.BackColor = BarBac
+            BARLABEL.Visible = True
+            Isshow = True
+        Else
+            Isshow = False
+            BARLABEL.Visible = False
+        End If
+
+        txt_voucher_no.Text = IIf(Get_Max_Voucher_No() < 100, 100, Get_Max_Voucher_No())
+
+        GroupBox6.Location = New Point(209, 134)
+        GroupBox5.Location = New Point(209, 134)
+        GroupBox7.Location = New Point(209, 134)
+        GroupBox8.Location = New Point(209, 134)
+        GroupBox9.Location = New Point(209, 134)
+
+        GroupBox3.Location = New Point(3, 46)
+        Grid3.Location = New Point(3, 46)
+        Grid3_Setting()
+        If Symbology = "CODE11" Then
+            txt_voucher_no.Text = Microsoft.VisualBasic.Left(txt_voucher_no.Text, 10)
+            txt_voucher_no.MaxLength = 10
+        Else
+            txt_voucher_no.Text = Microsoft.VisualBasic.Left(txt_voucher_no.Text, 15)
+            txt_voucher_no.MaxLength = 15
+        End If
+        OpenConnection()
+        SQL = "select currency_symbol from Currency_Creation"
+        Cmd = New Odbc.OdbcCommand(SQL, Conn)
+        Reader = Cmd.ExecuteReader
+        cmb_currency.Items.Add("")
+        While Reader.Read
+            cmb_currency.Items.Add(Reader("Currency_symbol") & "")
+        End While
+
+        cmb_currency.Text = Get_Currency()
+        Conv_Rate = 1
+    End Sub
+
+    ''' <summary>
+    ''' Grid1 holds the items made and Grid2 the items consumed, both in the same columns.
+    ''' </summary>
+    Private Sub Grid_Setting()
+        With Grid1
+            .Rows = 2 : .Cols = 7
+            .set_TextMatrix(0, 0, "S.No.")
+            .set_ColWidth(0, 600)
+            .set_TextMatrix(0, 1, "Item Code")
+            .set_ColWidth(1, 3000)
+            .set_TextMatrix(0, 2, "Item Name")
+            .set_ColWidth(2, 4000)
+            .set_TextMatrix(0, 3, "Qty.")
+            .set_ColWidth(3, 1600)
+            .set_TextMatrix(0, 4, "Unit")
+            .set_ColWidth(4, 0)
+            .set_TextMatrix(0, 5, "Rate")
+            .set_ColWidth(5, 1500)
+            .set_TextMatrix(0, 6, "Amount")
+            .set_ColWidth(6, 2500)
+        End With
+    End Sub
+
+    Private Sub grid2_setting()
+        With Grid2
+            .Rows = 2 : .Cols = 7
+            .set_TextMatrix(0, 0, "S.No.")
+            .set_ColWidth(0, 600)
+            .set_TextMatrix(0, 1, "Item Code")
+            .set_ColWidth(1, 3000)
+            .set_TextMatrix(0, 2, "Item Name")
+            .set_ColWidth(2, 4000)
+            .set_TextMatrix(0, 3, "Qty.")
+            .set_ColWidth(3, 1600)
+            .set_TextMatrix(0, 4, "Unit")
+            .set_ColWidth(4, 0)
+            .set_TextMatrix(0, 5, "Rate")
+            .set_ColWidth(5, 1500)
+            .set_TextMatrix(0, 6, "Amount")
+            .set_ColWidth(6, 2500)
+        End With
+    End Sub
+
+    Private Sub Cmd_exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_exit.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Values 1 to 5 set the button states: 1 add, 2 saved, 3 cancelled, 4 loaded for update, 5
+    ''' deleted.
+    ''' </summary>
+    Public Sub button_setting(ByVal button_n0 As Integer)
+        On Error GoTo err_button_setting
+        Select Case button_n0
+            Case 1
+                Cmd_Add.Enabled = False
+                Cmd_Save.Enabled = True
+                Cmd_Cancel.Enabled = True
+                Cmd_update.Enabled = False
+                Cmd_delete.Enabled = False
+            Case 2
+                Cmd_Add.Enabled = True
+                Cmd_Save.Enabled = False
+                Cmd_Cancel.Enabled = True
+                Cmd_update.Enabled = True
+                Cmd_delete.Enabled = True
+            Case 3
+                Cmd_Add.Enabled = True
+                Cmd_Save.Enabled = False
+                Cmd_Cancel.Enabled = False
+                Cmd_update.Enabled = True
+                Cmd_delete.Enabled = False
+            Case 4
+                Cmd_Add.Enabled = False
+                Cmd_Save.Enabled = True
+                Cmd_Cancel.Enabled = True
+                Cmd_update.Enabled = False
+                Cmd_delete.Enabled = True
+            Case 5
+                Cmd_Add.Enabled = True
+                Cmd_Save.Enabled = False
+                Cmd_Cancel.Enabled = True
+                Cmd_update.Enabled = True
+                Cmd_delete.Enabled = False
+        End Select
+        Exit Sub
+err_button_setting:
+        MsgBox(Err.Description, , Err.Number)
+    End Sub
+
+    Private Sub Cmd_Add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Add.Click
+        lbl_serial.Text = ""
+        Adding = True
+        button_setting(1)
+        Clear_All()
+
+        If OPEN_BARVALUE() <> "" Then
+            Symbology = BFONT
+            SETBarcode(Symbology, txt_voucher_no, BARLABEL, Me)
+            BARLABEL.ForeColor = BarFOR
+            BARLABEL.BackColor = BarBac
+            BARLABEL.Visible = True
+            Isshow = True
+        Else
+            Symbology = ""
+            Isshow = False
+            BARLABEL.Visible = False
+        End If
+
+        txt_voucher_no.Text = IIf(Get_Max_Voucher_No() < 100, 100, Get_Max_Voucher_No())
+
+        GroupBox1.Enabled = True
+        If Symbology = "CODE11" Then
+            txt_voucher_no.Text = Microsoft.VisualBasic.Left(txt_voucher_no.Text, 10)
+            txt_voucher_no.MaxLength = 10
+        Else
+            txt_voucher_no.Text = Microsoft.VisualBasic.Left(txt_voucher_no.Text, 15)
+            txt_voucher_no.MaxLength = 15
+        End If
+        cmb_customer.Focus()
+    End Sub
+
     ''' <summary>
     ''' Checks run in a fixed order and each one exits early, so nothing is read from or written to
     ''' the database until every field and grid row has passed.
     ''' </summary>
-    Private Sub Cmd_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Cmd_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Save.Click
         Dim i, j As Integer
         ' Val returns 0 for blank or non-numeric text, so this rejects both. Voucher "0" is
         ' rejected too.
@@ -150,7 +361,7 @@ Partial Public Class Frm_Production
         button_setting(2)
         GroupBox1.Enabled = False
     End Sub
-    Private Sub Cmd_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Cmd_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Cancel.Click
         Frm_list.Visible = False
         button_setting(3)
         GroupBox3.Visible = False
@@ -184,7 +395,7 @@ Partial Public Class Frm_Production
         lbl_amount.Text = ""
         lbl_qty.Text = ""
     End Sub
-    Private Sub Grid1_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent)
+    Private Sub Grid1_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid1.KeyPressEvent
         ' Esc is ignored. Enter moves to the next cell, except on the empty entry row, where it
         ' does nothing.
         If e.keyAscii = 27 Then Exit Sub
@@ -239,7 +450,7 @@ Partial Public Class Frm_Production
             Case 6
         End Select
     End Sub
-    Private Sub Grid2_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent)
+    Private Sub Grid2_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid2.KeyPressEvent
         If e.keyAscii = 27 Then Exit Sub
         If e.keyAscii = 13 Then
             If Grid2.Row = Grid2.Rows - 1 Then Exit Sub
@@ -281,14 +492,14 @@ Partial Public Class Frm_Production
             Case 6
         End Select
     End Sub
-    Private Sub txt_search_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txt_search_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_search.KeyDown
         If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Up Then lst_item_code.Focus()
         If e.KeyCode = Keys.Enter Then Show_Qty_Amount() : Show_Values_Data()
     End Sub
-    Private Sub txt_search_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_search_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_search.TextChanged
         Find_Record(Me, txt_search, lst_item_code, lbl_error)
     End Sub
-    Private Sub lst_item_code_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lst_item_code_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lst_item_code.DoubleClick
         Show_Values_Data()
     End Sub
     Private Sub Show_Values_Data()
@@ -366,10 +577,10 @@ Partial Public Class Frm_Production
                 Move_Next_Panal(Grid2)
         End Select
     End Sub
-    Private Sub lst_item_code_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub lst_item_code_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lst_item_code.KeyDown
         If e.KeyCode = Keys.Enter Then Show_Values_Data()
     End Sub
-    Private Sub txt_grid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txt_grid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_grid.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         Select Case Identifier
             Case 80
@@ -399,10 +610,10 @@ Partial Public Class Frm_Production
                 Move_Next_Panal(Grid2)
         End Select
     End Sub
-    Private Sub txt_grid_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_grid_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_grid.KeyPress
         Check_Numeric(txt_grid, e)
     End Sub
-    Private Sub txt_grid_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_grid_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_grid.LostFocus
         ' Losing focus commits the typed value the same way Enter does, but without moving to the
         ' next cell. This way, clicking elsewhere still keeps the entry.
         On Error Resume Next
@@ -432,7 +643,7 @@ Partial Public Class Frm_Production
         txt_grid.Visible = False
     End Sub
 
-    Private Sub cmd_remove_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmd_remove_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_remove.Click
         Dim k As Integer
         ' The empty entry row cannot be removed.
         If Grid1.Row = Grid1.Rows - 1 Then Exit Sub

@@ -16,6 +16,7 @@ Partial Public Class Frm_stock_in
     Dim ISShow As Boolean
     Dim Symbology As String
     Dim Conv_Rate As Double
+    Dim Adding As Boolean
 
     Private Sub Grid1_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid1.KeyPressEvent
         ' Escape is ignored; Enter only moves to the next cell, and does nothing on the last row.

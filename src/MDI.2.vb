@@ -382,4 +382,19 @@ Partial Public Class MDI
         Help.ShowHelp(Me, hpAdvancedCHM.HelpNamespace)
     End Sub
 
+    Private Sub StockTranSMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockTranSMenu.Click
+        Frm_Stock_Transfer.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Stock_Transfer.Show()    'Display the form.
+        Frm_Stock_Transfer.Refresh()
+    End Sub
+    Private Sub StockInMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockInMenu.Click
+        Frm_stock_in.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_stock_in.Show()    'Display the form.
+        Frm_stock_in.Refresh()
+    End Sub
+    Private Sub Productionmenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Productionmenu.Click
+        Frm_Production.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Production.Show()    'Display the form.
+        Frm_Production.Refresh()
+    End Sub
 End Class
