@@ -1,5 +1,1033 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Frm_stock_in
     Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'The controls are laid out here in code; the form has no resources.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox
+        Me.Grid3 = New AxMSFlexGridLib.AxMSFlexGrid
+        Me.cmd_back = New System.Windows.Forms.Button
+        Me.GroupBox9 = New System.Windows.Forms.GroupBox
+        Me.Label31 = New System.Windows.Forms.Label
+        Me.Label30 = New System.Windows.Forms.Label
+        Me.TextBox1 = New System.Windows.Forms.TextBox
+        Me.Label29 = New System.Windows.Forms.Label
+        Me.DateTimePicker4 = New System.Windows.Forms.DateTimePicker
+        Me.Label28 = New System.Windows.Forms.Label
+        Me.DateTimePicker3 = New System.Windows.Forms.DateTimePicker
+        Me.Button10 = New System.Windows.Forms.Button
+        Me.Button9 = New System.Windows.Forms.Button
+        Me.GroupBox8 = New System.Windows.Forms.GroupBox
+        Me.Label26 = New System.Windows.Forms.Label
+        Me.Label25 = New System.Windows.Forms.Label
+        Me.TextBox2 = New System.Windows.Forms.TextBox
+        Me.Label24 = New System.Windows.Forms.Label
+        Me.DateTimePicker1 = New System.Windows.Forms.DateTimePicker
+        Me.Label27 = New System.Windows.Forms.Label
+        Me.DateTimePicker2 = New System.Windows.Forms.DateTimePicker
+        Me.Button8 = New System.Windows.Forms.Button
+        Me.Button1 = New System.Windows.Forms.Button
+        Me.GroupBox7 = New System.Windows.Forms.GroupBox
+        Me.Label23 = New System.Windows.Forms.Label
+        Me.Label22 = New System.Windows.Forms.Label
+        Me.txt_amt_from = New System.Windows.Forms.TextBox
+        Me.Label21 = New System.Windows.Forms.Label
+        Me.txt_amt_to = New System.Windows.Forms.TextBox
+        Me.Button7 = New System.Windows.Forms.Button
+        Me.Button6 = New System.Windows.Forms.Button
+        Me.GroupBox6 = New System.Windows.Forms.GroupBox
+        Me.Label19 = New System.Windows.Forms.Label
+        Me.Label18 = New System.Windows.Forms.Label
+        Me.dtp1 = New System.Windows.Forms.DateTimePicker
+        Me.Label20 = New System.Windows.Forms.Label
+        Me.DTP2 = New System.Windows.Forms.DateTimePicker
+        Me.Button5 = New System.Windows.Forms.Button
+        Me.Button4 = New System.Windows.Forms.Button
+        Me.GroupBox5 = New System.Windows.Forms.GroupBox
+        Me.Label16 = New System.Windows.Forms.Label
+        Me.Label17 = New System.Windows.Forms.Label
+        Me.Rpt_voucher = New System.Windows.Forms.TextBox
+        Me.Button2 = New System.Windows.Forms.Button
+        Me.Button3 = New System.Windows.Forms.Button
+        Me.GroupBox4 = New System.Windows.Forms.GroupBox
+        Me.Label11 = New System.Windows.Forms.Label
+        Me.cmd_orderno = New System.Windows.Forms.Button
+        Me.cmd_datewise = New System.Windows.Forms.Button
+        Me.Cmd_item_wise = New System.Windows.Forms.Button
+        Me.cmd_amount = New System.Windows.Forms.Button
+        Me.cmd_customer = New System.Windows.Forms.Button
+        Me.cmd_close = New System.Windows.Forms.Button
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.Frm_list = New System.Windows.Forms.GroupBox
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.txt_search = New System.Windows.Forms.TextBox
+        Me.lst_item_code = New System.Windows.Forms.ListBox
+        Me.lbl_error = New System.Windows.Forms.Label
+        Me.txt_grid = New System.Windows.Forms.TextBox
+        Me.Txt_Grid2 = New System.Windows.Forms.TextBox
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.cmb_Voucher = New System.Windows.Forms.ComboBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.txt_voucher_no = New System.Windows.Forms.TextBox
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.dtp_Date = New System.Windows.Forms.DateTimePicker
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.cmb_customer = New System.Windows.Forms.ComboBox
+        Me.Label33 = New System.Windows.Forms.Label
+        Me.ComboBox1 = New System.Windows.Forms.ComboBox
+        Me.BARLABEL = New System.Windows.Forms.Label
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.txt_Address = New System.Windows.Forms.TextBox
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.dtp_expiration_date = New System.Windows.Forms.DateTimePicker
+        Me.Label35 = New System.Windows.Forms.Label
+        Me.cmb_currency = New System.Windows.Forms.ComboBox
+        Me.Label34 = New System.Windows.Forms.Label
+        Me.txt_barread = New System.Windows.Forms.TextBox
+        Me.CMD_READ = New System.Windows.Forms.Button
+        Me.Grid1 = New AxMSFlexGridLib.AxMSFlexGrid
+        Me.cmd_insert = New System.Windows.Forms.Button
+        Me.cmd_remove = New System.Windows.Forms.Button
+        Me.Label15 = New System.Windows.Forms.Label
+        Me.lbl_qty = New System.Windows.Forms.Label
+        Me.Label14 = New System.Windows.Forms.Label
+        Me.lbl_amount = New System.Windows.Forms.Label
+        Me.Grid2 = New AxMSFlexGridLib.AxMSFlexGrid
+        Me.Button13 = New System.Windows.Forms.Button
+        Me.Button12 = New System.Windows.Forms.Button
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.txt_narration = New System.Windows.Forms.TextBox
+        Me.Label13 = New System.Windows.Forms.Label
+        Me.lbl_total = New System.Windows.Forms.Label
+        Me.Label12 = New System.Windows.Forms.Label
+        Me.txt_shipping = New System.Windows.Forms.TextBox
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.txt_customer_name = New System.Windows.Forms.TextBox
+        Me.cmb_Sale_Type = New System.Windows.Forms.ComboBox
+        Me.lbl_serial = New System.Windows.Forms.Label
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox
+        Me.Cmd_Add = New System.Windows.Forms.Button
+        Me.Cmd_Save = New System.Windows.Forms.Button
+        Me.Cmd_Cancel = New System.Windows.Forms.Button
+        Me.Cmd_update = New System.Windows.Forms.Button
+        Me.Cmd_delete = New System.Windows.Forms.Button
+        Me.Cmd_Print = New System.Windows.Forms.Button
+        Me.Cmd_exit = New System.Windows.Forms.Button
+        Me.GroupBox3.SuspendLayout()
+        CType(Me.Grid3, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBox9.SuspendLayout()
+        Me.GroupBox8.SuspendLayout()
+        Me.GroupBox7.SuspendLayout()
+        Me.GroupBox6.SuspendLayout()
+        Me.GroupBox5.SuspendLayout()
+        Me.GroupBox4.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        Me.Frm_list.SuspendLayout()
+        CType(Me.Grid1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Grid2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBox2.SuspendLayout()
+        Me.SuspendLayout()
+        'GroupBox3
+        Me.GroupBox3.Controls.Add(Me.Grid3)
+        Me.GroupBox3.Controls.Add(Me.cmd_back)
+        Me.GroupBox3.Controls.Add(Me.GroupBox9)
+        Me.GroupBox3.Controls.Add(Me.GroupBox8)
+        Me.GroupBox3.Controls.Add(Me.GroupBox7)
+        Me.GroupBox3.Controls.Add(Me.GroupBox6)
+        Me.GroupBox3.Controls.Add(Me.GroupBox5)
+        Me.GroupBox3.Controls.Add(Me.GroupBox4)
+        Me.GroupBox3.BackColor = System.Drawing.SystemColors.ControlLight
+        Me.GroupBox3.Visible = False
+        Me.GroupBox3.Location = New System.Drawing.Point(3, 46)
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.Size = New System.Drawing.Size(916, 535)
+        Me.GroupBox3.TabIndex = 24
+        Me.GroupBox3.TabStop = False
+        'Grid3
+        Me.Grid3.Visible = False
+        Me.Grid3.Location = New System.Drawing.Point(3, 46)
+        Me.Grid3.Name = "Grid3"
+        Me.Grid3.Size = New System.Drawing.Size(908, 440)
+        Me.Grid3.TabIndex = 24
+        'cmd_back
+        Me.cmd_back.Visible = False
+        Me.cmd_back.Location = New System.Drawing.Point(812, 495)
+        Me.cmd_back.Name = "cmd_back"
+        Me.cmd_back.Size = New System.Drawing.Size(95, 29)
+        Me.cmd_back.TabIndex = 25
+        Me.cmd_back.Text = "&Back"
+        'GroupBox9
+        Me.GroupBox9.Controls.Add(Me.Label31)
+        Me.GroupBox9.Controls.Add(Me.Label30)
+        Me.GroupBox9.Controls.Add(Me.TextBox1)
+        Me.GroupBox9.Controls.Add(Me.Label29)
+        Me.GroupBox9.Controls.Add(Me.DateTimePicker4)
+        Me.GroupBox9.Controls.Add(Me.Label28)
+        Me.GroupBox9.Controls.Add(Me.DateTimePicker3)
+        Me.GroupBox9.Controls.Add(Me.Button10)
+        Me.GroupBox9.Controls.Add(Me.Button9)
+        Me.GroupBox9.BackColor = System.Drawing.SystemColors.Control
+        Me.GroupBox9.Visible = False
+        Me.GroupBox9.Location = New System.Drawing.Point(209, 134)
+        Me.GroupBox9.Name = "GroupBox9"
+        Me.GroupBox9.Size = New System.Drawing.Size(508, 261)
+        Me.GroupBox9.TabIndex = 26
+        Me.GroupBox9.TabStop = False
+        'Label31
+        Me.Label31.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label31.Location = New System.Drawing.Point(5, 8)
+        Me.Label31.Name = "Label31"
+        Me.Label31.Size = New System.Drawing.Size(499, 33)
+        Me.Label31.TabIndex = 24
+        Me.Label31.Text = "Item wise Records"
+        'Label30
+        Me.Label30.AutoSize = True
+        Me.Label30.Location = New System.Drawing.Point(120, 68)
+        Me.Label30.Name = "Label30"
+        Me.Label30.Size = New System.Drawing.Size(90, 16)
+        Me.Label30.TabIndex = 25
+        Me.Label30.Text = "Item Code :"
+        'TextBox1
+        Me.TextBox1.Location = New System.Drawing.Point(233, 65)
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New System.Drawing.Size(160, 20)
+        Me.TextBox1.TabIndex = 26
+        'Label29
+        Me.Label29.AutoSize = True
+        Me.Label29.Location = New System.Drawing.Point(120, 98)
+        Me.Label29.Name = "Label29"
+        Me.Label29.Size = New System.Drawing.Size(90, 16)
+        Me.Label29.TabIndex = 27
+        Me.Label29.Text = "From :"
+        'DateTimePicker4
+        Me.DateTimePicker4.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.DateTimePicker4.Location = New System.Drawing.Point(233, 95)
+        Me.DateTimePicker4.Name = "DateTimePicker4"
+        Me.DateTimePicker4.Size = New System.Drawing.Size(128, 20)
+        Me.DateTimePicker4.TabIndex = 28
+        'Label28
+        Me.Label28.AutoSize = True
+        Me.Label28.Location = New System.Drawing.Point(120, 128)
+        Me.Label28.Name = "Label28"
+        Me.Label28.Size = New System.Drawing.Size(90, 16)
+        Me.Label28.TabIndex = 29
+        Me.Label28.Text = "To :"
+        'DateTimePicker3
+        Me.DateTimePicker3.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.DateTimePicker3.Location = New System.Drawing.Point(233, 125)
+        Me.DateTimePicker3.Name = "DateTimePicker3"
+        Me.DateTimePicker3.Size = New System.Drawing.Size(128, 20)
+        Me.DateTimePicker3.TabIndex = 30
+        'Button10
+        Me.Button10.Location = New System.Drawing.Point(133, 199)
+        Me.Button10.Name = "Button10"
+        Me.Button10.Size = New System.Drawing.Size(94, 27)
+        Me.Button10.TabIndex = 31
+        Me.Button10.Text = "&Show"
+        'Button9
+        Me.Button9.Location = New System.Drawing.Point(233, 199)
+        Me.Button9.Name = "Button9"
+        Me.Button9.Size = New System.Drawing.Size(94, 27)
+        Me.Button9.TabIndex = 32
+        Me.Button9.Text = "&Close"
+        'GroupBox8
+        Me.GroupBox8.Controls.Add(Me.Label26)
+        Me.GroupBox8.Controls.Add(Me.Label25)
+        Me.GroupBox8.Controls.Add(Me.TextBox2)
+        Me.GroupBox8.Controls.Add(Me.Label24)
+        Me.GroupBox8.Controls.Add(Me.DateTimePicker1)
+        Me.GroupBox8.Controls.Add(Me.Label27)
+        Me.GroupBox8.Controls.Add(Me.DateTimePicker2)
+        Me.GroupBox8.Controls.Add(Me.Button8)
+        Me.GroupBox8.Controls.Add(Me.Button1)
+        Me.GroupBox8.BackColor = System.Drawing.SystemColors.Control
+        Me.GroupBox8.Visible = False
+        Me.GroupBox8.Location = New System.Drawing.Point(209, 134)
+        Me.GroupBox8.Name = "GroupBox8"
+        Me.GroupBox8.Size = New System.Drawing.Size(508, 261)
+        Me.GroupBox8.TabIndex = 27
+        Me.GroupBox8.TabStop = False
+        'Label26
+        Me.Label26.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label26.Location = New System.Drawing.Point(5, 8)
+        Me.Label26.Name = "Label26"
+        Me.Label26.Size = New System.Drawing.Size(499, 33)
+        Me.Label26.TabIndex = 24
+        Me.Label26.Text = "Account wise Records"
+        'Label25
+        Me.Label25.AutoSize = True
+        Me.Label25.Location = New System.Drawing.Point(120, 68)
+        Me.Label25.Name = "Label25"
+        Me.Label25.Size = New System.Drawing.Size(90, 16)
+        Me.Label25.TabIndex = 25
+        Me.Label25.Text = "Account No. :"
+        'TextBox2
+        Me.TextBox2.Location = New System.Drawing.Point(233, 65)
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.Size = New System.Drawing.Size(160, 20)
+        Me.TextBox2.TabIndex = 26
+        'Label24
+        Me.Label24.AutoSize = True
+        Me.Label24.Location = New System.Drawing.Point(120, 98)
+        Me.Label24.Name = "Label24"
+        Me.Label24.Size = New System.Drawing.Size(90, 16)
+        Me.Label24.TabIndex = 27
+        Me.Label24.Text = "From :"
+        'DateTimePicker1
+        Me.DateTimePicker1.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.DateTimePicker1.Location = New System.Drawing.Point(233, 95)
+        Me.DateTimePicker1.Name = "DateTimePicker1"
+        Me.DateTimePicker1.Size = New System.Drawing.Size(128, 20)
+        Me.DateTimePicker1.TabIndex = 28
+        'Label27
+        Me.Label27.AutoSize = True
+        Me.Label27.Location = New System.Drawing.Point(120, 128)
+        Me.Label27.Name = "Label27"
+        Me.Label27.Size = New System.Drawing.Size(90, 16)
+        Me.Label27.TabIndex = 29
+        Me.Label27.Text = "To :"
+        'DateTimePicker2
+        Me.DateTimePicker2.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.DateTimePicker2.Location = New System.Drawing.Point(233, 125)
+        Me.DateTimePicker2.Name = "DateTimePicker2"
+        Me.DateTimePicker2.Size = New System.Drawing.Size(128, 20)
+        Me.DateTimePicker2.TabIndex = 30
+        'Button8
+        Me.Button8.Location = New System.Drawing.Point(133, 199)
+        Me.Button8.Name = "Button8"
+        Me.Button8.Size = New System.Drawing.Size(94, 27)
+        Me.Button8.TabIndex = 31
+        Me.Button8.Text = "&Show"
+        'Button1
+        Me.Button1.Location = New System.Drawing.Point(233, 199)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(94, 27)
+        Me.Button1.TabIndex = 32
+        Me.Button1.Text = "&Close"
+        'GroupBox7
+        Me.GroupBox7.Controls.Add(Me.Label23)
+        Me.GroupBox7.Controls.Add(Me.Label22)
+        Me.GroupBox7.Controls.Add(Me.txt_amt_from)
+        Me.GroupBox7.Controls.Add(Me.Label21)
+        Me.GroupBox7.Controls.Add(Me.txt_amt_to)
+        Me.GroupBox7.Controls.Add(Me.Button7)
+        Me.GroupBox7.Controls.Add(Me.Button6)
+        Me.GroupBox7.BackColor = System.Drawing.SystemColors.Control
+        Me.GroupBox7.Visible = False
+        Me.GroupBox7.Location = New System.Drawing.Point(209, 134)
+        Me.GroupBox7.Name = "GroupBox7"
+        Me.GroupBox7.Size = New System.Drawing.Size(508, 261)
+        Me.GroupBox7.TabIndex = 28
+        Me.GroupBox7.TabStop = False
+        'Label23
+        Me.Label23.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label23.Location = New System.Drawing.Point(5, 8)
+        Me.Label23.Name = "Label23"
+        Me.Label23.Size = New System.Drawing.Size(499, 33)
+        Me.Label23.TabIndex = 24
+        Me.Label23.Text = "Amount wise Records"
+        'Label22
+        Me.Label22.AutoSize = True
+        Me.Label22.Location = New System.Drawing.Point(140, 101)
+        Me.Label22.Name = "Label22"
+        Me.Label22.Size = New System.Drawing.Size(60, 16)
+        Me.Label22.TabIndex = 25
+        Me.Label22.Text = "From :"
+        'txt_amt_from
+        Me.txt_amt_from.Location = New System.Drawing.Point(224, 98)
+        Me.txt_amt_from.Name = "txt_amt_from"
+        Me.txt_amt_from.Size = New System.Drawing.Size(143, 20)
+        Me.txt_amt_from.TabIndex = 26
+        'Label21
+        Me.Label21.AutoSize = True
+        Me.Label21.Location = New System.Drawing.Point(140, 124)
+        Me.Label21.Name = "Label21"
+        Me.Label21.Size = New System.Drawing.Size(60, 16)
+        Me.Label21.TabIndex = 27
+        Me.Label21.Text = "To :"
+        'txt_amt_to
+        Me.txt_amt_to.Location = New System.Drawing.Point(224, 121)
+        Me.txt_amt_to.Name = "txt_amt_to"
+        Me.txt_amt_to.Size = New System.Drawing.Size(143, 20)
+        Me.txt_amt_to.TabIndex = 28
+        'Button7
+        Me.Button7.Location = New System.Drawing.Point(133, 199)
+        Me.Button7.Name = "Button7"
+        Me.Button7.Size = New System.Drawing.Size(94, 27)
+        Me.Button7.TabIndex = 29
+        Me.Button7.Text = "&Show"
+        'Button6
+        Me.Button6.Location = New System.Drawing.Point(233, 199)
+        Me.Button6.Name = "Button6"
+        Me.Button6.Size = New System.Drawing.Size(94, 27)
+        Me.Button6.TabIndex = 30
+        Me.Button6.Text = "&Close"
+        'GroupBox6
+        Me.GroupBox6.Controls.Add(Me.Label19)
+        Me.GroupBox6.Controls.Add(Me.Label18)
+        Me.GroupBox6.Controls.Add(Me.dtp1)
+        Me.GroupBox6.Controls.Add(Me.Label20)
+        Me.GroupBox6.Controls.Add(Me.DTP2)
+        Me.GroupBox6.Controls.Add(Me.Button5)
+        Me.GroupBox6.Controls.Add(Me.Button4)
+        Me.GroupBox6.BackColor = System.Drawing.SystemColors.Control
+        Me.GroupBox6.Visible = False
+        Me.GroupBox6.Location = New System.Drawing.Point(209, 134)
+        Me.GroupBox6.Name = "GroupBox6"
+        Me.GroupBox6.Size = New System.Drawing.Size(508, 261)
+        Me.GroupBox6.TabIndex = 29
+        Me.GroupBox6.TabStop = False
+        'Label19
+        Me.Label19.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label19.Location = New System.Drawing.Point(5, 8)
+        Me.Label19.Name = "Label19"
+        Me.Label19.Size = New System.Drawing.Size(499, 33)
+        Me.Label19.TabIndex = 24
+        Me.Label19.Text = "Date wise Records"
+        'Label18
+        Me.Label18.AutoSize = True
+        Me.Label18.Location = New System.Drawing.Point(140, 104)
+        Me.Label18.Name = "Label18"
+        Me.Label18.Size = New System.Drawing.Size(60, 16)
+        Me.Label18.TabIndex = 25
+        Me.Label18.Text = "From :"
+        'dtp1
+        Me.dtp1.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dtp1.Location = New System.Drawing.Point(233, 101)
+        Me.dtp1.Name = "dtp1"
+        Me.dtp1.Size = New System.Drawing.Size(128, 20)
+        Me.dtp1.TabIndex = 26
+        'Label20
+        Me.Label20.AutoSize = True
+        Me.Label20.Location = New System.Drawing.Point(140, 130)
+        Me.Label20.Name = "Label20"
+        Me.Label20.Size = New System.Drawing.Size(60, 16)
+        Me.Label20.TabIndex = 27
+        Me.Label20.Text = "To :"
+        'DTP2
+        Me.DTP2.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.DTP2.Location = New System.Drawing.Point(233, 124)
+        Me.DTP2.Name = "DTP2"
+        Me.DTP2.Size = New System.Drawing.Size(128, 20)
+        Me.DTP2.TabIndex = 28
+        'Button5
+        Me.Button5.Location = New System.Drawing.Point(133, 199)
+        Me.Button5.Name = "Button5"
+        Me.Button5.Size = New System.Drawing.Size(94, 27)
+        Me.Button5.TabIndex = 29
+        Me.Button5.Text = "&Show"
+        'Button4
+        Me.Button4.Location = New System.Drawing.Point(233, 199)
+        Me.Button4.Name = "Button4"
+        Me.Button4.Size = New System.Drawing.Size(94, 27)
+        Me.Button4.TabIndex = 30
+        Me.Button4.Text = "&Close"
+        'GroupBox5
+        Me.GroupBox5.Controls.Add(Me.Label16)
+        Me.GroupBox5.Controls.Add(Me.Label17)
+        Me.GroupBox5.Controls.Add(Me.Rpt_voucher)
+        Me.GroupBox5.Controls.Add(Me.Button2)
+        Me.GroupBox5.Controls.Add(Me.Button3)
+        Me.GroupBox5.BackColor = System.Drawing.SystemColors.Control
+        Me.GroupBox5.Visible = False
+        Me.GroupBox5.Location = New System.Drawing.Point(209, 134)
+        Me.GroupBox5.Name = "GroupBox5"
+        Me.GroupBox5.Size = New System.Drawing.Size(508, 261)
+        Me.GroupBox5.TabIndex = 30
+        Me.GroupBox5.TabStop = False
+        'Label16
+        Me.Label16.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label16.Location = New System.Drawing.Point(5, 8)
+        Me.Label16.Name = "Label16"
+        Me.Label16.Size = New System.Drawing.Size(499, 33)
+        Me.Label16.TabIndex = 24
+        Me.Label16.Text = "Voucher wise Records"
+        'Label17
+        Me.Label17.AutoSize = True
+        Me.Label17.Location = New System.Drawing.Point(143, 118)
+        Me.Label17.Name = "Label17"
+        Me.Label17.Size = New System.Drawing.Size(90, 16)
+        Me.Label17.TabIndex = 25
+        Me.Label17.Text = "Voucher No. :"
+        'Rpt_voucher
+        Me.Rpt_voucher.Location = New System.Drawing.Point(237, 115)
+        Me.Rpt_voucher.Name = "Rpt_voucher"
+        Me.Rpt_voucher.Size = New System.Drawing.Size(193, 20)
+        Me.Rpt_voucher.TabIndex = 26
+        'Button2
+        Me.Button2.Location = New System.Drawing.Point(137, 187)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(94, 27)
+        Me.Button2.TabIndex = 27
+        Me.Button2.Text = "&Show"
+        'Button3
+        Me.Button3.Location = New System.Drawing.Point(237, 187)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(94, 27)
+        Me.Button3.TabIndex = 28
+        Me.Button3.Text = "&Close"
+        'GroupBox4
+        Me.GroupBox4.Controls.Add(Me.Label11)
+        Me.GroupBox4.Controls.Add(Me.cmd_orderno)
+        Me.GroupBox4.Controls.Add(Me.cmd_datewise)
+        Me.GroupBox4.Controls.Add(Me.Cmd_item_wise)
+        Me.GroupBox4.Controls.Add(Me.cmd_amount)
+        Me.GroupBox4.Controls.Add(Me.cmd_customer)
+        Me.GroupBox4.Controls.Add(Me.cmd_close)
+        Me.GroupBox4.BackColor = System.Drawing.Color.Silver
+        Me.GroupBox4.Location = New System.Drawing.Point(304, 141)
+        Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.Size = New System.Drawing.Size(303, 251)
+        Me.GroupBox4.TabIndex = 31
+        Me.GroupBox4.TabStop = False
+        'Label11
+        Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label11.Location = New System.Drawing.Point(3, 7)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(296, 33)
+        Me.Label11.TabIndex = 24
+        Me.Label11.Text = "Filter Records"
+        'cmd_orderno
+        Me.cmd_orderno.Location = New System.Drawing.Point(82, 50)
+        Me.cmd_orderno.Name = "cmd_orderno"
+        Me.cmd_orderno.Size = New System.Drawing.Size(137, 31)
+        Me.cmd_orderno.TabIndex = 25
+        Me.cmd_orderno.Text = "&Voucher No. wise"
+        'cmd_datewise
+        Me.cmd_datewise.Location = New System.Drawing.Point(82, 81)
+        Me.cmd_datewise.Name = "cmd_datewise"
+        Me.cmd_datewise.Size = New System.Drawing.Size(137, 31)
+        Me.cmd_datewise.TabIndex = 26
+        Me.cmd_datewise.Text = "&Date wise"
+        'Cmd_item_wise
+        Me.Cmd_item_wise.Location = New System.Drawing.Point(82, 112)
+        Me.Cmd_item_wise.Name = "Cmd_item_wise"
+        Me.Cmd_item_wise.Size = New System.Drawing.Size(137, 31)
+        Me.Cmd_item_wise.TabIndex = 27
+        Me.Cmd_item_wise.Text = "&Item wise"
+        'cmd_amount
+        Me.cmd_amount.Location = New System.Drawing.Point(82, 143)
+        Me.cmd_amount.Name = "cmd_amount"
+        Me.cmd_amount.Size = New System.Drawing.Size(137, 31)
+        Me.cmd_amount.TabIndex = 28
+        Me.cmd_amount.Text = "&Amount wise"
+        'cmd_customer
+        Me.cmd_customer.Visible = False
+        Me.cmd_customer.Location = New System.Drawing.Point(82, 174)
+        Me.cmd_customer.Name = "cmd_customer"
+        Me.cmd_customer.Size = New System.Drawing.Size(137, 31)
+        Me.cmd_customer.TabIndex = 29
+        Me.cmd_customer.Text = "A&ccount wise"
+        'cmd_close
+        Me.cmd_close.Location = New System.Drawing.Point(82, 202)
+        Me.cmd_close.Name = "cmd_close"
+        Me.cmd_close.Size = New System.Drawing.Size(137, 30)
+        Me.cmd_close.TabIndex = 30
+        Me.cmd_close.Text = "C&lose"
+        'GroupBox1
+        Me.GroupBox1.Controls.Add(Me.Frm_list)
+        Me.GroupBox1.Controls.Add(Me.txt_grid)
+        Me.GroupBox1.Controls.Add(Me.Txt_Grid2)
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.Label10)
+        Me.GroupBox1.Controls.Add(Me.cmb_Voucher)
+        Me.GroupBox1.Controls.Add(Me.Label2)
+        Me.GroupBox1.Controls.Add(Me.txt_voucher_no)
+        Me.GroupBox1.Controls.Add(Me.Label3)
+        Me.GroupBox1.Controls.Add(Me.dtp_Date)
+        Me.GroupBox1.Controls.Add(Me.Label4)
+        Me.GroupBox1.Controls.Add(Me.cmb_customer)
+        Me.GroupBox1.Controls.Add(Me.Label33)
+        Me.GroupBox1.Controls.Add(Me.ComboBox1)
+        Me.GroupBox1.Controls.Add(Me.BARLABEL)
+        Me.GroupBox1.Controls.Add(Me.Label6)
+        Me.GroupBox1.Controls.Add(Me.txt_Address)
+        Me.GroupBox1.Controls.Add(Me.Label7)
+        Me.GroupBox1.Controls.Add(Me.dtp_expiration_date)
+        Me.GroupBox1.Controls.Add(Me.Label35)
+        Me.GroupBox1.Controls.Add(Me.cmb_currency)
+        Me.GroupBox1.Controls.Add(Me.Label34)
+        Me.GroupBox1.Controls.Add(Me.txt_barread)
+        Me.GroupBox1.Controls.Add(Me.CMD_READ)
+        Me.GroupBox1.Controls.Add(Me.Grid1)
+        Me.GroupBox1.Controls.Add(Me.cmd_insert)
+        Me.GroupBox1.Controls.Add(Me.cmd_remove)
+        Me.GroupBox1.Controls.Add(Me.Label15)
+        Me.GroupBox1.Controls.Add(Me.lbl_qty)
+        Me.GroupBox1.Controls.Add(Me.Label14)
+        Me.GroupBox1.Controls.Add(Me.lbl_amount)
+        Me.GroupBox1.Controls.Add(Me.Grid2)
+        Me.GroupBox1.Controls.Add(Me.Button13)
+        Me.GroupBox1.Controls.Add(Me.Button12)
+        Me.GroupBox1.Controls.Add(Me.Label8)
+        Me.GroupBox1.Controls.Add(Me.txt_narration)
+        Me.GroupBox1.Controls.Add(Me.Label13)
+        Me.GroupBox1.Controls.Add(Me.lbl_total)
+        Me.GroupBox1.Controls.Add(Me.Label12)
+        Me.GroupBox1.Controls.Add(Me.txt_shipping)
+        Me.GroupBox1.Controls.Add(Me.Label5)
+        Me.GroupBox1.Controls.Add(Me.txt_customer_name)
+        Me.GroupBox1.Controls.Add(Me.cmb_Sale_Type)
+        Me.GroupBox1.Controls.Add(Me.lbl_serial)
+        Me.GroupBox1.BackColor = System.Drawing.Color.FromArgb(CType(CType(216, Byte), Integer), CType(CType(228, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.GroupBox1.Location = New System.Drawing.Point(0, -6)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(922, 533)
+        Me.GroupBox1.TabIndex = 25
+        Me.GroupBox1.TabStop = False
+        'Frm_list
+        Me.Frm_list.Controls.Add(Me.Label9)
+        Me.Frm_list.Controls.Add(Me.txt_search)
+        Me.Frm_list.Controls.Add(Me.lst_item_code)
+        Me.Frm_list.Controls.Add(Me.lbl_error)
+        Me.Frm_list.BackColor = System.Drawing.Color.Cyan
+        Me.Frm_list.Visible = False
+        Me.Frm_list.Location = New System.Drawing.Point(201, 110)
+        Me.Frm_list.Name = "Frm_list"
+        Me.Frm_list.Size = New System.Drawing.Size(437, 365)
+        Me.Frm_list.TabIndex = 24
+        Me.Frm_list.TabStop = False
+        'Label9
+        Me.Label9.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label9.Location = New System.Drawing.Point(3, 8)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(431, 22)
+        Me.Label9.TabIndex = 24
+        Me.Label9.Text = "Select an Item"
+        'txt_search
+        Me.txt_search.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txt_search.Location = New System.Drawing.Point(3, 30)
+        Me.txt_search.Name = "txt_search"
+        Me.txt_search.Size = New System.Drawing.Size(431, 20)
+        Me.txt_search.TabIndex = 25
+        'lst_item_code
+        Me.lst_item_code.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lst_item_code.FormattingEnabled = True
+        Me.lst_item_code.Location = New System.Drawing.Point(3, 52)
+        Me.lst_item_code.Name = "lst_item_code"
+        Me.lst_item_code.Size = New System.Drawing.Size(431, 290)
+        Me.lst_item_code.TabIndex = 26
+        'lbl_error
+        Me.lbl_error.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lbl_error.Visible = False
+        Me.lbl_error.ForeColor = System.Drawing.Color.Red
+        Me.lbl_error.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lbl_error.Location = New System.Drawing.Point(3, 343)
+        Me.lbl_error.Name = "lbl_error"
+        Me.lbl_error.Size = New System.Drawing.Size(431, 20)
+        Me.lbl_error.TabIndex = 27
+        Me.lbl_error.Text = "Not in the list"
+        'txt_grid
+        Me.txt_grid.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txt_grid.Visible = False
+        Me.txt_grid.MaxLength = 9
+        Me.txt_grid.Location = New System.Drawing.Point(86, 172)
+        Me.txt_grid.Name = "txt_grid"
+        Me.txt_grid.Size = New System.Drawing.Size(75, 20)
+        Me.txt_grid.TabIndex = 25
+        'Txt_Grid2
+        Me.Txt_Grid2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Txt_Grid2.Visible = False
+        Me.Txt_Grid2.MaxLength = 9
+        Me.Txt_Grid2.Location = New System.Drawing.Point(86, 200)
+        Me.Txt_Grid2.Name = "Txt_Grid2"
+        Me.Txt_Grid2.Size = New System.Drawing.Size(75, 20)
+        Me.Txt_Grid2.TabIndex = 26
+        'Label1
+        Me.Label1.Font = New System.Drawing.Font("Times New Roman", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.BackColor = System.Drawing.Color.FromArgb(CType(CType(157, Byte), Integer), CType(CType(185, Byte), Integer), CType(CType(235, Byte), Integer))
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label1.Location = New System.Drawing.Point(-2, 6)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(926, 44)
+        Me.Label1.TabIndex = 27
+        Me.Label1.Text = "Material In"
+        'Label10
+        Me.Label10.AutoSize = True
+        Me.Label10.Location = New System.Drawing.Point(19, 58)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(100, 16)
+        Me.Label10.TabIndex = 28
+        Me.Label10.Text = "Voucher Type :"
+        'cmb_Voucher
+        Me.cmb_Voucher.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmb_Voucher.FormattingEnabled = True
+        Me.cmb_Voucher.Location = New System.Drawing.Point(127, 55)
+        Me.cmb_Voucher.Name = "cmb_Voucher"
+        Me.cmb_Voucher.Size = New System.Drawing.Size(205, 21)
+        Me.cmb_Voucher.TabIndex = 0
+        'Label2
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(19, 82)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(100, 16)
+        Me.Label2.TabIndex = 29
+        Me.Label2.Text = "Voucher No. :"
+        'txt_voucher_no
+        Me.txt_voucher_no.MaxLength = 15
+        Me.txt_voucher_no.Location = New System.Drawing.Point(127, 79)
+        Me.txt_voucher_no.Name = "txt_voucher_no"
+        Me.txt_voucher_no.Size = New System.Drawing.Size(205, 20)
+        Me.txt_voucher_no.TabIndex = 1
+        'Label3
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(19, 106)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(100, 16)
+        Me.Label3.TabIndex = 30
+        Me.Label3.Text = "Date :"
+        'dtp_Date
+        Me.dtp_Date.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dtp_Date.Location = New System.Drawing.Point(127, 103)
+        Me.dtp_Date.Name = "dtp_Date"
+        Me.dtp_Date.Size = New System.Drawing.Size(205, 20)
+        Me.dtp_Date.TabIndex = 2
+        'Label4
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(19, 130)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(100, 16)
+        Me.Label4.TabIndex = 31
+        Me.Label4.Text = "Receive From :"
+        'cmb_customer
+        Me.cmb_customer.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmb_customer.FormattingEnabled = True
+        Me.cmb_customer.Location = New System.Drawing.Point(127, 127)
+        Me.cmb_customer.Name = "cmb_customer"
+        Me.cmb_customer.Size = New System.Drawing.Size(205, 21)
+        Me.cmb_customer.TabIndex = 3
+        'Label33
+        Me.Label33.AutoSize = True
+        Me.Label33.Location = New System.Drawing.Point(338, 130)
+        Me.Label33.Name = "Label33"
+        Me.Label33.Size = New System.Drawing.Size(100, 16)
+        Me.Label33.TabIndex = 32
+        Me.Label33.Text = "Receive To :"
+        'ComboBox1
+        Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox1.FormattingEnabled = True
+        Me.ComboBox1.Location = New System.Drawing.Point(436, 127)
+        Me.ComboBox1.Name = "ComboBox1"
+        Me.ComboBox1.Size = New System.Drawing.Size(170, 21)
+        Me.ComboBox1.TabIndex = 4
+        'BARLABEL
+        Me.BARLABEL.BackColor = System.Drawing.Color.White
+        Me.BARLABEL.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.BARLABEL.Visible = False
+        Me.BARLABEL.Location = New System.Drawing.Point(338, 55)
+        Me.BARLABEL.Name = "BARLABEL"
+        Me.BARLABEL.Size = New System.Drawing.Size(268, 68)
+        Me.BARLABEL.TabIndex = 33
+        'Label6
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(621, 58)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(80, 16)
+        Me.Label6.TabIndex = 34
+        Me.Label6.Text = "Address :"
+        'txt_Address
+        Me.txt_Address.MaxLength = 255
+        Me.txt_Address.Location = New System.Drawing.Point(710, 55)
+        Me.txt_Address.Name = "txt_Address"
+        Me.txt_Address.Size = New System.Drawing.Size(191, 20)
+        Me.txt_Address.TabIndex = 5
+        'Label7
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(621, 82)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(80, 16)
+        Me.Label7.TabIndex = 35
+        Me.Label7.Text = "Expiry Date :"
+        'dtp_expiration_date
+        Me.dtp_expiration_date.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dtp_expiration_date.Location = New System.Drawing.Point(710, 79)
+        Me.dtp_expiration_date.Name = "dtp_expiration_date"
+        Me.dtp_expiration_date.Size = New System.Drawing.Size(191, 20)
+        Me.dtp_expiration_date.TabIndex = 6
+        'Label35
+        Me.Label35.AutoSize = True
+        Me.Label35.Location = New System.Drawing.Point(621, 106)
+        Me.Label35.Name = "Label35"
+        Me.Label35.Size = New System.Drawing.Size(80, 16)
+        Me.Label35.TabIndex = 36
+        Me.Label35.Text = "Currency :"
+        'cmb_currency
+        Me.cmb_currency.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmb_currency.FormattingEnabled = True
+        Me.cmb_currency.Location = New System.Drawing.Point(710, 103)
+        Me.cmb_currency.Name = "cmb_currency"
+        Me.cmb_currency.Size = New System.Drawing.Size(191, 21)
+        Me.cmb_currency.TabIndex = 7
+        'Label34
+        Me.Label34.AutoSize = True
+        Me.Label34.Location = New System.Drawing.Point(621, 130)
+        Me.Label34.Name = "Label34"
+        Me.Label34.Size = New System.Drawing.Size(80, 16)
+        Me.Label34.TabIndex = 37
+        Me.Label34.Text = "Barcode :"
+        'txt_barread
+        Me.txt_barread.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txt_barread.MaxLength = 15
+        Me.txt_barread.Location = New System.Drawing.Point(710, 127)
+        Me.txt_barread.Name = "txt_barread"
+        Me.txt_barread.Size = New System.Drawing.Size(125, 20)
+        Me.txt_barread.TabIndex = 8
+        'CMD_READ
+        Me.CMD_READ.Location = New System.Drawing.Point(836, 125)
+        Me.CMD_READ.Name = "CMD_READ"
+        Me.CMD_READ.Size = New System.Drawing.Size(65, 23)
+        Me.CMD_READ.TabIndex = 9
+        Me.CMD_READ.Text = "&Read"
+        'Grid1
+        Me.Grid1.Location = New System.Drawing.Point(16, 155)
+        Me.Grid1.Name = "Grid1"
+        Me.Grid1.Size = New System.Drawing.Size(884, 190)
+        Me.Grid1.TabIndex = 10
+        'cmd_insert
+        Me.cmd_insert.Location = New System.Drawing.Point(16, 347)
+        Me.cmd_insert.Name = "cmd_insert"
+        Me.cmd_insert.Size = New System.Drawing.Size(94, 26)
+        Me.cmd_insert.TabIndex = 11
+        Me.cmd_insert.Text = "&Insert Row"
+        'cmd_remove
+        Me.cmd_remove.ForeColor = System.Drawing.Color.Red
+        Me.cmd_remove.Location = New System.Drawing.Point(110, 347)
+        Me.cmd_remove.Name = "cmd_remove"
+        Me.cmd_remove.Size = New System.Drawing.Size(96, 26)
+        Me.cmd_remove.TabIndex = 12
+        Me.cmd_remove.Text = "&Remove Row"
+        'Label15
+        Me.Label15.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label15.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.Label15.Location = New System.Drawing.Point(433, 347)
+        Me.Label15.Name = "Label15"
+        Me.Label15.Size = New System.Drawing.Size(80, 23)
+        Me.Label15.TabIndex = 38
+        Me.Label15.Text = "Total Qty :"
+        'lbl_qty
+        Me.lbl_qty.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lbl_qty.BackColor = System.Drawing.SystemColors.Menu
+        Me.lbl_qty.Location = New System.Drawing.Point(513, 347)
+        Me.lbl_qty.Name = "lbl_qty"
+        Me.lbl_qty.Size = New System.Drawing.Size(100, 23)
+        Me.lbl_qty.TabIndex = 39
+        'Label14
+        Me.Label14.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label14.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.Label14.Location = New System.Drawing.Point(613, 347)
+        Me.Label14.Name = "Label14"
+        Me.Label14.Size = New System.Drawing.Size(70, 23)
+        Me.Label14.TabIndex = 40
+        Me.Label14.Text = "Amount :"
+        'lbl_amount
+        Me.lbl_amount.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lbl_amount.BackColor = System.Drawing.SystemColors.Menu
+        Me.lbl_amount.Location = New System.Drawing.Point(683, 347)
+        Me.lbl_amount.Name = "lbl_amount"
+        Me.lbl_amount.Size = New System.Drawing.Size(217, 23)
+        Me.lbl_amount.TabIndex = 41
+        'Grid2
+        Me.Grid2.Location = New System.Drawing.Point(16, 378)
+        Me.Grid2.Name = "Grid2"
+        Me.Grid2.Size = New System.Drawing.Size(480, 100)
+        Me.Grid2.TabIndex = 13
+        'Button13
+        Me.Button13.Location = New System.Drawing.Point(16, 480)
+        Me.Button13.Name = "Button13"
+        Me.Button13.Size = New System.Drawing.Size(94, 26)
+        Me.Button13.TabIndex = 14
+        Me.Button13.Text = "I&nsert Row"
+        'Button12
+        Me.Button12.ForeColor = System.Drawing.Color.Red
+        Me.Button12.Location = New System.Drawing.Point(110, 480)
+        Me.Button12.Name = "Button12"
+        Me.Button12.Size = New System.Drawing.Size(96, 26)
+        Me.Button12.TabIndex = 15
+        Me.Button12.Text = "Re&move Row"
+        'Label8
+        Me.Label8.AutoSize = True
+        Me.Label8.Location = New System.Drawing.Point(510, 381)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(80, 16)
+        Me.Label8.TabIndex = 42
+        Me.Label8.Text = "Narration :"
+        'txt_narration
+        Me.txt_narration.MaxLength = 255
+        Me.txt_narration.Multiline = True
+        Me.txt_narration.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.txt_narration.Location = New System.Drawing.Point(600, 378)
+        Me.txt_narration.Name = "txt_narration"
+        Me.txt_narration.Size = New System.Drawing.Size(300, 60)
+        Me.txt_narration.TabIndex = 16
+        'Label13
+        Me.Label13.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label13.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.Label13.Location = New System.Drawing.Point(613, 480)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Size = New System.Drawing.Size(88, 23)
+        Me.Label13.TabIndex = 43
+        Me.Label13.Text = "Grand Total :"
+        'lbl_total
+        Me.lbl_total.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lbl_total.BackColor = System.Drawing.Color.White
+        Me.lbl_total.Location = New System.Drawing.Point(701, 480)
+        Me.lbl_total.Name = "lbl_total"
+        Me.lbl_total.Size = New System.Drawing.Size(199, 23)
+        Me.lbl_total.TabIndex = 44
+        'Label12
+        Me.Label12.Visible = False
+        Me.Label12.Location = New System.Drawing.Point(433, 480)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(80, 23)
+        Me.Label12.TabIndex = 45
+        Me.Label12.Text = "Shipping :"
+        'txt_shipping
+        Me.txt_shipping.Visible = False
+        Me.txt_shipping.Location = New System.Drawing.Point(513, 480)
+        Me.txt_shipping.Name = "txt_shipping"
+        Me.txt_shipping.Size = New System.Drawing.Size(100, 20)
+        Me.txt_shipping.TabIndex = 46
+        'Label5
+        Me.Label5.Visible = False
+        Me.Label5.Location = New System.Drawing.Point(19, 154)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(100, 16)
+        Me.Label5.TabIndex = 47
+        Me.Label5.Text = "Name :"
+        'txt_customer_name
+        Me.txt_customer_name.Visible = False
+        Me.txt_customer_name.Location = New System.Drawing.Point(127, 151)
+        Me.txt_customer_name.Name = "txt_customer_name"
+        Me.txt_customer_name.Size = New System.Drawing.Size(205, 20)
+        Me.txt_customer_name.TabIndex = 48
+        'cmb_Sale_Type
+        Me.cmb_Sale_Type.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmb_Sale_Type.FormattingEnabled = True
+        Me.cmb_Sale_Type.Visible = False
+        Me.cmb_Sale_Type.Location = New System.Drawing.Point(436, 151)
+        Me.cmb_Sale_Type.Name = "cmb_Sale_Type"
+        Me.cmb_Sale_Type.Size = New System.Drawing.Size(170, 21)
+        Me.cmb_Sale_Type.TabIndex = 49
+        'lbl_serial
+        Me.lbl_serial.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lbl_serial.Visible = False
+        Me.lbl_serial.Location = New System.Drawing.Point(16, 29)
+        Me.lbl_serial.Name = "lbl_serial"
+        Me.lbl_serial.Size = New System.Drawing.Size(91, 21)
+        Me.lbl_serial.TabIndex = 50
+        'GroupBox2
+        Me.GroupBox2.Controls.Add(Me.Cmd_Add)
+        Me.GroupBox2.Controls.Add(Me.Cmd_Save)
+        Me.GroupBox2.Controls.Add(Me.Cmd_Cancel)
+        Me.GroupBox2.Controls.Add(Me.Cmd_update)
+        Me.GroupBox2.Controls.Add(Me.Cmd_delete)
+        Me.GroupBox2.Controls.Add(Me.Cmd_Print)
+        Me.GroupBox2.Controls.Add(Me.Cmd_exit)
+        Me.GroupBox2.BackColor = System.Drawing.Color.FromArgb(CType(CType(157, Byte), Integer), CType(CType(185, Byte), Integer), CType(CType(235, Byte), Integer))
+        Me.GroupBox2.Location = New System.Drawing.Point(0, 523)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Size = New System.Drawing.Size(922, 65)
+        Me.GroupBox2.TabIndex = 26
+        Me.GroupBox2.TabStop = False
+        'Cmd_Add
+        Me.Cmd_Add.Location = New System.Drawing.Point(29, 19)
+        Me.Cmd_Add.Name = "Cmd_Add"
+        Me.Cmd_Add.Size = New System.Drawing.Size(103, 32)
+        Me.Cmd_Add.TabIndex = 17
+        Me.Cmd_Add.Text = "&Add"
+        'Cmd_Save
+        Me.Cmd_Save.Location = New System.Drawing.Point(155, 19)
+        Me.Cmd_Save.Name = "Cmd_Save"
+        Me.Cmd_Save.Size = New System.Drawing.Size(103, 32)
+        Me.Cmd_Save.TabIndex = 18
+        Me.Cmd_Save.Text = "&Save"
+        'Cmd_Cancel
+        Me.Cmd_Cancel.Location = New System.Drawing.Point(281, 19)
+        Me.Cmd_Cancel.Name = "Cmd_Cancel"
+        Me.Cmd_Cancel.Size = New System.Drawing.Size(103, 32)
+        Me.Cmd_Cancel.TabIndex = 19
+        Me.Cmd_Cancel.Text = "&Cancel"
+        'Cmd_update
+        Me.Cmd_update.Location = New System.Drawing.Point(407, 19)
+        Me.Cmd_update.Name = "Cmd_update"
+        Me.Cmd_update.Size = New System.Drawing.Size(103, 32)
+        Me.Cmd_update.TabIndex = 20
+        Me.Cmd_update.Text = "&Edit"
+        'Cmd_delete
+        Me.Cmd_delete.Location = New System.Drawing.Point(533, 19)
+        Me.Cmd_delete.Name = "Cmd_delete"
+        Me.Cmd_delete.Size = New System.Drawing.Size(103, 32)
+        Me.Cmd_delete.TabIndex = 21
+        Me.Cmd_delete.Text = "&Delete"
+        'Cmd_Print
+        Me.Cmd_Print.Location = New System.Drawing.Point(659, 19)
+        Me.Cmd_Print.Name = "Cmd_Print"
+        Me.Cmd_Print.Size = New System.Drawing.Size(103, 32)
+        Me.Cmd_Print.TabIndex = 22
+        Me.Cmd_Print.Text = "&Print"
+        'Cmd_exit
+        Me.Cmd_exit.Location = New System.Drawing.Point(785, 19)
+        Me.Cmd_exit.Name = "Cmd_exit"
+        Me.Cmd_exit.Size = New System.Drawing.Size(103, 32)
+        Me.Cmd_exit.TabIndex = 23
+        Me.Cmd_exit.Text = "E&xit"
+        'Frm_stock_in
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(922, 587)
+        Me.Controls.Add(Me.GroupBox3)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.GroupBox2)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "Frm_stock_in"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Material In"
+        Me.GroupBox2.ResumeLayout(False)
+        CType(Me.Grid2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Grid1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Frm_list.ResumeLayout(False)
+        Me.Frm_list.PerformLayout()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.GroupBox4.ResumeLayout(False)
+        Me.GroupBox4.PerformLayout()
+        Me.GroupBox5.ResumeLayout(False)
+        Me.GroupBox5.PerformLayout()
+        Me.GroupBox6.ResumeLayout(False)
+        Me.GroupBox6.PerformLayout()
+        Me.GroupBox7.ResumeLayout(False)
+        Me.GroupBox7.PerformLayout()
+        Me.GroupBox8.ResumeLayout(False)
+        Me.GroupBox8.PerformLayout()
+        Me.GroupBox9.ResumeLayout(False)
+        Me.GroupBox9.PerformLayout()
+        CType(Me.Grid3, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBox3.ResumeLayout(False)
+        Me.ResumeLayout(False)
+    End Sub
 
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
@@ -79,4 +1107,20 @@ Partial Class Frm_stock_in
     Friend WithEvents Button9 As System.Windows.Forms.Button
     Friend WithEvents Button10 As System.Windows.Forms.Button
     Friend WithEvents cmd_close As System.Windows.Forms.Button
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
 End Class
