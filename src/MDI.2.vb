@@ -434,6 +434,7 @@ Partial Public Class MDI
         Frm_Sales_Return.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
         Frm_Sales_Return.Show()    'Display the form.
         Frm_Sales_Return.Refresh()
+    End Sub
     Private Sub PurchaseOrderMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseOrderMenu.Click
         Frm_Purchase.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
         Frm_Purchase.Show()    'Display the form.
