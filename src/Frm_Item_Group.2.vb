@@ -7,21 +7,21 @@ Partial Public Class Frm_Item_Group
     Friend WithEvents BARCA As System.Windows.Forms.Label
     Friend WithEvents BARVALUE As System.Windows.Forms.Label
 
-    Private Sub TextBox1_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox1_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox1.TextChanged
         ''Handles the Text changed Event to display in the respective Symbology(E.g Code39 /UPC)
         SETBarcode(Me.Symbology, TextBox1, bARCODE, Me)
         BARVALUE.Text = Me.TextBox1.Text
     End Sub
 
-    Private Sub TextBox2_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox2_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyDown
         sendKeyss(e)
     End Sub
 
-    Private Sub TextBox2_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub TextBox2_TextChanged(sender As Object, e As System.EventArgs) Handles TextBox2.TextChanged
         BARCA.Text = TextBox2.Text
     End Sub
 
-    Private Sub Cmd_Print_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Cmd_Print_Click(sender As System.Object, e As System.EventArgs) Handles Cmd_Print.Click
         Dim Company_Address, CompanyName, ITEMREF, BACOLOR, ITEMAAME, Unit, Group, Compan As String
         Dim MRP, PURPRICE, DEVCODE, SALES As String
         ' An enabled Save button marks the record as unsaved. Answering No moves focus to Save and
@@ -139,7 +139,7 @@ Partial Public Class Frm_Item_Group
         End If
     End Sub
 
-    Private Sub ComboBox1_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox1_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles ComboBox1.KeyDown
         sendKeyss(e)
     End Sub
 
@@ -147,7 +147,7 @@ Partial Public Class Frm_Item_Group
 
     End Sub
 
-    Private Sub ComboBox1_KeyDown1(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox1_KeyDown1(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles ComboBox2.KeyDown
         sendKeyss(e)
     End Sub
 
@@ -167,23 +167,23 @@ Partial Public Class Frm_Item_Group
 
     End Sub
 
-    Private Sub Button1_Click_1(sender As System.Object, e As System.EventArgs)
+    Private Sub Button1_Click_1(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         Frm_Item_Group_Creation.MdiParent = MDI
         Frm_Item_Group_Creation.Show()
         Frm_Item_Group_Creation.Refresh()
     End Sub
 
-    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
         Frm_Unit.MdiParent = MDI
         Frm_Unit.Show()
         Frm_Unit.Refresh()
     End Sub
 
-    Private Sub Button3_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
         Cmd_update_Click(Cmd_update, e)
     End Sub
 
-    Private Sub ComboBox2_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ComboBox2_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         ' An empty parent clears the group list without querying.
         If ComboBox2.Text = "" Then
             Me.txt_item_group.Items.Clear()
