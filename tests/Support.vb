@@ -1,0 +1,104 @@
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>
+''' What the tests share: a company of their own, made as Open Company leaves one (str_path at its
+''' folder, logged in as the administrator), and a user at the keyboard who answers the program's
+''' message boxes and dialogs as they come. The tests start behind the trial dialog.
+''' </summary>
+Public Module Support
+    ''' <summary>
+    ''' Makes a company folder holding a copy of the blank company database and opens it as the
+    ''' welcome screen's Open Company does; returns the folder.
+    ''' </summary>
+    Public Function OpenNewCompany() As String
+        Dim folder As String = "T" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Directory.CreateDirectory(Path.Combine(Application.StartupPath, folder))
+        File.Copy(Path.Combine(Application.StartupPath, "Blank", "Fineaccounts.mdb"), Path.Combine(Application.StartupPath, folder, "Fineaccounts.mdb"))
+        OpenCompany(Application.StartupPath & "\" & folder)
+        Return str_path
+    End Function
+
+    Public Sub OpenCompany(ByVal folder As String)
+        Conn.Close()
+        str_path = folder
+        OpenConnection()
+        Com_UserID = "admin"
+    End Sub
+
+    ''' <summary>The rows a query gives, read through the program's connection.</summary>
+    Public Function Rows(ByVal sql As String) As DataTable
+        OpenConnection()
+        Dim t As New DataTable
+        Using a As New Odbc.OdbcDataAdapter(sql, Conn)
+            a.Fill(t)
+        End Using
+        Return t
+    End Function
+
+    Public Function Scalar(ByVal sql As String) As Object
+        Dim t As DataTable = Rows(sql)
+        Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
+    End Function
+End Module
+
+''' <summary>
+''' A user at the keyboard. While it lives, each modal window that opens is answered by the next
+''' reply in line: a String presses the message-box button of that caption ("OK", "Yes", "No"), an
+''' Action(Of Form) works a dialog form. The texts of the message boxes are kept in Messages. A
+''' message box with no reply left is pressed OK (or its first button), so a test never hangs.
+''' </summary>
+Public Class User
+    Implements IDisposable
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly Replies As New Queue(Of Object)
+    Private ReadOnly Seen As New HashSet(Of Form)
+    Private WithEvents Clock As New Timer With {.Interval = 40}
+
+    Public Sub New(ByVal ParamArray replies() As Object)
+        For Each r As Object In replies
+            Me.Replies.Enqueue(r)
+        Next
+        Clock.Start()
+    End Sub
+
+    Public Sub Reply(ByVal r As Object)
+        Replies.Enqueue(r)
+    End Sub
+
+    Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
+        For Each f As Form In New ArrayList(Application.OpenForms)
+            If f.Modal AndAlso f.Visible AndAlso Not Seen.Contains(f) Then
+                Seen.Add(f)
+                Clock.Stop()
+                Try
+                    Answer(f)
+                Finally
+                    Clock.Start()
+                End Try
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Sub Answer(ByVal f As Form)
+        Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If text IsNot Nothing Then
+            Messages.Add(CStr(text.GetValue(f)))
+            Dim caption As String = If(Replies.Count > 0 AndAlso TypeOf Replies.Peek() Is String, CStr(Replies.Dequeue()), "OK")
+            Dim buttons = f.Controls.OfType(Of Button)().ToList()
+            Dim b As Button = buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = caption)
+            If b Is Nothing Then b = buttons.First()
+            b.PerformClick()
+        ElseIf Replies.Count > 0 AndAlso TypeOf Replies.Peek() Is Action(Of Form) Then
+            CType(Replies.Dequeue(), Action(Of Form))(f)
+        Else
+            f.Close()
+        End If
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Clock.Stop()
+        Clock.Dispose()
+    End Sub
+End Class
