@@ -202,6 +202,9 @@ Button_Err:
     End Sub
 
     Private Sub cmb_customer_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_customer.SelectedIndexChanged
+        ' Show_Record sets cmb_customer.Text while still reading its order through Reader, so it
+        ' gets its reader back at the end.
+        Dim Caller As OdbcDataReader = Reader
         OpenConnection()
         SQL = "Select * From Account_Creation where Account_No = ?"
         Cmd = New OdbcCommand(SQL, Conn)
@@ -214,6 +217,7 @@ Button_Err:
             txt_customer_name.Text = ""
             txt_Address.Text = ""
         End If
+        Reader = Caller
     End Sub
 
     Private Sub txt_Address_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_Address.KeyDown

@@ -1040,22 +1040,22 @@ Partial Class Frm_Purchase
         '
         Me.Grid2.Location = New System.Drawing.Point(10, 412)
         Me.Grid2.Name = "Grid2"
-        Me.Grid2.Size = New System.Drawing.Size(520, 115)
+        Me.Grid2.Size = New System.Drawing.Size(505, 115)
         Me.Grid2.TabIndex = 36
         '
         'Button12
         '
-        Me.Button12.Location = New System.Drawing.Point(535, 412)
+        Me.Button12.Location = New System.Drawing.Point(520, 412)
         Me.Button12.Name = "Button12"
-        Me.Button12.Size = New System.Drawing.Size(90, 26)
+        Me.Button12.Size = New System.Drawing.Size(105, 26)
         Me.Button12.TabIndex = 37
         Me.Button12.Text = "Insert &Sundry"
         '
         'Button11
         '
-        Me.Button11.Location = New System.Drawing.Point(535, 440)
+        Me.Button11.Location = New System.Drawing.Point(520, 440)
         Me.Button11.Name = "Button11"
-        Me.Button11.Size = New System.Drawing.Size(90, 26)
+        Me.Button11.Size = New System.Drawing.Size(105, 26)
         Me.Button11.TabIndex = 38
         Me.Button11.Text = "Remove S&undry"
         '

@@ -371,6 +371,15 @@ err_:
             SQL = "Delete from Purchase_Order_Master where s_no = " & Val(lbl_serial.Text) & ""
             Cmd = New OdbcCommand(SQL, Conn)
             Cmd.ExecuteReader()
+            ' The order's lines and sundries go with it.
+            SQL = "Delete from Purchase_Order_Details where s_no = ?"
+            Cmd = New OdbcCommand(SQL, Conn)
+            Cmd.Parameters.AddWithValue("@s_no", Val(lbl_serial.Text))
+            Cmd.ExecuteNonQuery()
+            SQL = "Delete from Purchase_Tax_Details where s_no = ?"
+            Cmd = New OdbcCommand(SQL, Conn)
+            Cmd.Parameters.AddWithValue("@s_no", Val(lbl_serial.Text))
+            Cmd.ExecuteNonQuery()
 
             ' Cancel is run afterwards to reset the form once the order is gone.
             Call Cmd_Cancel_Click(Cmd_Cancel, New System.EventArgs())

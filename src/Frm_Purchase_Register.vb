@@ -273,6 +273,9 @@ Button_Err:
     End Sub
 
     Private Sub cmb_customer_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_customer.SelectedIndexChanged
+        ' Show_Record and the voucher loads set cmb_customer.Text while still reading their own
+        ' record through Reader, so they get their reader back at the end.
+        Dim Caller As Odbc.OdbcDataReader = Reader
         OpenConnection()
         SQL = "Select * From Account_Creation where Account_No = ?"
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
@@ -291,6 +294,7 @@ Button_Err:
             txt_customer_name.Text = ""
             txt_Address.Text = ""
         End If
+        Reader = Caller
     End Sub
 
     Private Sub txt_Address_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_Address.KeyDown

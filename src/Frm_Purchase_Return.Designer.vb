@@ -1058,22 +1058,22 @@ Partial Class Frm_Purchase_Return
         '
         Me.Grid2.Location = New System.Drawing.Point(10, 412)
         Me.Grid2.Name = "Grid2"
-        Me.Grid2.Size = New System.Drawing.Size(520, 115)
+        Me.Grid2.Size = New System.Drawing.Size(505, 115)
         Me.Grid2.TabIndex = 37
         '
         'Button13
         '
-        Me.Button13.Location = New System.Drawing.Point(535, 412)
+        Me.Button13.Location = New System.Drawing.Point(520, 412)
         Me.Button13.Name = "Button13"
-        Me.Button13.Size = New System.Drawing.Size(90, 26)
+        Me.Button13.Size = New System.Drawing.Size(105, 26)
         Me.Button13.TabIndex = 38
         Me.Button13.Text = "Insert &Sundry"
         '
         'Button12
         '
-        Me.Button12.Location = New System.Drawing.Point(535, 440)
+        Me.Button12.Location = New System.Drawing.Point(520, 440)
         Me.Button12.Name = "Button12"
-        Me.Button12.Size = New System.Drawing.Size(90, 26)
+        Me.Button12.Size = New System.Drawing.Size(105, 26)
         Me.Button12.TabIndex = 39
         Me.Button12.Text = "Remove S&undry"
         '

@@ -263,6 +263,9 @@ ErrorHandler:
     End Sub
 
     Private Sub cmb_customer_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_customer.SelectedIndexChanged
+        ' Show_Record and the voucher loads set cmb_customer.Text while still reading their own
+        ' record through Reader, so they get their reader back at the end.
+        Dim Caller As Odbc.OdbcDataReader = Reader
         OpenConnection()
         SQL = "Select * From Account_Creation where Account_No = ?"
         Cmd = New OdbcCommand(SQL, Conn)
@@ -277,6 +280,7 @@ ErrorHandler:
             txt_customer_name.Text = ""
             txt_Address.Text = ""
         End If
+        Reader = Caller
     End Sub
 
 
