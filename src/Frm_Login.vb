@@ -55,6 +55,7 @@ Public Class Frm_Login
         str_path = Application.StartupPath & "\" & Grid1.TextMatrix(Grid1.Row, 3)
         Conn.Close()
         Me.Opacity = 0
+        Frm_Verify.Label6.Text = Str_Company_ID
         Frm_Verify.ShowDialog(Me)
     End Sub
 

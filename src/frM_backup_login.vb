@@ -27,10 +27,9 @@ Public Class frM_backup_login
     End Sub
 
     ''' <summary>
-    ''' Opened from the welcome screen's Backup, it closes the login behind it too, which brings
-    ''' back the company list.
+    ''' Opened from the welcome screen's Backup, it brings back the login it hid.
     ''' </summary>
     Private Sub frM_backup_login_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Me.Modal Then Frm_Verify_Removec.Close()
+        If Me.Modal Then Frm_Verify_Removec.Opacity = 100
     End Sub
 End Class

@@ -36,6 +36,16 @@ Public Module Support
         Return t
     End Function
 
+    ''' <summary>
+    ''' Puts away every window a test left open. Dispose, not Close: the licence forms end the
+    ''' program when they are closed unregistered.
+    ''' </summary>
+    Public Sub DisposeForms()
+        For Each f As Form In New ArrayList(Application.OpenForms)
+            f.Dispose()
+        Next
+    End Sub
+
     Public Function Scalar(ByVal sql As String) As Object
         Dim t As DataTable = Rows(sql)
         Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
@@ -66,17 +76,13 @@ Public Class User
         Replies.Enqueue(r)
     End Sub
 
+    ' A reply runs from the message loop, not inside the tick, so that the clock goes on ticking
+    ' for the dialogs the reply itself opens.
     Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
         For Each f As Form In New ArrayList(Application.OpenForms)
             If f.Modal AndAlso f.Visible AndAlso Not Seen.Contains(f) Then
                 Seen.Add(f)
-                Clock.Stop()
-                Try
-                    Answer(f)
-                Finally
-                    Clock.Start()
-                End Try
-                Exit For
+                f.BeginInvoke(New MethodInvoker(Sub() Answer(f)))
             End If
         Next
     End Sub

@@ -1,0 +1,240 @@
+Imports System.IO
+
+''' <summary>
+''' The start (issue 4): behind the trial dialog, the welcome screen's jobs and the Company menu.
+''' </summary>
+Public Class StartTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DisposeForms()
+    End Sub
+
+    Private Shared ReadOnly Property Forms As Financial_Accounting.My.MyProject.MyForms
+        Get
+            Return Financial_Accounting.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>The welcome screen, shown over the master database: no company open.</summary>
+    Private Shared Sub AtWelcomeScreen()
+        Conn.Close()
+        str_path = Application.StartupPath
+        OpenConnection()
+        Forms.Frm_welcome.Show()
+    End Sub
+
+    ''' <summary>Fills the company page, Next, the contact page, Finish and answers Yes.</summary>
+    Private Shared Sub CreateCompany(ByVal name As String)
+        AtWelcomeScreen()
+        Using u As New User(CType(Sub(f As Form)
+                                      Dim c As Frm_Edit_Company = f
+                                      c.txtcompanyname.Text = name
+                                      c.txtlegalname.Text = name & " Ltd"
+                                      c.cmbbusinesstype.Text = "Architect"
+                                      c.cmdnext.PerformClick()
+                                      c.txt_contactname.Text = "John Smith"
+                                      c.cmdfinish.PerformClick()
+                                  End Sub, Action(Of Form)), "Yes")
+            Forms.Frm_welcome.cmd_newcompany.PerformClick()
+        End Using
+    End Sub
+
+    Private Shared Function FolderOf(ByVal name As String) As String
+        Conn.Close()
+        str_path = Application.StartupPath
+        Return CStr(Scalar("select Folder_Name from Companys where Company_Name = '" & name & "'"))
+    End Function
+
+    Private Shared Sub PickRow(ByVal grid As AxMSFlexGridLib.AxMSFlexGrid, ByVal col As Integer, ByVal value As String)
+        For r As Integer = 1 To grid.Rows - 1
+            If grid.get_TextMatrix(r, col) = value Then grid.Row = r
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub CreateNewCompany_MakesItsFolderAndListsIt()
+        Dim name As String = "Create " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        CreateCompany(name)
+        Assert.Equal("", str_path)
+        Dim folder As String = FolderOf(name)
+        Assert.Matches("^COMP\d{4}$", folder)
+        OpenCompany(Application.StartupPath & "\" & folder)
+        Assert.Equal(name, Scalar("select Company_Name from Company_Creation"))
+        Assert.Equal("John Smith", Scalar("select Person_Name from Company_Contact_Person"))
+    End Sub
+
+    <Fact>
+    Public Sub OpenCompany_RefusesAWrongPasswordThenLogsIn()
+        Dim name As String = "Open " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        CreateCompany(name)
+        Dim folder As String = FolderOf(name)
+        AtWelcomeScreen()
+        Dim login As Action(Of Form) = Sub(f As Form)
+                                           Dim v As Frm_Verify = f
+                                           v.txt_username.Text = "admin"
+                                           v.txt_password.Text = "wrong"
+                                           v.cmd_login.PerformClick()
+                                           v.txt_password.Text = "admin"
+                                           v.cmd_login.PerformClick()
+                                       End Sub
+        Using u As New User(CType(Sub(f As Form)
+                                      Dim l As Frm_Login = f
+                                      PickRow(l.Grid1, 1, folder)
+                                      l.cmd_show.PerformClick()
+                                  End Sub, Action(Of Form)), login)
+            Forms.Frm_welcome.cmd_openocompany.PerformClick()
+            Assert.Equal({"Invalid User Code or Password."}, u.Messages)
+        End Using
+        Assert.Equal(Application.StartupPath & "\" & folder, str_path)
+        Assert.Equal("admin", Com_UserID)
+        Assert.Contains("(" & name & " -F.Y.", Forms.MDI.Text)
+        Assert.True(Forms.MDI.mnueditcompany.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub EditCompany_UpdatesTheCompanyAndItsListing()
+        Dim name As String = "Edit " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        CreateCompany(name)
+        Dim folder As String = FolderOf(name)
+        OpenCompany(Application.StartupPath & "\" & folder)
+        Str_Company_ID = folder
+        Dim c As Frm_Edit_Company = Forms.Frm_Edit_Company
+        c.Show()
+        Using u As New User("Yes")
+            c.txtcompanyname.Text = name & " Renamed"
+            c.cmdnext.PerformClick()
+            c.cmdfinish.PerformClick()
+        End Using
+        Assert.Equal(name & " Renamed", Scalar("select Company_Name from Company_Creation"))
+        Assert.Equal(folder, FolderOf(name & " Renamed"))
+    End Sub
+
+    <Fact>
+    Public Sub CloseCompany_ClosesTheWindowsAndShowsTheWelcomeScreen()
+        OpenNewCompany()
+        Dim m As MDI = Forms.MDI
+        m.AccountGroupToolStripMenuItem.PerformClick()
+        Assert.NotEmpty(m.MdiChildren)
+        Dim welcome As Boolean
+        Using u As New User(CType(Sub(f As Form)
+                                      welcome = TypeOf f Is Frm_welcome
+                                      Forms.Frm_welcome.Str_Exit = "OK"
+                                      f.Close()
+                                  End Sub, Action(Of Form)))
+            m.mnuclosecompany.PerformClick()
+        End Using
+        Assert.True(welcome)
+        Assert.Empty(m.MdiChildren)
+        Assert.Equal("", str_path)
+    End Sub
+
+    <Fact>
+    Public Sub BackupThenRestore_MakesANewCompanyFromTheBackup()
+        Dim name As String = "Backup " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        CreateCompany(name)
+        Dim folder As String = FolderOf(name)
+        Dim backup As String = Path.Combine(Path.GetTempPath(), folder & Guid.NewGuid().ToString("N") & ".pdd")
+        AtWelcomeScreen()
+        Using u As New User(CType(Sub(f As Form)
+                                      Dim l As Frm_Delete_Company_BACKUP = f
+                                      PickRow(l.Grid1, 1, folder)
+                                      l.cmd_show.PerformClick()
+                                      l.cmd_cancel.PerformClick()
+                                  End Sub, Action(Of Form)),
+                            CType(Sub(f As Form)
+                                      Dim v As Frm_Verify_Removec = f
+                                      v.txt_username.Text = "admin"
+                                      v.txt_password.Text = "admin"
+                                      v.cmd_login.PerformClick()
+                                      v.cmd_exit.PerformClick()
+                                  End Sub, Action(Of Form)),
+                            CType(Sub(f As Form)
+                                      Dim b As frM_backup_login = f
+                                      b.txt_to.Text = backup
+                                      b.cmd_backup.PerformClick()
+                                  End Sub, Action(Of Form)),
+                            "OK")
+            Forms.Frm_welcome.cmdbackup.PerformClick()
+            Assert.Contains("Backup completed successfully.", u.Messages)
+        End Using
+        Assert.True(File.Exists(backup))
+
+        ' Settings > Restore, in the company that is open: No keeps it and adds a new company.
+        OpenNewCompany()
+        Dim r As Frm_Restorer = Forms.Frm_Restorer
+        r.Show()
+        r.txt_from.Text = backup
+        r.TextBox1.Text = "admin"
+        r.TextBox2.Text = "admin"
+        Using u As New User("No", "OK")
+            r.Button1.PerformClick()
+            Assert.Equal("Successfully restore.", u.Messages.Last())
+        End Using
+        r.Close()
+        Conn.Close()
+        str_path = Application.StartupPath
+        Dim restored As String = CStr(Scalar("select Folder_Name from Companys where S_no = (select max(S_no) from Companys)"))
+        Assert.Equal(name & " Ltd", Scalar("select Company_Id from Companys where Folder_Name = '" & restored & "'"))
+        Assert.True(File.Exists(Path.Combine(Application.StartupPath, restored, "Fineaccounts.mdb")))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteCompany_RemovesItFromTheList()
+        Dim name As String = "Delete " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        CreateCompany(name)
+        Dim folder As String = FolderOf(name)
+        AtWelcomeScreen()
+        Using u As New User(CType(Sub(f As Form)
+                                      Dim l As Frm_bkp_Company = f
+                                      PickRow(l.Grid1, 1, folder)
+                                      l.cmd_show.PerformClick()
+                                  End Sub, Action(Of Form)),
+                            CType(Sub(f As Form)
+                                      Dim v As Frm_Verify_Remove = f
+                                      v.txt_username.Text = "admin"
+                                      v.txt_password.Text = "admin"
+                                      v.cmd_login.PerformClick()
+                                  End Sub, Action(Of Form)),
+                            "Yes", "OK")
+            Forms.Frm_welcome.cmddeltecompany.PerformClick()
+            Assert.Contains("Company successfully deleted.", u.Messages)
+        End Using
+        Assert.Null(FolderOf(name))
+    End Sub
+
+    <Fact>
+    Public Sub DataConnectivity_PointsTheProgramAtACompanyFile()
+        Dim folder As String = OpenNewCompany()
+        Conn.Close()
+        str_path = Application.StartupPath
+        Dim d As frmMain = Forms.frmMain
+        d.Show()
+        d.txtDatabasePath.Text = folder & "\Fineaccounts.mdb"
+        d.txtUserName.Text = "admin"
+        d.txtPassword.Text = "wrong"
+        Using u As New User("OK", "OK")
+            d.cmdCreate.PerformClick()
+            d.txtPassword.Text = "admin"
+            d.cmdCreate.PerformClick()
+            Assert.Equal({"Connection Failed.", "Data Path Successfully has been created."}, u.Messages)
+        End Using
+        d.Close()
+        Assert.Equal(folder, str_path)
+    End Sub
+
+    <Fact>
+    Public Sub Licence_AWrongKeyGetsItsMessage()
+        Dim l As Frm_Licences = Forms.Frm_Licences
+        l.Show()
+        l.TextBox1.Text = "A User"
+        l.TextBox2.Text = "user@example.com"
+        l.TextBox3.Text = "A Company"
+        l.TextBox4.Text = "NOT-A-KEY"
+        Using u As New User("OK")
+            l.Button1.PerformClick()
+            Assert.Equal({"       Invalid Key "}, u.Messages)
+        End Using
+        Assert.True(l.Visible)
+    End Sub
+End Class
