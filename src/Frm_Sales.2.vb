@@ -8,6 +8,9 @@ Partial Public Class Frm_Sales
     ''' becomes 0 through Val.
     ''' </summary>
     Private Sub Show_Record()
+        ' Setting the combo boxes below runs their handlers, which reuse the shared Reader; this
+        ' record is read through a reader of its own.
+        Dim Reader As OdbcDataReader
         lbl_serial.Text = Grid3.get_TextMatrix(Grid3.Row, 7)
         OpenConnection()
         SQL = "Select * from Sale_Order_Master where S_no = " & Val(lbl_serial.Text) & ""

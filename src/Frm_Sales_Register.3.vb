@@ -548,6 +548,11 @@ L0:
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
             Cmd.ExecuteReader()
 
+            ' A sale order this invoice delivered (same voucher number) is pending again.
+            Cmd = New Odbc.OdbcCommand("Update Sale_Order_Master set Status = 'Pending' where Status = 'Delivered' and Voucher_no = ?", Conn)
+            Cmd.Parameters.AddWithValue("@Voucher_no", Val(txt_voucher_no.Text))
+            Cmd.ExecuteReader()
+
             ' Cancelling afterwards clears the form, so the deleted voucher is not left on screen.
             Call Cmd_Cancel_Click(Cmd_Cancel, New System.EventArgs())
         End If

@@ -4,6 +4,9 @@ Partial Public Class Frm_Sales_Register
     Inherits System.Windows.Forms.Form
 
     Public Sub Show_Record(ByVal valid As String)
+        ' Setting the combo boxes below runs their handlers, which reuse the shared Reader; this
+        ' record is read through a reader of its own.
+        Dim Reader As OdbcDataReader
         Dim Repo As String = ""
         lbl_serial.Text = valid
         Call OpenConnection()

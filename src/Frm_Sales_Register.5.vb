@@ -97,6 +97,9 @@ Partial Public Class Frm_Sales_Register
     End Sub
 
     Private Sub Button11_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button11.Click
+        ' Setting the combo boxes below runs their handlers, which reuse the shared Reader; this
+        ' record is read through a reader of its own.
+        Dim Reader As OdbcDataReader
         ' A failing statement is skipped and the load carries on with the next one.
         On Error Resume Next
         Dim i As Integer

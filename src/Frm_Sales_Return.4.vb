@@ -3,6 +3,9 @@ Partial Public Class Frm_Sales_Return
 
 #Region "Showing Record"
     Private Sub Show_Record(ByVal lbl_Serial2 As String)
+        ' Setting the combo boxes below runs their handlers, which reuse the shared Reader; this
+        ' record is read through a reader of its own.
+        Dim Reader As Odbc.OdbcDataReader
         Dim Loc_Code As String = ""
         lbl_serial.Text = lbl_Serial2
         OpenConnection()

@@ -107,6 +107,9 @@ Partial Public Class Frm_Sales_Return
     ''' the items from Sales_Details and the taxes from Sales_Register_Tax_Details.
     ''' </summary>
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
+        ' Setting the combo boxes below runs their handlers, which reuse the shared Reader; this
+        ' record is read through a reader of its own.
+        Dim Reader As Odbc.OdbcDataReader
         On Error GoTo Hell
         Dim Ex As String = ""
         Dim Id1 As Integer

@@ -71,6 +71,8 @@ Partial Public Class Frm_Sales_Return
         SQL = "Select * From Account_Creation where Under in ('12','13','14','11','27','28')"
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
         Reader = Cmd.ExecuteReader
+        ' The blank first entry is what Clear_All's cmb_customer.Text = "" selects.
+        cmb_customer.Items.Add("")
         Do While Reader.Read = True
             cmb_customer.Items.Add(Reader.Item("Account_No") & "")
         Loop
