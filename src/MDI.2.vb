@@ -404,11 +404,68 @@ Partial Public Class MDI
         Help.ShowHelp(Me, hpAdvancedCHM.HelpNamespace)
     End Sub
 
+    Private Sub mnu_cash_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_cash.Click
+        Frm_Cash_voucher3.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Cash_voucher3.Show()    'Display the form.
+        Frm_Cash_voucher3.Refresh()
+    End Sub
+    Private Sub mnu_bank_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_bank.Click
+        Frm_Bank.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Bank.Show()    'Display the form.
+        Frm_Bank.Refresh()
+    End Sub
+    Private Sub mnu_journal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_journal.Click
+        Frm_Journal_voucher3.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Journal_voucher3.Show()    'Display the form.
+        Frm_Journal_voucher3.Refresh()
+    End Sub
+    Private Sub mnu_debit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_debit.Click
+        Frm_Debit.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Debit.Show()    'Display the form.
+        Frm_Debit.Refresh()
+    End Sub
+    Private Sub mnu_credit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_credit.Click
+        Frm_Credit.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Credit.Show()    'Display the form.
+        Frm_Credit.Refresh()
+    End Sub
     Private Sub SaleReturnMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaleReturnMenu.Click
         Show_Status = ""
         Frm_Sales_Return.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
         Frm_Sales_Return.Show()    'Display the form.
         Frm_Sales_Return.Refresh()
     End Sub
+    Private Sub PurchaseOrderMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseOrderMenu.Click
+        Frm_Purchase.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Purchase.Show()    'Display the form.
+        Frm_Purchase.Refresh()
+    End Sub
+    Private Sub MNU_PURCHASE_ORDER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNU_PURCHASE_ORDER.Click
+        Show_Status = ""
+        Frm_Purchase_Register.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Purchase_Register.Show()    'Display the form.
+        Frm_Purchase_Register.Refresh()
+    End Sub
+    Private Sub MNU_PURCHASE_RETURN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNU_PURCHASE_RETURN.Click
+        Show_Status = ""
+        Frm_Purchase_Return.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Purchase_Return.Show()    'Display the form.
+        Frm_Purchase_Return.Refresh()
+    End Sub
 
+    Private Sub StockTranSMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockTranSMenu.Click
+        Frm_Stock_Transfer.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Stock_Transfer.Show()    'Display the form.
+        Frm_Stock_Transfer.Refresh()
+    End Sub
+    Private Sub StockInMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockInMenu.Click
+        Frm_stock_in.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_stock_in.Show()    'Display the form.
+        Frm_stock_in.Refresh()
+    End Sub
+    Private Sub Productionmenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Productionmenu.Click
+        Frm_Production.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Production.Show()    'Display the form.
+        Frm_Production.Refresh()
+    End Sub
 End Class
