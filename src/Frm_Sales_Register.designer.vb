@@ -438,9 +438,9 @@ Partial Class Frm_Sales_Register
         Me.txt_shipping.Size = New System.Drawing.Size(100, 21)
         Me.txt_shipping.TabIndex = 22
         Me.txt_shipping.Visible = False
-        Me.Label13.Location = New System.Drawing.Point(660, 494)
+        Me.Label13.Location = New System.Drawing.Point(636, 494)
         Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(70, 18)
+        Me.Label13.Size = New System.Drawing.Size(94, 18)
         Me.Label13.Text = "Grand Total :"
         Me.lbl_total.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lbl_total.Location = New System.Drawing.Point(730, 492)
