@@ -468,4 +468,19 @@ Partial Public Class MDI
         Frm_Production.Show()    'Display the form.
         Frm_Production.Refresh()
     End Sub
+    Private Sub plrepot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles plrepot.Click, ToolStripButton3.Click
+        PLREPORT.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        PLREPORT.Show()    'Display the form.
+        PLREPORT.Refresh()
+    End Sub
+    Private Sub StockReportMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockReportMenu.Click
+        Frm_Stock_Report.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Stock_Report.Show()    'Display the form.
+        Frm_Stock_Report.Refresh()
+    End Sub
+    Private Sub PurchaseReportMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseReportMenu.Click
+        Rpt_Purchase_Report.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Rpt_Purchase_Report.Show()    'Display the form.
+        Rpt_Purchase_Report.Refresh()
+    End Sub
 End Class

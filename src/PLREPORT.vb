@@ -78,10 +78,8 @@ Public Class PLREPORT
             If Reader.Read Then
 
                 If Val(Reader("Vel1") & "") > 0 Then
-                    Str_Company_ID = Reader("Vel1") & ""
                     .TextMatrix(2, 3) = -Val(Reader("Vel1") & "")
                 Else
-                    Str_Company_ID = Reader("Vel1") & ""
                     .TextMatrix(2, 2) = Val(Reader("Vel1") & "")
                 End If
             End If
@@ -206,7 +204,6 @@ Public Class PLREPORT
         ElseIf Grid.Row = 2 Then
             Frm_Closing_Stock.ShowDialog(Me)
         Else
-            Grid.Row = 3
             If Show_Group_wise() = False Then Exit Sub
         End If
     End Sub
@@ -218,7 +215,6 @@ Public Class PLREPORT
             ElseIf Grid.Row = 2 Then
                 Frm_Closing_Stock.ShowDialog(Me)
             Else
-                Grid.Row = 3
                 If Show_Group_wise() = False Then Exit Sub
             End If
         End If
@@ -252,8 +248,8 @@ Public Class PLREPORT
         End With
     End Sub
     ''' <summary>
-    ''' This lists the nonzero entries for the super group of the group named in the current report
-    ''' row, ordered by date. If several groups share the name, TOP 1 picks one Superid.
+    ''' This lists the nonzero entries of the group named in the current report row between the
+    ''' report's dates, ordered by date: the entries its row sums.
     ''' </summary>
     Private Function Show_Group_wise() As Boolean
         Dim icnt As Integer
@@ -261,9 +257,11 @@ Public Class PLREPORT
         Dim dblCreditTotal As Double
         Show_Group_wise = False
         Call OpenConnection()
-        SQL = "Select * from Summery_Record where Super_Group = (select top 1 Superid  from Account_Group_Master where Group_Name= ?)  and Amount <>0  order  by Dated"
+        SQL = "Select * from Summery_Record where Account_Group = ? and Dated between ? and ? and Amount <>0  order  by Dated"
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
-        Cmd.Parameters.AddWithValue("@Group_Name", Grid.TextMatrix(Grid.Row, 1))
+        Cmd.Parameters.AddWithValue("@Account_Group", Grid.TextMatrix(Grid.Row, 1))
+        Cmd.Parameters.AddWithValue("@DateFrom", DTPFrom.Value.Date)
+        Cmd.Parameters.AddWithValue("@DateTo", DTPTO.Value.Date)
         Reader = Cmd.ExecuteReader()
         icnt = 1
         ' Resetting to header plus one blank row clears the previous detail list. Each entry then
