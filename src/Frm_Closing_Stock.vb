@@ -48,9 +48,10 @@ Public Class Frm_Closing_Stock
             ' The value is shown unsigned because the Nature column holds the sign. With "#.00",
             ' zero shows as ".00".
             Grid1.TextMatrix(M_Row, 2) = Format(Math.Abs(Val(Reader("Amount") & "")), "#.00")
-            ' The sign of Amount carries the nature: negative loads as DEBIT, and zero or positive
-            ' loads as CREDIT.
-            If Val(Reader("Amount") & "") >= 0 Then
+            ' The sign of Amount carries the nature: positive loads as CREDIT, and negative loads as
+            ' DEBIT. Zero, a month not entered yet, keeps Grid1_Setting's default DEBIT, the nature
+            ' of a closing stock (it raises the profit in PLREPORT).
+            If Val(Reader("Amount") & "") > 0 Then
                 Grid1.TextMatrix(M_Row, 3) = "CREDIT"
             Else
                 Grid1.TextMatrix(M_Row, 3) = "DEBIT"

@@ -142,18 +142,14 @@ Public Class ReportTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>Works the closing stock dialog: the value and nature of the given row typed over their cells, Save, Exit.</summary>
-    Private Shared Function ClosingStock(ByVal row As Integer, ByVal value As String, ByVal nature As String) As Action(Of Form)
+    ''' <summary>Works the closing stock dialog: the value of the given month's row typed over its cell, Save, Exit.</summary>
+    Private Shared Function ClosingStock(ByVal row As Integer, ByVal value As String) As Action(Of Form)
         Return Sub(d As Form)
                    Dim cs As Frm_Closing_Stock = d
                    cs.Grid1.Row = row : cs.Grid1.Col = 2
                    Type(cs.Grid1, value(0))
                    cs.Txt_Value.Text = value
                    Key(cs.Txt_Value, Keys.Enter)
-                   cs.Grid1.Col = 3
-                   Type(cs.Grid1, nature(0))
-                   cs.cmb_nature.SelectedItem = nature
-                   Key(cs.cmb_nature, Keys.Enter)
                    cs.Button1.PerformClick()
                    cs.Button2.PerformClick()
                End Sub
@@ -195,12 +191,20 @@ Public Class ReportTests
     Public Sub ClosingStockOfAMonth()
         EnterVouchers()
         Dim f = ProfitAndLoss(Forms.MDI.ToolStripButton3, Start, Start.AddMonths(3))
-        Using New User(ClosingStock(4, "120", "DEBIT"))
+        Using New User(ClosingStock(4, "120"))
             DoubleClick(f.Grid, 2)
         End Using
         Assert.Equal("July -120", Table("select Month,Amount from Closing_Stock where Amount <> 0"))
         Assert.Equal(Start.AddMonths(3).ToString() & " -120 Stock-in-Hand Closing Stock", Table("select Dated,Amount,Account_Group,Party_Name from Summery_Record where Transaction_Type = 'Closing Stock' and Amount <> 0"))
         Assert.Equal(12, CInt(Scalar("select count(*) from Summery_Record where Transaction_Type = 'Closing Stock'")))
+        Dim months As String = Nothing
+        Using New User(New Action(Of Form)(Sub(d As Form)
+                                               months = Cells(Forms.Frm_Closing_Stock.Grid1, 1, 2, 3) & " " & Forms.Frm_Closing_Stock.Button1.Enabled
+                                               d.Close()
+                                           End Sub))
+            DoubleClick(f.Grid, 2)
+        End Using
+        Assert.Equal("April|.00|DEBIT; May|.00|DEBIT; June|.00|DEBIT; July|120.00|DEBIT; August|.00|DEBIT; September|.00|DEBIT; October|.00|DEBIT; November|.00|DEBIT; December|.00|DEBIT; January|.00|DEBIT; February|.00|DEBIT; March|.00|DEBIT True", months)
         f.Close()
         f = ProfitAndLoss(Forms.MDI.ToolStripButton3, Start, Start.AddMonths(3))
         Assert.Equal("Opening Stock|0|; Closing Stock|-120|; Sales A/c||200.00; Purchase|300.00|; " & Groups & "Grand Total (Rs.)|180.00|200.00; Net Profit (Rs.)||20.00", Cells(f.Grid, 1, 2, 3))
