@@ -404,4 +404,63 @@ Partial Public Class MDI
         Help.ShowHelp(Me, hpAdvancedCHM.HelpNamespace)
     End Sub
 
+    Private Sub ModifyUserMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModifyUserMenu.Click
+        Frm_User_Modification.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_User_Modification.Show()    'Display the form.
+        Frm_User_Modification.Refresh()
+    End Sub
+    Private Sub DeleteuserMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteuserMenu.Click
+        Frm_Delete.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Delete.Show()    'Display the form.
+        Frm_Delete.Refresh()
+    End Sub
+    Private Sub UserPermissionMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UserPermissionMenu.Click
+        Frm_User_Permission.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_User_Permission.Show()    'Display the form.
+        Frm_User_Permission.Refresh()
+    End Sub
+    Private Sub FreezDateMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FreezDateMenu.Click
+        Frm_Freeze_DateD.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Freeze_DateD.Show()    'Display the form.
+        Frm_Freeze_DateD.Refresh()
+    End Sub
+    ''' <summary>
+    ''' Lifts the freeze that Freeze Date writes: while Freeze_Date is empty, Check_Freez and
+    ''' Check_Financial_Date refuse no date for it.
+    ''' </summary>
+    Private Sub UnFreezeDateMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnFreezeDateMenu.Click
+        If MsgBox("Are you sure want to Unfreeze the Date ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Financial Accounting (Enterprise Edition)") = MsgBoxResult.Yes Then
+            OpenConnection()
+            SQL = "Delete * from Freeze_Date"
+            Cmd = New Odbc.OdbcCommand(SQL, Conn)
+            Cmd.ExecuteReader()
+        End If
+    End Sub
+    Private Sub CurrentDateMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CurrentDateMenu.Click
+        Today_Date.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Today_Date.Show()    'Display the form.
+        Today_Date.Refresh()
+    End Sub
+    Private Sub ShortketKeysMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShortketKeysMenu.Click
+        Frm_Shortcutkey.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Shortcutkey.Show()    'Display the form.
+        Frm_Shortcutkey.Refresh()
+    End Sub
+    Private Sub IndexMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndexMenu.Click
+        Dim strName As String = Application.StartupPath + "\FAHelp.chm"
+        hpAdvancedCHM.HelpNamespace = strName
+        Help.ShowHelpIndex(Me, hpAdvancedCHM.HelpNamespace)
+    End Sub
+    Private Sub SearchMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchMenu.Click
+        Dim strName As String = Application.StartupPath + "\FAHelp.chm"
+        hpAdvancedCHM.HelpNamespace = strName
+        Help.ShowHelp(Me, hpAdvancedCHM.HelpNamespace, HelpNavigator.Find, "")
+    End Sub
+    ''' <summary>
+    ''' The toolbar's Calculator starts the system calculator, which the PATH finds as calc.exe.
+    ''' </summary>
+    Private Sub PrintPreviewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintPreviewToolStripButton.Click
+        Shell("calc.exe", AppWinStyle.NormalFocus)
+    End Sub
+
 End Class
