@@ -457,8 +457,6 @@ Partial Class Frm_User_Permission
         '
         Me.TreeNodeImageList.ImageStream = CType(resources.GetObject("TreeNodeImageList.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.TreeNodeImageList.TransparentColor = System.Drawing.Color.Transparent
-        Me.TreeNodeImageList.Images.SetKeyName(0, "ClosedFolder")
-        Me.TreeNodeImageList.Images.SetKeyName(1, "OpenFolder")
         '
         'Button1
         '
