@@ -51,7 +51,10 @@ err_:
         MsgBox(Err.Description, vbOKOnly, Err.Number)
     End Sub
     Private Sub fRM_fORM_TYPE_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-
+        ' Escape leaves the list while it is shown, and closes the form otherwise.
+        If e.KeyCode = Keys.Escape Then
+            If GroupBox3.Visible = True Then Button1_Click(Button1, e) Else Me.Close()
+        End If
     End Sub
 
     Private Sub fRM_fORM_TYPE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -310,7 +313,7 @@ err_:
 
     Private Sub Cmd_Print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Print.Click
         If Not User_Rights(5) Then Exit Sub
-
+        Print_List(Me, Grid1)
     End Sub
 
     ''' <summary>

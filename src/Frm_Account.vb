@@ -6,11 +6,13 @@ Public Class Frm_Account
     ''button_setting(3)  For Add
     ''button_setting(4)  For Edit
     Private Sub Frm_Account_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        ' While the list is shown, Escape acts as the Back button. KeyPreview is on, so the form
-        ' sees the key before the focused control.
+        ' While the list is shown, Escape acts as the Back button; otherwise it closes the form.
+        ' KeyPreview is on, so the form sees the key before the focused control.
         If e.KeyCode = Keys.Escape Then
             If GroupBox3.Visible = True Then
                 Button1_Click(Button1, New System.EventArgs)
+            Else
+                Me.Close()
             End If
         End If
     End Sub

@@ -64,14 +64,15 @@ Public Class Frm_Accounts_l
 
     End Sub
     ''' <summary>
-    ''' KeyPreview is on, so the form sees Escape before the focused control. Escape only acts while
-    ''' the account list is showing.
+    ''' KeyPreview is on, so the form sees Escape before the focused control. Escape leaves the
+    ''' account list while it is showing, and closes the form otherwise.
     ''' </summary>
     Private Sub Frm_Accounts_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             If GroupBox3.Visible = True Then
                 Call cmd_Back_Click(cmd_Back, New System.EventArgs)
             Else
+                Me.Close()
             End If
         Else
         End If
@@ -240,8 +241,8 @@ errhdr:
             Grid1.TextMatrix(i, 2) = Reader.Item("Account_No")
             Grid1.TextMatrix(i, 3) = Reader.Item("Account_Group")
             Grid1.TextMatrix(i, 4) = Reader.Item("Status")
-            Grid1.TextMatrix(i, 5) = Reader.Item("Dated")
-            Grid1.TextMatrix(i, 6) = Format(Reader.Item("S_no"), "mm/dd/yyyy")
+            Grid1.TextMatrix(i, 5) = Format(Reader.Item("Dated"), "MM/dd/yyyy")
+            Grid1.TextMatrix(i, 6) = Reader.Item("S_no")
             i = i + 1
         Loop
     End Sub
@@ -339,6 +340,6 @@ errhdr:
         End If
     End Sub
     Private Sub cmd_print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Print.Click
-
+        Print_List(Me, Grid1)
     End Sub
 End Class

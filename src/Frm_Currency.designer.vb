@@ -332,7 +332,6 @@ Partial Class Frm_Currency
         Me.Button2.TabIndex = 2
         Me.Button2.Text = "&Print"
         Me.Button2.UseVisualStyleBackColor = True
-        Me.Button2.Visible = False
         '
         'Button1
         '

@@ -3,6 +3,10 @@ Public Class Frm_Currency
     Dim Adding As Boolean
 
     Private Sub Frm_Currency_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        ' Escape leaves the list while it is shown, and closes the form otherwise.
+        If e.KeyCode = Keys.Escape Then
+            If GroupBox3.Visible = True Then Button1_Click(Button1, e) Else Me.Close()
+        End If
     End Sub
 
     ''' <summary>
@@ -374,6 +378,8 @@ line:
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If User_Rights(5) = False Then
+        Else
+            Print_List(Me, Grid1)
         End If
     End Sub
 

@@ -323,7 +323,6 @@ Partial Class Frm_Currency_Convertor
         Me.cmd_print1.TabIndex = 2
         Me.cmd_print1.Text = "&Print"
         Me.cmd_print1.UseVisualStyleBackColor = True
-        Me.cmd_print1.Visible = False
         '
         'cmd_back
         '

@@ -47,6 +47,10 @@ Err1:
         MsgBox(Err.Description, , Err.Number)
     End Sub
     Private Sub Frm_Currency_Convertor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        ' Escape leaves the list while it is shown, and closes the form otherwise.
+        If e.KeyCode = Keys.Escape Then
+            If GroupBox3.Visible = True Then cmd_back_Click(cmd_back, e) Else Me.Close()
+        End If
     End Sub
 
     ''' <summary>
@@ -275,6 +279,7 @@ Err1:
     End Sub
     Private Sub cmd_print1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_print1.Click
         If User_Rights(5) = False Then Exit Sub
+        Print_List(Me, Grid1)
     End Sub
 
     Private Sub txt_value_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_value.KeyPress

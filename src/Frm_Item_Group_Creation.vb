@@ -23,6 +23,10 @@ Public Class Frm_Item_Group_Creation
         Loop
     End Sub
     Private Sub Frm_Item_Group_Creation_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        ' Escape leaves the list while it is shown, and closes the form otherwise.
+        If e.KeyCode = Keys.Escape Then
+            If GroupBox3.Visible = True Then cmd_back_Click(cmd_back, e) Else Me.Close()
+        End If
     End Sub
     ''' <summary>
     ''' The form opens ready to add a new group.
@@ -287,10 +291,13 @@ L0:
         Reader = Cmd.ExecuteReader
         If Reader.Read Then
             txt_itemgroup.Text = Reader("Item_Group") & ""
-            txt_primary.Text = Reader("Nature")
-            txt_undergroup.Text = Reader("Under") & ""
             txt_comments.Text = Reader("Comments")
             lbl_serial.Text = Reader("S_No")
+            ' Setting Primary refills the parent list through the shared Reader, so Under is read
+            ' before it.
+            Dim Under As String = Reader("Under") & ""
+            txt_primary.Text = Reader("Nature")
+            txt_undergroup.Text = Under
         End If
         GroupBox3.Visible = False
         GroupBox1.Visible = True

@@ -23,7 +23,8 @@ Public Class Frm_Stock_Group_Creation
     End Sub
 
     ''' <summary>
-    ''' KeyPreview lets the form see Escape first. Escape acts only while the store list is shown.
+    ''' KeyPreview lets the form see Escape first. Escape leaves the store list while it is shown,
+    ''' and closes the form otherwise.
     ''' </summary>
     Private Sub Frm_Stock_Group_Creation_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
@@ -31,6 +32,7 @@ Public Class Frm_Stock_Group_Creation
                 cmd_back_Click(cmd_back, New System.EventArgs())
                 Exit Sub
             End If
+            Me.Close()
         End If
     End Sub
     Private Sub Frm_Item_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -294,7 +294,6 @@ Partial Class Frm_Store
         Me.cmd_prnt.TabIndex = 2
         Me.cmd_prnt.Text = "&Print"
         Me.cmd_prnt.UseVisualStyleBackColor = True
-        Me.cmd_prnt.Visible = False
         '
         'GroupBox3
         '

@@ -257,6 +257,7 @@ err:
 
     Private Sub cmd_prnt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_prnt.Click
         If User_Rights(5) = False Then Exit Sub
+        Print_List(Me, Grid1)
     End Sub
 
     Private Sub Cmd_delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_delete.Click

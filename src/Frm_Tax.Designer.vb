@@ -343,7 +343,6 @@ Partial Class Frm_Tax
         Me.Button2.TabIndex = 2
         Me.Button2.Text = "&Print"
         Me.Button2.UseVisualStyleBackColor = True
-        Me.Button2.Visible = False
         '
         'cmd_back
         '

@@ -375,6 +375,7 @@ Handler:
         If User_Rights(5) = False Then
             Exit Sub
         End If
+        Print_List(Me, Grid1)
     End Sub
     Private Sub cmb_add_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmb_add.KeyDown
         Call sendKeyss(e)

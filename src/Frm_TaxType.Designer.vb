@@ -139,7 +139,6 @@ Partial Class Frm_TaxType
         Me.GroupBox2.Controls.Add(Me.Cmd_Cancel)
         Me.GroupBox2.Controls.Add(Me.Cmd_Save)
         Me.GroupBox2.Controls.Add(Me.Cmd_Add)
-        Me.GroupBox2.Controls.Add(Me.Cmd_Print)
         Me.GroupBox2.Location = New System.Drawing.Point(-3, 346)
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.Size = New System.Drawing.Size(760, 68)
@@ -209,17 +208,18 @@ Partial Class Frm_TaxType
         'Cmd_Print
         '
         Me.Cmd_Print.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Cmd_Print.Location = New System.Drawing.Point(535, 21)
+        Me.Cmd_Print.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Cmd_Print.Location = New System.Drawing.Point(551, 304)
         Me.Cmd_Print.Name = "Cmd_Print"
         Me.Cmd_Print.Size = New System.Drawing.Size(96, 30)
         Me.Cmd_Print.TabIndex = 6
         Me.Cmd_Print.Text = "Print"
         Me.Cmd_Print.UseVisualStyleBackColor = True
-        Me.Cmd_Print.Visible = False
         '
         'GroupBox3
         '
         Me.GroupBox3.Controls.Add(Me.Button1)
+        Me.GroupBox3.Controls.Add(Me.Cmd_Print)
         Me.GroupBox3.Controls.Add(Me.Grid1)
         Me.GroupBox3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GroupBox3.ForeColor = System.Drawing.Color.Blue

@@ -22,7 +22,12 @@ Public Class Frm_TaxType
     End Sub
 
     Private Sub Frm_TaxType_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Escape Then Me.Close()
+        ' Escape leaves the list while it is shown, and closes the form otherwise.
+        If e.KeyCode = Keys.Escape And GroupBox3.Visible Then
+            Button1_Click(Button1, e)
+        ElseIf e.KeyCode = Keys.Escape Then
+            Me.Close()
+        End If
     End Sub
 
     Private Sub Frm_TaxType_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -185,15 +190,10 @@ Public Class Frm_TaxType
     End Sub
 
     ''' <summary>
-    ''' Prints the list last shown in Grid1 through the report preview, as Frm_Account does.
+    ''' Prints the list shown in Grid1 through the report preview, as Frm_Account does.
     ''' </summary>
     Private Sub Cmd_Print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Print.Click
         If Not User_Rights(5) Then Exit Sub
-        Crpt_Form = Me.Name
-        Dim ReportData As New CRDataSet
-        Call FillDataSetCBSE(Me.Text, "", "", "", "", "", "", "", "", "", "", "", Grid1, ReportData)
-        Frm_Reporter.MainTableBindingSource.DataSource = ReportData
-        Frm_Reporter.DetailTableBindingSource.DataSource = ReportData
-        Frm_Reporter.ShowDialog(Me)
+        Print_List(Me, Grid1)
     End Sub
 End Class

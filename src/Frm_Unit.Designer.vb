@@ -408,7 +408,6 @@ Partial Class Frm_Unit
         Me.Button2.TabIndex = 2
         Me.Button2.Text = "&Print"
         Me.Button2.UseVisualStyleBackColor = True
-        Me.Button2.Visible = False
         '
         'cmd_back
         '

@@ -11,10 +11,12 @@ Public Class Frm_Unit
 
     Private Sub Frm_Unit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
-            ' KeyPreview lets the form see Escape first. It only closes the list, and only while
-            ' the list is showing.
+            ' KeyPreview lets the form see Escape first. It closes the list while the list is
+            ' showing, and the form otherwise.
             If GroupBox3.Visible = True Then
                 Call cmd_back_Click(cmd_back, New System.EventArgs)
+            Else
+                Me.Close()
             End If
         End If
     End Sub
@@ -372,18 +374,20 @@ err1:
         If Reader.Read = True Then
             txt_unitname.Text = Reader.Item("Unit_name") & ""
             txt_unitsymbol.Text = Reader.Item("Unit_Symbol") & ""
+            Dim Super_Unit As String = Reader.Item("Super_Unit") & ""
+            cmb_decimal_places.Text = Reader.Item("Decimal_Place")
+            TextBox1.Text = Reader.Item("Per_Unit")
+            txt_comments.Text = Reader.Item("Description") & ""
+            lbl_serial.Text = Reader.Item("S_no")
             ' The type is set before the super unit text so that the list is already filled when
-            ' the stored name is put into the drop-down.
+            ' the stored name is put into the drop-down. Choosing compound refills that list
+            ' through the shared Reader, so the row is read before it.
             If UCase(Trim(Reader.Item("Unit_type") & "")) = "SINGLE" Then
                 RadioButton1.Checked = True
             Else
                 RadioButton2.Checked = True
             End If
-            cmb_primary.Text = Reader.Item("Super_Unit") & ""
-            cmb_decimal_places.Text = Reader.Item("Decimal_Place")
-            TextBox1.Text = Reader.Item("Per_Unit")
-            txt_comments.Text = Reader.Item("Description") & ""
-            lbl_serial.Text = Reader.Item("S_no")
+            cmb_primary.Text = Super_Unit
         End If
         GroupBox3.Visible = False
         GroupBox1.Enabled = True
@@ -408,6 +412,7 @@ err1:
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If User_Rights(5) = False Then Exit Sub
+        Print_List(Me, Grid1)
     End Sub
 
     ''' <summary>

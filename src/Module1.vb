@@ -2466,6 +2466,27 @@ Label2:
 er1:    MsgBox(Err.Description, MsgBoxStyle.Information Or MsgBoxStyle.Critical, Err.Number)
         dataSet.EnforceConstraints = True
     End Sub
+    ''' <summary>
+    ''' Hands the company's name, address and id, the form's title and the rows of a master form's
+    ''' list to the report preview, as the list Print buttons of the master forms do.
+    ''' </summary>
+    Public Sub Print_List(ByVal Form1 As Form, ByVal GRid1 As AxMSFlexGridLib.AxMSFlexGrid)
+        Dim CName As String = "", CAddress As String = "", CId As String = "", Blank As String = ""
+        Crpt_Form = Form1.Name
+        OpenConnection()
+        Cmd = New OdbcCommand("Select * from Company_Creation", Conn)
+        Reader = Cmd.ExecuteReader
+        If Reader.Read Then
+            CName = Reader("Company_Name") & ""
+            CId = Reader("Company_id") & ""
+            CAddress = Trim(Reader("Street") & " " & Reader("Street2") & " " & Reader("City") & " " & Reader("Zip_Code") & " " & Reader("State") & " " & Reader("Country"))
+        End If
+        Dim dataSet As New CRDataSet
+        FillDataSetCBSE(CName, CAddress, CId, Blank, Blank, Blank, Blank, Blank, Blank, Blank, Blank, Form1.Text, GRid1, dataSet)
+        Frm_Reporter.MainTableBindingSource.DataSource = dataSet
+        Frm_Reporter.DetailTableBindingSource.DataSource = dataSet
+        Frm_Reporter.ShowDialog(Form1)
+    End Sub
 #End Region
 
 

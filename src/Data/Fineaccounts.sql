@@ -156,6 +156,7 @@ CREATE TABLE Serial_Creation (
 );
 
 CREATE TABLE Tax_Type (
+    S_no INTEGER,
     Tax_Name TEXT COLLATE NOCASE,
     Tax_Type TEXT COLLATE NOCASE
 );
