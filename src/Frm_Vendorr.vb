@@ -222,7 +222,7 @@ L0:
             lbl_serial.Text = Serial
             ' The closing balance goes in unsigned. Its side is held separately in Cnature, taken
             ' from ComboBox1.
-            SQL = "Insert into Account_Creation(S_no,Account_Group,Account_Name,Account_no,e_mail,billing_address,shiping_address,phone,fax,dated,Status,opening_Balance,Credit_limit,Comments,Super_Group,Nature,Closing_Balance,under,Cnature) values(" & Val(lbl_serial.Text) & ",'" & QuoteHandler(Trim(txt_accountgroup.Text)) & "','" & QuoteHandler(Trim(txt_Customer_name.Text)) & "','" & QuoteHandler(Trim(txt_customer_id.Text)) & "','" & QuoteHandler(Trim(txt_email.Text)) & "','" & QuoteHandler(txt_billing.Text) & "','" & QuoteHandler(txt_shipping.Text) & "','" & QuoteHandler(txt_phone.Text) & "','" & QuoteHandler(txt_fax.Text) & "',#" & dtp_date.Value.Date & "#,'" & chk_status.Checked & "'," & Val(OpeningBALANCE) & "," & Val(txt_credit.Text) & ",'" & QuoteHandler(txt_comments.Text) & "','" & QuoteHandler(SuperGroup) & "','" & QuoteHandler(UCase(CMB_Nature.Text)) & "'," & Val(CBALANCE.Text) & ",'" & QuoteHandler(Groupid) & "','" & QuoteHandler(ComboBox1.Text) & "')"
+            SQL = "Insert into Account_Creation(S_no,Account_Group,Account_Name,Account_no,e_mail,billing_address,shiping_address,phone,fax,dated,Status,opening_Balance,Credit_limit,Comments,Super_Group,Nature,Closing_Balance,under,Cnature) values(" & Val(lbl_serial.Text) & ",'" & QuoteHandler(Trim(txt_accountgroup.Text)) & "','" & QuoteHandler(Trim(txt_Customer_name.Text)) & "','" & QuoteHandler(Trim(txt_customer_id.Text)) & "','" & QuoteHandler(Trim(txt_email.Text)) & "','" & QuoteHandler(txt_billing.Text) & "','" & QuoteHandler(txt_shipping.Text) & "','" & QuoteHandler(txt_phone.Text) & "','" & QuoteHandler(txt_fax.Text) & "',#" & dtp_date.Value.Date & "#,'" & Val(chk_status.Checked) & "'," & Val(OpeningBALANCE) & "," & Val(txt_credit.Text) & ",'" & QuoteHandler(txt_comments.Text) & "','" & QuoteHandler(SuperGroup) & "','" & QuoteHandler(UCase(CMB_Nature.Text)) & "'," & Val(CBALANCE.Text) & ",'" & QuoteHandler(Groupid) & "','" & QuoteHandler(ComboBox1.Text) & "')"
 
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
             Cmd.ExecuteReader()
@@ -250,7 +250,7 @@ L0:
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
             Cmd.ExecuteReader()
             Serial = Val(lbl_serial.Text)
-            SQL = "Insert into Account_Creation(S_no,Account_Group,Account_Name,Account_no,e_mail,billing_address,shiping_address,phone,fax,dated,Status,opening_Balance,Credit_limit,Comments,Super_Group,Nature,Closing_Balance,under,Cnature) values(" & Serial & ",'" & QuoteHandler(Trim(txt_accountgroup.Text)) & "','" & QuoteHandler(Trim(txt_Customer_name.Text)) & "','" & QuoteHandler(Trim(txt_customer_id.Text)) & "','" & QuoteHandler(Trim(txt_email.Text)) & "','" & QuoteHandler(txt_billing.Text) & "','" & QuoteHandler(txt_shipping.Text) & "','" & QuoteHandler(txt_phone.Text) & "','" & QuoteHandler(txt_fax.Text) & "',#" & dtp_date.Value.Date & "#,'" & chk_status.Checked & "'," & Val(OpeningBALANCE) & "," & Val(txt_credit.Text) & ",'" & QuoteHandler(txt_comments.Text) & "','" & SuperGroup & "','" & UCase(CMB_Nature.Text) & "'," & Val(CBALANCE.Text) & ",'" & QuoteHandler(Groupid) & "','" & QuoteHandler(ComboBox1.Text) & "')"
+            SQL = "Insert into Account_Creation(S_no,Account_Group,Account_Name,Account_no,e_mail,billing_address,shiping_address,phone,fax,dated,Status,opening_Balance,Credit_limit,Comments,Super_Group,Nature,Closing_Balance,under,Cnature) values(" & Serial & ",'" & QuoteHandler(Trim(txt_accountgroup.Text)) & "','" & QuoteHandler(Trim(txt_Customer_name.Text)) & "','" & QuoteHandler(Trim(txt_customer_id.Text)) & "','" & QuoteHandler(Trim(txt_email.Text)) & "','" & QuoteHandler(txt_billing.Text) & "','" & QuoteHandler(txt_shipping.Text) & "','" & QuoteHandler(txt_phone.Text) & "','" & QuoteHandler(txt_fax.Text) & "',#" & dtp_date.Value.Date & "#,'" & Val(chk_status.Checked) & "'," & Val(OpeningBALANCE) & "," & Val(txt_credit.Text) & ",'" & QuoteHandler(txt_comments.Text) & "','" & SuperGroup & "','" & UCase(CMB_Nature.Text) & "'," & Val(CBALANCE.Text) & ",'" & QuoteHandler(Groupid) & "','" & QuoteHandler(ComboBox1.Text) & "')"
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
             Cmd.ExecuteReader()
 
@@ -430,6 +430,7 @@ L0:
             CMB_Nature.Text = Reader("Nature") & ""
             CBALANCE.Text = Format(Math.Abs(Val(Reader("Closing_Balance") & "")), Currformat)
             ComboBox1.Text = Reader("CNature") & ""
+            chk_status.Checked = Val(Reader("Status") & "") <> 0
             da = da + 1
         End If
         GroupBox2.Enabled = True

@@ -55,6 +55,15 @@ Public Class MastersTests
         Return shown
     End Function
 
+    ''' <summary>Escape twice, as the user leaves the list and then the form.</summary>
+    Private Shared Sub EscapeTwice(ByVal f As Form)
+        For Each closed As Boolean In {False, True}
+            GetType(Form).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {New KeyEventArgs(Keys.Escape)})
+            Application.DoEvents()
+            Assert.Equal(closed, f.IsDisposed)
+        Next
+    End Sub
+
     Private Shared Sub Exec(ByVal sql As String)
         OpenConnection()
         Dim c As New Odbc.OdbcCommand(sql, Conn)
@@ -94,8 +103,8 @@ Public Class MastersTests
             Assert.Equal({"Group Name already exist.", "Are you sure want to delete ?"}, u.Messages)
             Assert.Equal(29, printed.Count)
             Assert.Equal("Shop Costs", printed.Last())
+            EscapeTwice(f)
         End Using
-        f.Close()
         Assert.Equal("Shop Costs|Indirect Expenses|23|9", String.Join("|", Rows("select Group_Name,Account_Type,Under,Superid from Account_Group_Master where S_no > 28").Rows(0).ItemArray))
     End Sub
 
@@ -126,8 +135,8 @@ Public Class MastersTests
             Dim printed = Print(u, f.Cmd_Print)
             Assert.Equal({"Account Name already exist.", "Are you sure want to delete the record."}, u.Messages)
             Assert.Equal({"Office Rent"}, printed)
+            EscapeTwice(f)
         End Using
-        f.Close()
         Assert.Equal("Office Rent|A1|Indirect Expenses|100", String.Join("|", Rows("select Account_Name,Account_No,Account_Group,Opening_Balance from Account_Creation").Rows(0).ItemArray))
         Assert.Equal(1, Rows("select * from Account_Creation").Rows.Count)
     End Sub
@@ -138,7 +147,7 @@ Public Class MastersTests
         OpenNewCompany()
         Dim f = Open(Of Frm_Vendorr)(Function(m) m.mnu_vendor)
         Using u As New User()
-            f.txt_accountgroup.Text = "Purchase" : f.txt_Customer_name.Text = "Acme" : f.txt_customer_id.Text = "V1" : f.txt_balance.Text = "500"
+            f.txt_accountgroup.Text = "Purchase" : f.txt_Customer_name.Text = "Acme" : f.txt_customer_id.Text = "V1" : f.txt_balance.Text = "500" : f.chk_status.Checked = True
             Click(f.Cmd_Save)
             Click(f.Cmd_Add)
             f.txt_accountgroup.Text = "Purchase" : f.txt_Customer_name.Text = "Brill" : f.txt_customer_id.Text = "V2"
@@ -160,9 +169,10 @@ Public Class MastersTests
             Dim printed = Print(u, f.Button1, 2)
             Assert.Equal({"Account Number already exist.", "Are you sure want to Delete ?"}, u.Messages)
             Assert.Equal({"Acme Traders"}, printed)
+            u.Reply("Yes")
+            EscapeTwice(f)
         End Using
-        f.Close()
-        Assert.Equal("Acme Traders|V1|21|-500", String.Join("|", Rows("select Account_Name,Account_No,Under,Opening_Balance from Account_Creation").Rows(0).ItemArray))
+        Assert.Equal("Acme Traders|V1|21|-500|-1", String.Join("|", Rows("select Account_Name,Account_No,Under,Opening_Balance,Status from Account_Creation").Rows(0).ItemArray))
         Assert.Equal("Acme Traders", Column("select Party_Name from Summery_Record"))
         Dim c = Open(Of Frm_Vendorr)(Function(m) m.mnucustomer)
         Using u As New User()
@@ -204,8 +214,8 @@ Public Class MastersTests
             Click(f.Button3)
             printed = Print(u, f.cmd_print1)
             Assert.Equal({"Item code or name already exist.", "Are you want to delete ?"}, u.Messages)
+            EscapeTwice(f)
         End Using
-        f.Close()
         Assert.Equal({"Soap"}, printed)
         Assert.Equal({"Soap"}, label)
         Assert.Equal("S1|Soap|Soaps|Pcs|15|8901", String.Join("|", Rows("select Item_Code,Item_Name,Item_Group,Unit,Sale_Price,Barcode_Value from Item_Creation").Rows(0).ItemArray))
@@ -238,8 +248,8 @@ Public Class MastersTests
             Dim printed = Print(u, f.cmd_print)
             Assert.Equal({"Item group name is required.", "Are you want to delete ?"}, u.Messages)
             Assert.Equal({"Soap Bars"}, printed)
+            EscapeTwice(f)
         End Using
-        f.Close()
         Assert.Equal("Soap Bars|No|Goods", String.Join("|", Rows("select Item_Group,Nature,Under from Item_Group_Creation").Rows(0).ItemArray))
     End Sub
 
@@ -270,8 +280,8 @@ Public Class MastersTests
             Dim printed = Print(u, f.cmd_prnt)
             Assert.Equal({"Store Name already exist.", "Are you sure want to Delete ?"}, u.Messages)
             Assert.Equal({"Front Store"}, printed)
+            EscapeTwice(f)
         End Using
-        f.Close()
         Assert.Equal("Front Store|Warehouses", String.Join("|", Rows("select Store_Name,Group_Name from Store_Creation").Rows(0).ItemArray))
     End Sub
 
@@ -301,8 +311,9 @@ Public Class MastersTests
             Dim printed = Print(u, f.cmd_prnt)
             Assert.Equal({"Store group already exist.", "Are you sure want to delete."}, u.Messages)
             Assert.Equal({"Warehouses"}, printed)
+            u.Reply("Yes")
+            EscapeTwice(f)
         End Using
-        f.Close()
         Assert.Equal("Warehouses|Yes|Bulk stock", String.Join("|", Rows("select Store_Group,Nature,Comments from Store_Group_Creation").Rows(0).ItemArray))
     End Sub
 
@@ -333,8 +344,8 @@ Public Class MastersTests
             Dim printed = Print(u, f.Button2)
             Assert.Equal({"Unit already Exist.", "Are you want to delete ?"}, u.Messages)
             Assert.Equal({"Carton"}, printed)
+            EscapeTwice(f)
         End Using
-        f.Close()
         Assert.Equal("Carton|Compound|Pieces|12", String.Join("|", Rows("select Unit_Name,Unit_Type,Super_Unit,Per_Unit from Unit_Creation").Rows(0).ItemArray))
     End Sub
 
@@ -364,8 +375,8 @@ Public Class MastersTests
             Dim printed = Print(u, f.Button2)
             Assert.Equal({"Currency already exist.", "Are you want to Delete ?"}, u.Messages)
             Assert.Equal({"Rupee", "Dollar"}, printed)
+            EscapeTwice(f)
         End Using
-        f.Close()
         Assert.Equal("USD", Scalar("select Abbreviation from Currency_Creation where S_no = 2"))
     End Sub
 
@@ -396,8 +407,8 @@ Public Class MastersTests
             Dim printed = Print(u, f.cmd_print1, 3)
             Assert.Equal({"Relation already exist.", "Are you want to Delete ?"}, u.Messages)
             Assert.Equal({"$"}, printed)
+            EscapeTwice(f)
         End Using
-        f.Close()
         Assert.Equal("$|83.5|Rs.", String.Join("|", Rows("select Currency1,Rate,Currency2 from Currency_Relation").Rows(0).ItemArray))
     End Sub
 
@@ -427,8 +438,8 @@ Public Class MastersTests
             Dim printed = Print(u, f.Button2)
             Assert.Equal({"Bill Sundry already exist.", "Are you want to Delete ?"}, u.Messages)
             Assert.Equal({"VAT"}, printed)
+            EscapeTwice(f)
         End Using
-        f.Close()
         Assert.Equal("VAT|Percentage|12.5|Additive", String.Join("|", Rows("select Sundry_Name,Amount_Type,Percentage,Amt_Type from Bill_Sundry_Master").Rows(0).ItemArray))
     End Sub
 
@@ -458,8 +469,8 @@ Public Class MastersTests
             Dim printed = Print(u, f.Cmd_Print)
             Assert.Equal({"Form Name already exist.", "Are you want to Delete ?"}, u.Messages)
             Assert.Equal({"Form F"}, printed)
+            EscapeTwice(f)
         End Using
-        f.Close()
         Assert.Equal("Form F|Central|Branch transfer", String.Join("|", Rows("select Form_Name,Area,Comments from Form_Creation").Rows(0).ItemArray))
     End Sub
 
@@ -493,9 +504,85 @@ Public Class MastersTests
             Dim printed = Print(u, f.Cmd_Print)
             Assert.Equal({"Tax Name already exist.", "Are you want to Delete ?"}, u.Messages)
             Assert.Equal({"VAT 12.5%", "Input VAT"}, printed)
+            EscapeTwice(f)
         End Using
-        f.Close()
         Assert.Equal("VAT 12.5%", Column("Select Tax_Name from Tax_Type where Tax_Type <> 'Purchase'"))
         Assert.Equal("Input VAT", Column("Select Tax_Name from Tax_Type where Tax_Type = 'Purchase'"))
+    End Sub
+
+    ''' <summary>Account groups 1 to 28 are the built-in ones: they can be neither changed nor deleted.</summary>
+    <Fact>
+    Public Sub BuiltInAccountGroupsStay()
+        OpenNewCompany()
+        Dim f = Open(Of Frm_Account)(Function(m) m.AccountGroupToolStripMenuItem)
+        Using u As New User()
+            Click(f.Button2)
+            Pick(f.Grid1, 14)
+            f.txt_groupname.Text = "Cash"
+            Click(f.Cmd_Save)
+            Click(f.Cmd_delete)
+            Assert.Equal(Enumerable.Repeat("Predefined Account Group Can't Delete or Update.", 2), u.Messages)
+            f.Close()
+        End Using
+        Assert.Equal("Cash-in-Hand", Scalar("select Group_Name from Account_Group_Master where S_no = 14"))
+        Assert.Equal(28, Rows("select * from Account_Group_Master").Rows.Count)
+    End Sub
+
+    ''' <summary>Currency 1 is the company's own: it can be neither changed nor deleted.</summary>
+    <Fact>
+    Public Sub CompanyCurrencyStays()
+        OpenNewCompany()
+        Dim f = Open(Of Frm_Currency)(Function(m) m.currencymenu)
+        Using u As New User()
+            Click(f.Button3)
+            Pick(f.Grid1, 1)
+            f.txt_currency_symbol.Text = "INR"
+            Click(f.Cmd_Save)
+            Click(f.Cmd_delete)
+            Assert.Equal(Enumerable.Repeat("Company Currency Can't Delete or Update.", 2), u.Messages)
+            f.Close()
+        End Using
+        Assert.Equal("Rs.", Column("select Currency_Symbol from Currency_Creation"))
+    End Sub
+
+    ''' <summary>A party a voucher has posted to is in use and stays; its opening entry stays with it.</summary>
+    <Fact>
+    Public Sub VendorWithLedgerRowsStays()
+        OpenNewCompany()
+        Dim f = Open(Of Frm_Vendorr)(Function(m) m.mnu_vendor)
+        Using u As New User("Yes")
+            f.txt_accountgroup.Text = "Purchase" : f.txt_Customer_name.Text = "Acme" : f.txt_customer_id.Text = "V1" : f.txt_balance.Text = "500"
+            Click(f.Cmd_Save)
+            Dim Dated As Date = Today
+            Summery_Saving("1", Dated, "V1", "Acme", "", "101", "PURCHASE", 250, "Purchase", "9", "21", "")
+            Click(f.Button3)
+            Pick(f.Grid1, 1)
+            Click(f.Cmd_delete)
+            Assert.Equal({"Are you sure want to Delete ?", "Account in use."}, u.Messages)
+            f.Close()
+        End Using
+        Assert.Equal("Acme", Column("select Account_Name from Account_Creation"))
+        Assert.Equal("ACCOUNT CREATION,PURCHASE", Column("select Transaction_Type from Summery_Record order by Transaction_Type"))
+    End Sub
+
+    ''' <summary>An item keeps its own code and name when edited, but may not take another item's.</summary>
+    <Fact>
+    Public Sub ItemMayNotTakeAnothersCode()
+        OpenNewCompany()
+        Exec("insert into Item_Group_Creation values (1,'Goods','Yes','','')")
+        Exec("insert into Unit_Creation (S_no,Unit_Name) values (1,'Pcs')")
+        Exec("insert into Item_Creation (S_no,Item_Code,Item_Name,Item_Group,Unit) values (1,'S1','Soap','Goods','Pcs'),(2,'S2','Shampoo','Goods','Pcs')")
+        Dim f = Open(Of Frm_Item_Group)(Function(m) m.item_group)
+        Using u As New User()
+            Click(f.Button3)
+            Pick(f.Grid1, 2)
+            f.txt_itemcode.Text = "S1"
+            Click(f.Cmd_Save)
+            f.txt_itemcode.Text = "S2" : f.txt_sale.Text = "40"
+            Click(f.Cmd_Save)
+            Assert.Equal({"Item code or name already exist."}, u.Messages)
+            f.Close()
+        End Using
+        Assert.Equal("S1 0,S2 40", Column("select Item_Code || ' ' || cast(ifnull(Sale_Price, 0) as integer) from Item_Creation order by S_no"))
     End Sub
 End Class
