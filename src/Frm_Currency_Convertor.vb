@@ -70,7 +70,7 @@ Err1:
         currency2.Items.Add(Get_Currency)
         ' The designer places this group partly outside the client area, so it is moved over the
         ' entry fields here.
-        GroupBox3.Location = New Point(1, 55)
+        GroupBox3.Location = New Point(1, 5)
         Adding = True
     End Sub
 
