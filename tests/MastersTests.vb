@@ -6,7 +6,12 @@ Imports Financial_Accounting.My.MyProject
 ''' one, list them, print the list) from its menu on a company of its own, then the rules the forms keep.
 ''' </summary>
 Public Class MastersTests
+    Implements IDisposable
     Private Shared Host As Form
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DisposeForms()
+    End Sub
 
     ''' <summary>
     ''' Opens a master form from its menu item: the menu of a hidden main window (its Load runs the
