@@ -353,12 +353,16 @@ Partial Public Class MDI
     End Sub
 
     ''' <summary>
-    ''' Closes every child window, as closing or switching the company needs.
+    ''' Closes every child window and the company's database, as closing or switching the company
+    ''' needs: the welcome screen then works over the program folder's database, as at the start.
     ''' </summary>
     Private Sub Close_All_forms()
         For Each ChildForm As Form In Me.MdiChildren
             ChildForm.Close()
         Next
+        Conn.Close()
+        str_path = Application.StartupPath
+        OpenConnection()
     End Sub
 
     Private Sub CurrencyConvertorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CurrencyConvertormenu.Click

@@ -237,4 +237,37 @@ Public Class StartTests
         End Using
         Assert.True(l.Visible)
     End Sub
+    <Fact>
+    Public Sub NewCompanyFromTheMenu_AsksThenOffersABlankCompany()
+        OpenNewCompany()
+        Rows("update Company_Creation set Company_Name = 'Open One'")
+        Dim offered As String = Nothing
+        ' The welcome screen opens the creation dialog from its Load: read what it offers, cancel,
+        ' then leave the welcome screen once it is up.
+        Dim reply As Action(Of Form) = Sub(f As Form)
+                                           If TypeOf f Is Frm_Edit_Company Then
+                                               offered = CType(f, Frm_Edit_Company).txtcompanyname.Text
+                                               f.Close()
+                                               Forms.Frm_welcome.Str_Exit = "OK"
+                                               Forms.Frm_welcome.BeginInvoke(New MethodInvoker(AddressOf Forms.Frm_welcome.Close))
+                                           End If
+                                       End Sub
+        Using u As New User("Yes", reply, reply)
+            Forms.MDI.mnu_newcompany.PerformClick()
+            Assert.Equal("This action will close the company that is now open." & vbNewLine & "Do you want to continue?", u.Messages.Single())
+        End Using
+        Assert.Equal("", offered)
+        Assert.Equal("", str_path)
+    End Sub
+
+    <Fact>
+    Public Sub BackupFromTheSettingsMenu_HandsOverTheOpenCompany()
+        Dim folder As String = OpenNewCompany()
+        Str_Company_Name = "Menu Backup"
+        Forms.MDI.backupmenu.PerformClick()
+        Dim b As frM_backup_login = Forms.frM_backup_login
+        Assert.Same(Forms.MDI, b.MdiParent)
+        Assert.Equal(folder, b.str_Frompath)
+        Assert.Equal("Company - Menu Backup", b.Label1.Text)
+    End Sub
 End Class

@@ -7,6 +7,11 @@ Imports System.Reflection
 ''' message boxes and dialogs as they come. The tests start behind the trial dialog.
 ''' </summary>
 Public Module Support
+    ''' <summary>Each run starts from a fresh master database (companies list, trial count).</summary>
+    Sub New()
+        File.Copy(Path.Combine(Application.StartupPath, "Blank", "Fineaccounts.mdb"), Path.Combine(Application.StartupPath, "Fineaccounts.mdb"), True)
+    End Sub
+
     ''' <summary>
     ''' Makes a company folder holding a copy of the blank company database and opens it as the
     ''' welcome screen's Open Company does; returns the folder.
@@ -37,12 +42,21 @@ Public Module Support
     End Function
 
     ''' <summary>
-    ''' Puts away every window a test left open. Dispose, not Close: the licence forms end the
+    ''' Puts away every window a test left open, and the program's default form instances (My.Forms),
+    ''' so that the next test starts them anew. Dispose, not Close: the licence forms end the
     ''' program when they are closed unregistered.
     ''' </summary>
     Public Sub DisposeForms()
         For Each f As Form In New ArrayList(Application.OpenForms)
             f.Dispose()
+        Next
+        Dim forms As Object = Financial_Accounting.My.MyProject.Forms
+        For Each field As FieldInfo In forms.GetType().GetFields(BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim f As Form = TryCast(field.GetValue(forms), Form)
+            If f IsNot Nothing Then
+                f.Dispose()
+                field.SetValue(forms, Nothing)
+            End If
         Next
     End Sub
 
