@@ -6,6 +6,12 @@ Imports AxMSFlexGridLib
 ''' through the pick-list or the barcode box, quantities through txt_grid, the Edit panel's searches.
 ''' </summary>
 Public Class StockTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DisposeForms()
+    End Sub
+
     Private Shared Function C(Of T As Control)(ByVal f As Form, ByVal name As String) As T
         Return CType(f.Controls.Find(name, True)(0), T)
     End Function
@@ -41,6 +47,19 @@ Public Class StockTests
         Dim f As Form = CType(GetType(Global.Financial_Accounting.My.MyProject.MyForms).GetProperty(form).GetValue(Global.Financial_Accounting.My.MyProject.Forms), Form)
         f.Show()
         Return f
+    End Function
+
+    ''' <summary>
+    ''' Clicks the menu item of the (hidden) main window, checks that it took the form in as its
+    ''' child, then shows that form afresh.
+    ''' </summary>
+    Private Shared Function OpenFromMenu(ByVal item As String, ByVal form As String) As Form
+        Dim main As Object = Global.Financial_Accounting.My.MyProject.Forms.MDI
+        CType(main.GetType().GetProperty(item, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(main), ToolStripItem).PerformClick()
+        Dim f As Form = Open(form)
+        Assert.Same(main, f.MdiParent)
+        f.Dispose()
+        Return Open(form)
     End Function
 
     ''' <summary>An item line: its code typed into the pick-list of the grid's entry row, then the quantity.</summary>
@@ -90,11 +109,11 @@ Public Class StockTests
         Return s
     End Function
 
-    ''' <summary>Print: the report preview opens (and is closed); returns its name.</summary>
+    ''' <summary>Print: the report preview opens (and is closed); returns its name and the item lines it was given.</summary>
     Private Shared Function Print(ByVal f As Form) As String
         Dim shown As String = ""
         Using u As New User(New Action(Of Form)(Sub(r)
-                                                    shown = r.Name
+                                                    shown = r.Name & " " & CType(CType(r, Frm_Reporter).DetailTableBindingSource.DataSource, CRDataSet).DetailTable.Rows.Count
                                                     r.Close()
                                                 End Sub))
             Click(f, "Cmd_Print")
@@ -105,7 +124,7 @@ Public Class StockTests
     <Fact>
     Public Sub StockTransferJob()
         NewCompany()
-        Dim f As Form = Open("Frm_Stock_Transfer")
+        Dim f As Form = OpenFromMenu("StockTranSMenu", "Frm_Stock_Transfer")
         Using u As New User("Yes", "Yes")
             C(Of ComboBox)(f, "cmb_customer").SelectedItem = "Main"
             C(Of ComboBox)(f, "Trans_To").SelectedItem = "Shop"
@@ -124,7 +143,7 @@ Public Class StockTests
             Click(f, "Cmd_Save")
         End Using
         Assert.Equal("Main B1 -1 -25; Main P1 -6 -60; Shop B1 1 25; Shop P1 6 60; ", Stock("STOCK TRANSFER"))
-        Assert.Equal("Frm_Reporter", Print(f))
+        Assert.Equal("Frm_Reporter 2", Print(f))
         Using New User("Yes")
             Click(f, "Cmd_delete")
         End Using
@@ -136,7 +155,7 @@ Public Class StockTests
     <Fact>
     Public Sub MaterialInJob()
         NewCompany()
-        Dim f As Form = Open("Frm_stock_in")
+        Dim f As Form = OpenFromMenu("StockInMenu", "Frm_stock_in")
         Using u As New User("Yes", "Yes")
             C(Of ComboBox)(f, "cmb_customer").SelectedItem = "Shop"
             C(Of ComboBox)(f, "ComboBox1").SelectedItem = "Main"
@@ -153,7 +172,7 @@ Public Class StockTests
             Click(f, "Cmd_Save")
         End Using
         Assert.Equal("Main G1 3 12; Main P1 1 10; Shop G1 -3 -12; Shop P1 -1 -10; ", Stock("STOCK IN"))
-        Assert.Equal("Frm_Reporter", Print(f))
+        Assert.Equal("Frm_Reporter 2", Print(f))
         Using New User("Yes")
             Click(f, "Cmd_delete")
         End Using
@@ -167,7 +186,7 @@ Public Class StockTests
         NewCompany()
         Exec("insert into Stock_Record(S_No,Store_Name,Item_Code,Qty,Amount,""Transaction"") values (1,'Main','G1',50,200,'STOCK IN')")
         Exec("insert into Stock_Record(S_No,Store_Name,Item_Code,Qty,Amount,""Transaction"") values (1,'Main','P1',50,500,'STOCK IN')")
-        Dim f As Form = Open("Frm_Production")
+        Dim f As Form = OpenFromMenu("Productionmenu", "Frm_Production")
         C(Of ComboBox)(f, "cmb_customer").SelectedItem = "Main"
         PickItem(f, "Grid1", "B1", "2")
         PickItem(f, "Grid2", "G1", "5")
@@ -180,7 +199,7 @@ Public Class StockTests
         SetQty(f, "Grid1", 1, "3")
         Click(f, "Cmd_Save")
         Assert.Equal("Main B1 3 75; Main G1 -5 -20; Main P1 -1 -10; ", Stock("PRODUCTION"))
-        Assert.Equal("Frm_Reporter", Print(f))
+        Assert.Equal("Frm_Reporter 1", Print(f))
         Using New User("Yes")
             Click(f, "Cmd_delete")
         End Using
