@@ -16,14 +16,6 @@ Public Class StartTests
         End Get
     End Property
 
-    ''' <summary>The welcome screen, shown over the master database: no company open.</summary>
-    Private Shared Sub AtWelcomeScreen()
-        Conn.Close()
-        str_path = Application.StartupPath
-        OpenConnection()
-        Forms.Frm_welcome.Show()
-    End Sub
-
     ''' <summary>Fills the company page, Next, the contact page, Finish and answers Yes.</summary>
     Private Shared Sub CreateCompany(ByVal name As String)
         AtWelcomeScreen()

@@ -24,6 +24,14 @@ Public Module Support
         Return str_path
     End Function
 
+    ''' <summary>The welcome screen, shown over the master database: no company open.</summary>
+    Public Sub AtWelcomeScreen()
+        Conn.Close()
+        str_path = Application.StartupPath
+        OpenConnection()
+        Financial_Accounting.My.MyProject.Forms.Frm_welcome.Show()
+    End Sub
+
     Public Sub OpenCompany(ByVal folder As String)
         Conn.Close()
         str_path = folder
