@@ -76,9 +76,10 @@ End Module
 
 ''' <summary>
 ''' A user at the keyboard. While it lives, each modal window that opens is answered by the next
-''' reply in line: a String presses the message-box button of that caption ("OK", "Yes", "No"), an
-''' Action(Of Form) works a dialog form. The texts of the message boxes are kept in Messages. A
-''' message box with no reply left is pressed OK (or its first button), so a test never hangs.
+''' reply in line: a String presses the message-box button of that caption ("OK", "Yes", "No"), a
+''' Sub(f As Form) works a dialog form; a dialog shown again is answered again. The texts of the
+''' message boxes are kept in Messages. A message box with no reply left is pressed OK (or its
+''' first button), so a test never hangs.
 ''' </summary>
 Public Class User
     Implements IDisposable
@@ -101,6 +102,7 @@ Public Class User
     ' A reply runs from the message loop, not inside the tick, so that the clock goes on ticking
     ' for the dialogs the reply itself opens.
     Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
+        Seen.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
         For Each f As Form In New ArrayList(Application.OpenForms)
             If f.Modal AndAlso f.Visible AndAlso Not Seen.Contains(f) Then
                 Seen.Add(f)
@@ -118,8 +120,8 @@ Public Class User
             Dim b As Button = buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = caption)
             If b Is Nothing Then b = buttons.First()
             b.PerformClick()
-        ElseIf Replies.Count > 0 AndAlso TypeOf Replies.Peek() Is Action(Of Form) Then
-            CType(Replies.Dequeue(), Action(Of Form))(f)
+        ElseIf Replies.Count > 0 AndAlso TypeOf Replies.Peek() Is [Delegate] Then
+            CType(Replies.Dequeue(), [Delegate]).DynamicInvoke(f)
         Else
             f.Close()
         End If
