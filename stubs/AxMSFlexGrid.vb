@@ -527,6 +527,11 @@ Namespace AxMSFlexGridLib
             Return MyBase.IsInputKey(keyData)
         End Function
 
+        ' Typed characters are the grid's own (KeyPressEvent), not mnemonics of the form's buttons.
+        Protected Overrides Function IsInputChar(ByVal charCode As Char) As Boolean
+            Return True
+        End Function
+
         Private Shared Function ShiftState() As Short
             Dim m As Keys = Control.ModifierKeys
             Return CShort(If((m And Keys.Shift) = Keys.Shift, 1, 0) + If((m And Keys.Control) = Keys.Control, 2, 0) + If((m And Keys.Alt) = Keys.Alt, 4, 0))
