@@ -1,11 +1,18 @@
 Imports System.Reflection
 Imports AxMSFlexGridLib
+Imports Financial_Accounting.My.MyProject
 
 ''' <summary>
 ''' Issue 6: the payment, receipt, journal, debit note and credit note vouchers, entered as a user
 ''' enters them: Grid1 through cmb_nature, the account pick-list and the amount editor.
 ''' </summary>
 Public Class VoucherTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DisposeForms()
+    End Sub
+
     Private Shared Function C(Of T As Control)(ByVal f As Form, ByVal name As String) As T
         Return CType(f.Controls.Find(name, True)(0), T)
     End Function
@@ -36,8 +43,13 @@ Public Class VoucherTests
         Next
     End Sub
 
-    Private Shared Function Open(ByVal form As String) As Form
-        Dim f As Form = CType(GetType(Global.Financial_Accounting.My.MyProject.MyForms).GetProperty(form).GetValue(Global.Financial_Accounting.My.MyProject.Forms), Form)
+    ''' <summary>The voucher from its menu item: the hidden main window takes it in but can't show it, so it is shown afresh.</summary>
+    Private Shared Function Open(ByVal menu As String, ByVal form As String) As Form
+        Dim instance As PropertyInfo = GetType(MyForms).GetProperty(form)
+        CType(GetType(MDI).GetProperty(menu, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Forms.MDI), ToolStripItem).PerformClick()
+        Assert.Same(Forms.MDI, CType(instance.GetValue(Forms), Form).MdiParent)
+        CType(instance.GetValue(Forms), Form).Dispose()
+        Dim f As Form = CType(instance.GetValue(Forms), Form)
         f.Show()
         Return f
     End Function
@@ -67,7 +79,7 @@ Public Class VoucherTests
         Key(editor, Keys.Enter)
     End Sub
 
-    ''' <summary>Runs one search of the Edit panel and returns the serials Grid3 lists.</summary>
+    ''' <summary>Runs one search of the Edit panel and returns the voucher numbers Grid3 lists.</summary>
     Private Shared Function Search(ByVal f As Form, ByVal panelButton As String, ByVal showButton As String, ByVal closeButton As String) As String
         Click(f, panelButton)
         Click(f, showButton)
@@ -82,14 +94,14 @@ Public Class VoucherTests
     End Function
 
     <Theory>
-    <InlineData("Frm_Cash_voucher3", "Cash", "CASH", "RENT1", "CASH1")>
-    <InlineData("Frm_Bank", "Bank", "RECEIPT", "CASH1", "CUST1")>
-    <InlineData("Frm_Journal_voucher3", "Journal", "JOURNAL", "RENT1", "SUPP1")>
-    <InlineData("Frm_Debit", "Debit", "DEBIT", "SUPP1", "RENT1")>
-    <InlineData("Frm_Credit", "Credit", "CREDIT", "RENT1", "CUST1")>
-    Public Sub A_voucher_is_entered_saved_found_loaded_changed_printed_and_deleted(ByVal form As String, ByVal table As String, ByVal type As String, ByVal debit As String, ByVal credit As String)
+    <InlineData("mnu_cash", "Frm_Cash_voucher3", "Cash", "CASH", "RENT1", "CASH1")>
+    <InlineData("mnu_bank", "Frm_Bank", "Bank", "RECEIPT", "CASH1", "CUST1")>
+    <InlineData("mnu_journal", "Frm_Journal_voucher3", "Journal", "JOURNAL", "RENT1", "SUPP1")>
+    <InlineData("mnu_debit", "Frm_Debit", "Debit", "DEBIT", "SUPP1", "RENT1")>
+    <InlineData("mnu_credit", "Frm_Credit", "Credit", "CREDIT", "RENT1", "CUST1")>
+    Public Sub A_voucher_is_entered_saved_found_loaded_changed_printed_and_deleted(ByVal menu As String, ByVal form As String, ByVal table As String, ByVal type As String, ByVal debit As String, ByVal credit As String)
         NewCompany()
-        Dim f As Form = Open(form)
+        Dim f As Form = Open(menu, form)
         Dim report As Integer = -1
         Using u As New User(New Action(Of Form)(Sub(r)
                                                     report = CType(r, Frm_Reporter).DetailTableBindingSource.List.Count
@@ -142,12 +154,11 @@ Public Class VoucherTests
             Assert.Equal(0L, CLng(Scalar("select count(*) from " & table & "_Details")))
             Assert.Equal(0L, CLng(Scalar("select count(*) from Summery_Record")))
         End Using
-        f.Close()
     End Sub
 
     ''' <summary>Enters a two-line journal voucher of the given sides and presses Save; returns the messages shown.</summary>
     Private Shared Function SaveJournal(ByVal debit As String, ByVal credit As String, Optional ByVal day As Date = Nothing) As List(Of String)
-        Dim f As Form = Open("Frm_Journal_voucher3")
+        Dim f As Form = Open("mnu_journal", "Frm_Journal_voucher3")
         Using u As New User()
             If day <> Nothing Then C(Of DateTimePicker)(f, "dtp_Date").Value = day
             EnterLine(f, "Debit", "RENT1", debit)
@@ -181,7 +192,7 @@ Public Class VoucherTests
         Dim day As Date = CDate(Scalar("select Delivery_Date from Journal_Master"))
         Exec("Insert into Freeze_Date(S_no,From_Date,To_Date) values (1,#" & Format(day.AddDays(-10), "MM/dd/yyyy") & "#,#" & Format(day, "MM/dd/yyyy") & "#)")
         Assert.Equal({"Date has been freeze."}, SaveJournal("300", "300", day))
-        Dim f As Form = Open("Frm_Journal_voucher3")
+        Dim f As Form = Open("mnu_journal", "Frm_Journal_voucher3")
         Using u As New User("Yes")
             Click(f, "Cmd_update")
             C(Of TextBox)(f, "Rpt_voucher").Text = "1"
@@ -191,7 +202,6 @@ Public Class VoucherTests
             Click(f, "Cmd_delete")
             Assert.Equal({"Date has been freeze."}, u.Messages)
         End Using
-        f.Close()
         Assert.Equal(1L, CLng(Scalar("select count(*) from Journal_Master")))
         Assert.Equal(2L, CLng(Scalar("select count(*) from Summery_Record")))
     End Sub
@@ -201,7 +211,7 @@ Public Class VoucherTests
         NewCompany()
         Exec("Insert into Currency_Creation(S_No,Currency_Name,Currency_Symbol,Decimal_Place) values (2,'Dollar','$',2)")
         Exec("Insert into Currency_Relation(S_no,Currency1,Rate,Currency2) values (1,'$',2,'Rs.')")
-        Dim f As Form = Open("Frm_Credit")
+        Dim f As Form = Open("mnu_credit", "Frm_Credit")
         Using u As New User()
             C(Of ComboBox)(f, "cmb_currency").SelectedItem = "$"
             EnterLine(f, "Debit", "RENT1", "500")
@@ -209,7 +219,6 @@ Public Class VoucherTests
             Click(f, "Cmd_Save")
             Assert.Empty(u.Messages)
         End Using
-        f.Close()
         Dim ledger As DataTable = Rows("select Party_Code, Amount, Bill_No, Under from Summery_Record where Transaction_Type = 'CREDIT' and ID = 1 order by Amount")
         Assert.Equal({"RENT1", "-1000", "1", "23"}, ledger.Rows(0).ItemArray.Select(Function(x) CStr(x)))
         Assert.Equal({"CUST1", "1000", "1", "27"}, ledger.Rows(1).ItemArray.Select(Function(x) CStr(x)))
