@@ -128,7 +128,8 @@ Partial Public Class Frm_Debit
             txt_voucher_no.Text = Reader("Voucher_No") & ""
             dtp_Date.Text = (Reader("Delivery_Date") & "")
             txt_narration.Text = Reader("Narration") & ""
-
+            cmb_currency.Text = Reader("Currency") & ""
+            Conv_Rate = Val(Reader("Rate") & "")
         End If
 
         OpenConnection()

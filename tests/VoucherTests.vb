@@ -207,21 +207,31 @@ Public Class VoucherTests
     End Sub
 
     <Fact>
-    Public Sub Ledger_rows_carry_each_line_signed_at_the_voucher_currency_rate()
+    Public Sub Ledger_rows_carry_each_line_signed_at_the_voucher_currency_rate_also_after_it_is_loaded_again()
         NewCompany()
         Exec("Insert into Currency_Creation(S_No,Currency_Name,Currency_Symbol,Decimal_Place) values (2,'Dollar','$',2)")
         Exec("Insert into Currency_Relation(S_no,Currency1,Rate,Currency2) values (1,'$',2,'Rs.')")
-        Dim f As Form = Open("mnu_credit", "Frm_Credit")
+        Dim f As Form = Open("mnu_debit", "Frm_Debit")
         Using u As New User()
             C(Of ComboBox)(f, "cmb_currency").SelectedItem = "$"
-            EnterLine(f, "Debit", "RENT1", "500")
-            EnterLine(f, "Credit", "CUST1", "500")
+            EnterLine(f, "Debit", "SUPP1", "500")
+            EnterLine(f, "Credit", "RENT1", "500")
+            Click(f, "Cmd_Save")
+            f = Open("mnu_debit", "Frm_Debit")
+            Click(f, "Cmd_Cancel")
+            Click(f, "Cmd_update")
+            C(Of TextBox)(f, "Rpt_voucher").Text = "1"
+            Click(f, "cmd_orderno")
+            Click(f, "Button2")
+            GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C(Of AxMSFlexGrid)(f, "Grid3"), {EventArgs.Empty})
+            Assert.Equal("$", C(Of ComboBox)(f, "cmb_currency").Text)
             Click(f, "Cmd_Save")
             Assert.Empty(u.Messages)
         End Using
-        Dim ledger As DataTable = Rows("select Party_Code, Amount, Bill_No, Under from Summery_Record where Transaction_Type = 'CREDIT' and ID = 1 order by Amount")
-        Assert.Equal({"RENT1", "-1000", "1", "23"}, ledger.Rows(0).ItemArray.Select(Function(x) CStr(x)))
-        Assert.Equal({"CUST1", "1000", "1", "27"}, ledger.Rows(1).ItemArray.Select(Function(x) CStr(x)))
-        Assert.Equal(500.0, CDbl(Scalar("select Debit from Credit_Details where Account_No = 'RENT1'")))
+        Dim ledger As DataTable = Rows("select Party_Code, Amount, Bill_No, Under from Summery_Record where Transaction_Type = 'DEBIT' and ID = 1 order by Amount")
+        Assert.Equal(2, ledger.Rows.Count)
+        Assert.Equal({"SUPP1", "-1000", "1", "28"}, ledger.Rows(0).ItemArray.Select(Function(x) CStr(x)))
+        Assert.Equal({"RENT1", "1000", "1", "23"}, ledger.Rows(1).ItemArray.Select(Function(x) CStr(x)))
+        Assert.Equal("$ 2", Rows("select Currency, Rate from Debit_Master").Rows(0).ItemArray.Aggregate(Function(x, y) x & " " & y))
     End Sub
 End Class
