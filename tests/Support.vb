@@ -7,6 +7,11 @@ Imports System.Reflection
 ''' message boxes and dialogs as they come. The tests start behind the trial dialog.
 ''' </summary>
 Public Module Support
+    ''' <summary>Each run starts from a fresh master database (companies list, trial count).</summary>
+    Sub New()
+        File.Copy(Path.Combine(Application.StartupPath, "Blank", "Fineaccounts.mdb"), Path.Combine(Application.StartupPath, "Fineaccounts.mdb"), True)
+    End Sub
+
     ''' <summary>
     ''' Makes a company folder holding a copy of the blank company database and opens it as the
     ''' welcome screen's Open Company does; returns the folder.
@@ -18,6 +23,14 @@ Public Module Support
         OpenCompany(Application.StartupPath & "\" & folder)
         Return str_path
     End Function
+
+    ''' <summary>The welcome screen, shown over the master database: no company open.</summary>
+    Public Sub AtWelcomeScreen()
+        Conn.Close()
+        str_path = Application.StartupPath
+        OpenConnection()
+        Financial_Accounting.My.MyProject.Forms.Frm_welcome.Show()
+    End Sub
 
     Public Sub OpenCompany(ByVal folder As String)
         Conn.Close()
@@ -37,12 +50,21 @@ Public Module Support
     End Function
 
     ''' <summary>
-    ''' Puts away every window a test left open. Dispose, not Close: the licence forms end the
+    ''' Puts away every window a test left open, and the program's default form instances (My.Forms),
+    ''' so that the next test starts them anew. Dispose, not Close: the licence forms end the
     ''' program when they are closed unregistered.
     ''' </summary>
     Public Sub DisposeForms()
         For Each f As Form In New ArrayList(Application.OpenForms)
             f.Dispose()
+        Next
+        Dim forms As Object = Financial_Accounting.My.MyProject.Forms
+        For Each field As FieldInfo In forms.GetType().GetFields(BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim f As Form = TryCast(field.GetValue(forms), Form)
+            If f IsNot Nothing Then
+                f.Dispose()
+                field.SetValue(forms, Nothing)
+            End If
         Next
     End Sub
 
@@ -54,9 +76,10 @@ End Module
 
 ''' <summary>
 ''' A user at the keyboard. While it lives, each modal window that opens is answered by the next
-''' reply in line: a String presses the message-box button of that caption ("OK", "Yes", "No"), an
-''' Action(Of Form) works a dialog form. The texts of the message boxes are kept in Messages. A
-''' message box with no reply left is pressed OK (or its first button), so a test never hangs.
+''' reply in line: a String presses the message-box button of that caption ("OK", "Yes", "No"), a
+''' Sub(f As Form) works a dialog form; a dialog shown again is answered again. The texts of the
+''' message boxes are kept in Messages. A message box with no reply left is pressed OK (or its
+''' first button), so a test never hangs.
 ''' </summary>
 Public Class User
     Implements IDisposable
@@ -79,6 +102,7 @@ Public Class User
     ' A reply runs from the message loop, not inside the tick, so that the clock goes on ticking
     ' for the dialogs the reply itself opens.
     Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
+        Seen.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
         For Each f As Form In New ArrayList(Application.OpenForms)
             If f.Modal AndAlso f.Visible AndAlso Not Seen.Contains(f) Then
                 Seen.Add(f)
@@ -96,8 +120,8 @@ Public Class User
             Dim b As Button = buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = caption)
             If b Is Nothing Then b = buttons.First()
             b.PerformClick()
-        ElseIf Replies.Count > 0 AndAlso TypeOf Replies.Peek() Is Action(Of Form) Then
-            CType(Replies.Dequeue(), Action(Of Form))(f)
+        ElseIf Replies.Count > 0 AndAlso TypeOf Replies.Peek() Is [Delegate] Then
+            CType(Replies.Dequeue(), [Delegate]).DynamicInvoke(f)
         Else
             f.Close()
         End If
