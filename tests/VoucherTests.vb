@@ -103,10 +103,10 @@ Public Class VoucherTests
         NewCompany()
         Dim f As Form = Open(menu, form)
         Dim report As Integer = -1
-        Using u As New User(New Action(Of Form)(Sub(r)
-                                                    report = CType(r, Frm_Reporter).DetailTableBindingSource.List.Count
-                                                    r.Close()
-                                                End Sub), "Yes")
+        Using u As New User(Sub(r As Form)
+                                report = CType(r, Frm_Reporter).DetailTableBindingSource.List.Count
+                                r.Close()
+                            End Sub, "Yes")
             Assert.Equal("1", C(Of TextBox)(f, "txt_voucher_no").Text)
             EnterLine(f, "Debit", debit, "500")
             EnterLine(f, "Credit", credit, "300")
