@@ -69,12 +69,6 @@ Public Class MastersTests
         Next
     End Sub
 
-    Private Shared Sub Exec(ByVal sql As String)
-        OpenConnection()
-        Dim c As New Odbc.OdbcCommand(sql, Conn)
-        c.ExecuteNonQuery()
-    End Sub
-
     ''' <summary>The first column of a query's rows, joined with commas.</summary>
     Private Shared Function Column(ByVal sql As String) As String
         Return String.Join(",", Rows(sql).Rows.Cast(Of DataRow).Select(Function(r) r(0) & ""))

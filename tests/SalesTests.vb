@@ -27,30 +27,6 @@ Public Class SalesTests
         Next
     End Sub
 
-    Private Shared Function C(Of T As Control)(ByVal f As Form, ByVal name As String) As T
-        Return CType(f.Controls.Find(name, True)(0), T)
-    End Function
-
-    Private Shared Sub Key(ByVal c As Control, ByVal k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Sub Type(ByVal c As Control, ByVal ch As Char)
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(ch)})
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Sub Click(ByVal f As Form, ByVal button As String)
-        C(Of Button)(f, button).PerformClick()
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Sub Exec(ByVal sql As String)
-        OpenConnection()
-        Call New Odbc.OdbcCommand(sql, Conn).ExecuteNonQuery()
-    End Sub
-
     ''' <summary>The rows of a query, fields joined by spaces and rows by "; ".</summary>
     Private Shared Function Table(ByVal sql As String) As String
         Return String.Join("; ", Rows(sql).Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))

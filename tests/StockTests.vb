@@ -12,27 +12,6 @@ Public Class StockTests
         DisposeForms()
     End Sub
 
-    Private Shared Function C(Of T As Control)(ByVal f As Form, ByVal name As String) As T
-        Return CType(f.Controls.Find(name, True)(0), T)
-    End Function
-
-    Private Shared Sub Key(ByVal c As Control, ByVal k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-    End Sub
-
-    Private Shared Sub Type(ByVal c As Control, ByVal ch As Char)
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(ch)})
-    End Sub
-
-    Private Shared Sub Click(ByVal f As Form, ByVal button As String)
-        C(Of Button)(f, button).PerformClick()
-    End Sub
-
-    Private Shared Sub Exec(ByVal sql As String)
-        OpenConnection()
-        Call New Odbc.OdbcCommand(sql, Conn).ExecuteNonQuery()
-    End Sub
-
     ''' <summary>A company with the stores Main and Shop and the items P1 Pen, B1 Book, G1 Glue.</summary>
     Private Shared Sub NewCompany()
         OpenNewCompany()

@@ -39,6 +39,34 @@ Public Module Support
         Com_UserID = "admin"
     End Sub
 
+    Public Sub Exec(ByVal sql As String)
+        OpenConnection()
+        Call New Odbc.OdbcCommand(sql, Conn).ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>A control of the form by its name.</summary>
+    Public Function C(Of T As Control)(ByVal f As Form, ByVal name As String) As T
+        Return CType(f.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>A key pressed on the control, as the user presses it.</summary>
+    Public Sub Key(ByVal c As Control, ByVal k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>A character typed on the control.</summary>
+    Public Sub Type(ByVal c As Control, ByVal ch As Char)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(ch)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The form's button of that name pressed.</summary>
+    Public Sub Click(ByVal f As Form, ByVal button As String)
+        C(Of Button)(f, button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>The rows a query gives, read through the program's connection.</summary>
     Public Function Rows(ByVal sql As String) As DataTable
         OpenConnection()
