@@ -14,11 +14,8 @@ Public Class SettingsTests
         Assert.Empty(LogIn("admin", "admin"))
     End Sub
 
-    ''' <summary>The main window is shared: it gets the administrator's menus back.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        Com_UserID = "admin"
-        Main.Permission(Com_UserID)
-        Main.Check_User()
+        DisposeForms()
     End Sub
 
     ''' <summary>
@@ -26,7 +23,7 @@ Public Class SettingsTests
     ''' Load runs the trial), the main window only takes the form in without showing it: the form is
     ''' let go, and the test shows the next one of its kind on its own.
     ''' </summary>
-    Private Sub Click(ByVal item As ToolStripItem, ByVal opened As Form)
+    Private Sub ClickMenu(ByVal item As ToolStripItem, ByVal opened As Form)
         item.PerformClick()
         Assert.Same(Main, opened.MdiParent)
         opened.Dispose()
@@ -56,7 +53,7 @@ Public Class SettingsTests
 
     ''' <summary>Makes a user through New User, with Save and the rights of the given menu items.</summary>
     Private Sub NewUser(ByVal code As String, ByVal ParamArray items() As String)
-        Click(Main.NewUserMenu, Forms.Frm_User_Creation)
+        ClickMenu(Main.NewUserMenu, Forms.Frm_User_Creation)
         Dim f = Forms.Frm_User_Creation
         f.Show()
         f.txt_user_name.Text = code & " name"
@@ -94,7 +91,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub ModifiedUserGetsTheNewRights()
         NewUser("clerk", "Open Company")
-        Click(Main.ModifyUserMenu, Forms.Frm_User_Modification)
+        ClickMenu(Main.ModifyUserMenu, Forms.Frm_User_Modification)
         Dim f = Forms.Frm_User_Modification
         ShowActive(f)
         f.cmb_User_name.SelectedItem = "clerk"
@@ -115,7 +112,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub DeletedUserCanNotLogIn()
         NewUser("clerk", "Open Company")
-        Click(Main.DeleteuserMenu, Forms.Frm_Delete)
+        ClickMenu(Main.DeleteuserMenu, Forms.Frm_Delete)
         Dim f = Forms.Frm_Delete
         ShowActive(f)
         f.cmb_user.SelectedItem = "clerk"
@@ -148,7 +145,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub UserPermissionWritesTheRightsAUserLogsInWith()
         NewUser("clerk", "Open Company")
-        Click(Main.UserPermissionMenu, Forms.Frm_User_Permission)
+        ClickMenu(Main.UserPermissionMenu, Forms.Frm_User_Permission)
         Dim f = Forms.Frm_User_Permission
         ShowActive(f)
         f.ComboBox1.SelectedItem = "clerk"
@@ -175,7 +172,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub FrozenDateRefusesAVoucherUntilUnfrozen()
         Dim frozen As Date = CDate(Scalar("select Fine_Year from Company_Creation")).AddDays(30)
-        Click(Main.FreezDateMenu, Forms.Frm_Freeze_DateD)
+        ClickMenu(Main.FreezDateMenu, Forms.Frm_Freeze_DateD)
         Dim f = Forms.Frm_Freeze_DateD
         f.Show()
         f.To_Date.Value = frozen
@@ -207,7 +204,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub CurrentDateShowsOnNewVouchers()
         Dim d As Date = CDate(Scalar("select Fine_Year from Company_Creation")).AddDays(45)
-        Click(Main.CurrentDateMenu, Forms.Today_Date)
+        ClickMenu(Main.CurrentDateMenu, Forms.Today_Date)
         Dim f = Forms.Today_Date
         f.Show()
         f.From_Date.Value = d
@@ -221,7 +218,7 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub ChangedPasswordIsNeededAtTheNextLogin()
-        Click(Main.changepasswordmenu, Forms.Frm_Change_Password)
+        ClickMenu(Main.changepasswordmenu, Forms.Frm_Change_Password)
         Dim f = Forms.Frm_Change_Password
         f.Show()
         f.txt_present.Text = "wrong"
@@ -241,7 +238,7 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub BarcodeSettingsPersist()
-        Click(Main.BarcodeSettingToolStripMenuItem, Forms.Frm_Barcodesetting)
+        ClickMenu(Main.BarcodeSettingToolStripMenuItem, Forms.Frm_Barcodesetting)
         Dim f = Forms.Frm_Barcodesetting
         f.Show()
         f.CheckBoxEnablebarcode.Checked = True
@@ -265,7 +262,7 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub ShortcutKeysAreListed()
-        Click(Main.ShortketKeysMenu, Forms.Frm_Shortcutkey)
+        ClickMenu(Main.ShortketKeysMenu, Forms.Frm_Shortcutkey)
         Dim f = Forms.Frm_Shortcutkey
         f.Show()
         Assert.Equal("Open Company", f.Grid1.TextMatrix(2, 0))
@@ -290,7 +287,7 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub AboutBoxShowsTheProductAndVersion()
-        Click(Main.AboutMenu, Forms.About_us)
+        ClickMenu(Main.AboutMenu, Forms.About_us)
         Dim f = Forms.About_us
         f.Show()
         Assert.Equal("Financial Accounting (Enterprise Edition)", f.Label2.Text)
