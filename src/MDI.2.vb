@@ -468,4 +468,30 @@ Partial Public Class MDI
         Frm_Production.Show()    'Display the form.
         Frm_Production.Refresh()
     End Sub
+    Private Sub DayBookMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DayBookMenu.Click, CashBookMenu.Click, BankBookMenu.Click, JournalBookMenu.Click, AccountStatementMenu.Click
+        ' One form lists every book; the menu item's caption names the book it lists.
+        Frm_Book_Report.Set_Report(Replace(CType(sender, ToolStripItem).Text, "&", ""))
+        Frm_Book_Report.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Book_Report.Show()    'Display the form.
+        Frm_Book_Report.Refresh()
+    End Sub
+    Private Sub TrialBalanceMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrialBalanceMenu.Click, ToolStripButton2.Click
+        Frm_Trial_Balance.Set_Report("Trial Balance")
+        Frm_Trial_Balance.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Trial_Balance.Show()    'Display the form.
+        Frm_Trial_Balance.Refresh()
+    End Sub
+    Private Sub BalancesheetReportMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BalancesheetReportMenu.Click, ToolStripButton1.Click
+        Frm_Trial_Balance.Set_Report("Balance Sheet")
+        Frm_Trial_Balance.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Trial_Balance.Show()    'Display the form.
+        Frm_Trial_Balance.Refresh()
+    End Sub
+    Private Sub DebitNoteReportMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DebitNoteReportMenu.Click, CreditNoteReportMenu.Click, ProductionReportMenu.Click
+        ' One form lists the notes and the productions; the menu item's caption names the report.
+        Frm_Note_Report.Set_Report(Replace(CType(sender, ToolStripItem).Text, "&", ""))
+        Frm_Note_Report.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Note_Report.Show()    'Display the form.
+        Frm_Note_Report.Refresh()
+    End Sub
 End Class
