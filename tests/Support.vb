@@ -7,6 +7,11 @@ Imports System.Reflection
 ''' message boxes and dialogs as they come. The tests start behind the trial dialog.
 ''' </summary>
 Public Module Support
+    ''' <summary>Each run starts from a fresh master database (companies list, trial count).</summary>
+    Sub New()
+        File.Copy(Path.Combine(Application.StartupPath, "Blank", "Fineaccounts.mdb"), Path.Combine(Application.StartupPath, "Fineaccounts.mdb"), True)
+    End Sub
+
     ''' <summary>
     ''' Makes a company folder holding a copy of the blank company database and opens it as the
     ''' welcome screen's Open Company does; returns the folder.
@@ -19,11 +24,47 @@ Public Module Support
         Return str_path
     End Function
 
+    ''' <summary>The welcome screen, shown over the master database: no company open.</summary>
+    Public Sub AtWelcomeScreen()
+        Conn.Close()
+        str_path = Application.StartupPath
+        OpenConnection()
+        Financial_Accounting.My.MyProject.Forms.Frm_welcome.Show()
+    End Sub
+
     Public Sub OpenCompany(ByVal folder As String)
         Conn.Close()
         str_path = folder
         OpenConnection()
         Com_UserID = "admin"
+    End Sub
+
+    Public Sub Exec(ByVal sql As String)
+        OpenConnection()
+        Call New Odbc.OdbcCommand(sql, Conn).ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>A control of the form by its name.</summary>
+    Public Function C(Of T As Control)(ByVal f As Form, ByVal name As String) As T
+        Return CType(f.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>A key pressed on the control, as the user presses it.</summary>
+    Public Sub Key(ByVal c As Control, ByVal k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>A character typed on the control.</summary>
+    Public Sub Type(ByVal c As Control, ByVal ch As Char)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(ch)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The form's button of that name pressed.</summary>
+    Public Sub Click(ByVal f As Form, ByVal button As String)
+        C(Of Button)(f, button).PerformClick()
+        Application.DoEvents()
     End Sub
 
     ''' <summary>The rows a query gives, read through the program's connection.</summary>
@@ -37,12 +78,21 @@ Public Module Support
     End Function
 
     ''' <summary>
-    ''' Puts away every window a test left open. Dispose, not Close: the licence forms end the
+    ''' Puts away every window a test left open, and the program's default form instances (My.Forms),
+    ''' so that the next test starts them anew. Dispose, not Close: the licence forms end the
     ''' program when they are closed unregistered.
     ''' </summary>
     Public Sub DisposeForms()
         For Each f As Form In New ArrayList(Application.OpenForms)
             f.Dispose()
+        Next
+        Dim forms As Object = Financial_Accounting.My.MyProject.Forms
+        For Each field As FieldInfo In forms.GetType().GetFields(BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim f As Form = TryCast(field.GetValue(forms), Form)
+            If f IsNot Nothing Then
+                f.Dispose()
+                field.SetValue(forms, Nothing)
+            End If
         Next
     End Sub
 
@@ -54,9 +104,10 @@ End Module
 
 ''' <summary>
 ''' A user at the keyboard. While it lives, each modal window that opens is answered by the next
-''' reply in line: a String presses the message-box button of that caption ("OK", "Yes", "No"), an
-''' Action(Of Form) works a dialog form. The texts of the message boxes are kept in Messages. A
-''' message box with no reply left is pressed OK (or its first button), so a test never hangs.
+''' reply in line: a String presses the message-box button of that caption ("OK", "Yes", "No"), a
+''' Sub(f As Form) works a dialog form; a dialog shown again is answered again. The texts of the
+''' message boxes are kept in Messages. A message box with no reply left is pressed OK (or its
+''' first button), so a test never hangs.
 ''' </summary>
 Public Class User
     Implements IDisposable
@@ -79,6 +130,7 @@ Public Class User
     ' A reply runs from the message loop, not inside the tick, so that the clock goes on ticking
     ' for the dialogs the reply itself opens.
     Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
+        Seen.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
         For Each f As Form In New ArrayList(Application.OpenForms)
             If f.Modal AndAlso f.Visible AndAlso Not Seen.Contains(f) Then
                 Seen.Add(f)
@@ -96,8 +148,8 @@ Public Class User
             Dim b As Button = buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = caption)
             If b Is Nothing Then b = buttons.First()
             b.PerformClick()
-        ElseIf Replies.Count > 0 AndAlso TypeOf Replies.Peek() Is Action(Of Form) Then
-            CType(Replies.Dequeue(), Action(Of Form))(f)
+        ElseIf Replies.Count > 0 AndAlso TypeOf Replies.Peek() Is [Delegate] Then
+            CType(Replies.Dequeue(), [Delegate]).DynamicInvoke(f)
         Else
             f.Close()
         End If
