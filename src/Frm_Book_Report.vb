@@ -53,23 +53,23 @@ Public Class Frm_Book_Report
             .Rows = 2
             .Cols = IIf(Book_Name = "Account Statement", 10, 9)
             .TextMatrix(0, 0) = "S.No."
-            .ColWidth(0) = 600
+            .ColWidth(0) = 500
             .TextMatrix(0, 1) = "Date"
-            .ColWidth(1) = 1200
+            .ColWidth(1) = 1100
             .TextMatrix(0, 2) = "Voucher"
-            .ColWidth(2) = 1300
+            .ColWidth(2) = 1100
             .TextMatrix(0, 3) = "Voucher No."
-            .ColWidth(3) = 1100
+            .ColWidth(3) = 1000
             .TextMatrix(0, 4) = "Account Number"
-            .ColWidth(4) = 1400
+            .ColWidth(4) = 1300
             .TextMatrix(0, 5) = "Account Name"
-            .ColWidth(5) = 2200
+            .ColWidth(5) = 2000
             .TextMatrix(0, 6) = "Debit " & Get_Currencty_Symbol()
-            .ColWidth(6) = 1300
+            .ColWidth(6) = 1200
             .TextMatrix(0, 7) = "Credit " & Get_Currencty_Symbol()
-            .ColWidth(7) = 1300
+            .ColWidth(7) = 1200
             .TextMatrix(0, 8) = "Narration"
-            .ColWidth(8) = 1800
+            .ColWidth(8) = 1500
             If .Cols > 9 Then
                 .TextMatrix(0, 9) = "Balance"
                 .ColWidth(9) = 1500
@@ -86,6 +86,7 @@ Public Class Frm_Book_Report
         Dim dblCreditTotal As Double
         Dim dblBalance As Double
         Dim Filter As String = ""
+        Dim First_Row As Integer = 1
         Dim Codes As New List(Of String)
         If DateDiff(DateInterval.Day, DTPFrom.Value.Date, DTPTO.Value.Date) < 0 Then
             MsgBox("Date To should not be before the Date From.", MsgBoxStyle.Critical, "Financial Accounting (Enterprise Edition)")
@@ -114,7 +115,6 @@ Public Class Frm_Book_Report
         Call Grid_Setting()
         Label7.Text = DTPFrom.Value.Date
         Label8.Text = DTPTO.Value.Date
-        icnt = 1
         Call OpenConnection()
         If Book_Name = "Account Statement" Then
             ' The balance brought forward is the account's ledger total before the start date.
@@ -130,7 +130,7 @@ Public Class Frm_Book_Report
             Grid.TextMatrix(1, 5) = "Opening Balance"
             Grid.TextMatrix(1, 9) = Balance_Text(dblBalance)
             Grid.Rows = 3
-            icnt = 2
+            First_Row = 2
         End If
         SQL = "Select * from Summery_Record where Dated between ? and ?" & Filter & " order by Dated, Transaction_Type, ID"
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
@@ -140,9 +140,11 @@ Public Class Frm_Book_Report
             Cmd.Parameters.AddWithValue("@Account_No", Code)
         Next
         Reader = Cmd.ExecuteReader
-        ' Each ledger row fills the last row and adds a new one, which is left for the totals.
+        ' Each ledger row fills the last row and adds a new one, which is left for the totals. The
+        ' statement's rows come after its opening balance.
+        icnt = First_Row
         Do While Reader.Read
-            Grid.TextMatrix(icnt, 0) = icnt
+            Grid.TextMatrix(icnt, 0) = icnt - First_Row + 1
             Grid.TextMatrix(icnt, 1) = Reader("Dated") & ""
             Grid.TextMatrix(icnt, 2) = Reader("Transaction_Type") & ""
             Grid.TextMatrix(icnt, 3) = Reader("Bill_No") & ""

@@ -56,6 +56,8 @@ Public Class Frm_Note_Report
         Dim icnt1 As Integer
         Dim dblTotal(8) As Double
         Dim Voucher As String = ""
+        ' Debits and credits are money; a production's quantities are shown as they are.
+        Dim Number_Format As String = IIf(Report_Name = "Production Report", "", Currformat)
         If DateDiff(DateInterval.Day, DTPFrom.Value.Date, DTPTO.Value.Date) < 0 Then
             MsgBox("Date To should not be before the Date From.", MsgBoxStyle.Critical, "Financial Accounting (Enterprise Edition)")
             DTPFrom.Focus()
@@ -73,7 +75,7 @@ Public Class Frm_Note_Report
                     " union all Select a.Dated, a.Voucher_No, a.Store_Name, c.Item_Code, c.Item_Name, Null, c.Qty, c.Amount from Production_Master as a, Production_Consumed as c where a.S_no = c.S_no and a.Dated between ? and ? order by Dated, Voucher_No, Col7"
             Case Else
                 ' Debit_Master/Debit_Details or Credit_Master/Credit_Details, after the report's name.
-                SQL = "Select a.Delivery_Date as Dated, a.Voucher_No, b.Nature as Col3, b.Account_No as Col4, b.Account_Name as Col5, b.Debit as Col6, b.Credit as Col7, b.Narration as Col8 from " & Split(Report_Name)(0) & "_Master as a, " & Split(Report_Name)(0) & "_Details as b where a.S_no = b.S_no and a.Delivery_Date between ? and ? order by a.Delivery_Date, a.Voucher_No"
+                SQL = "Select a.Delivery_Date as Dated, a.Voucher_No, b.Nature as Col3, b.Account_No as Col4, b.Account_Name as Col5, b.Debit as Col6, b.Credit as Col7, b.Narration as Col8 from " & Split(Report_Name)(0) & "_Master as a, " & Split(Report_Name)(0) & "_Details as b where a.S_no = b.S_no and a.Delivery_Date between ? and ? order by a.Delivery_Date, a.Voucher_No, b.Nature desc"
         End Select
         Call OpenConnection()
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
@@ -98,16 +100,16 @@ Public Class Frm_Note_Report
             Grid.TextMatrix(icnt, 4) = Reader("Col4") & ""
             Grid.TextMatrix(icnt, 5) = Reader("Col5") & ""
             For icnt1 = 6 To 7
-                If Val(Reader("Col" & icnt1) & "") <> 0 Then Grid.TextMatrix(icnt, icnt1) = Format(Val(Reader("Col" & icnt1) & ""), Currformat)
+                If Val(Reader("Col" & icnt1) & "") <> 0 Then Grid.TextMatrix(icnt, icnt1) = Format(Val(Reader("Col" & icnt1) & ""), Number_Format)
                 dblTotal(icnt1) = dblTotal(icnt1) + Val(Reader("Col" & icnt1) & "")
             Next icnt1
-            Grid.TextMatrix(icnt, 8) = Reader("Col8") & ""
+            Grid.TextMatrix(icnt, 8) = IIf(Report_Name = "Production Report", Format(Val(Reader("Col8") & ""), Currformat), Reader("Col8") & "")
             Grid.Rows = Grid.Rows + 1
             icnt = icnt + 1
         Loop
         Grid.TextMatrix(icnt, 5) = "Grand Total"
-        Grid.TextMatrix(icnt, 6) = Format(dblTotal(6), Currformat)
-        Grid.TextMatrix(icnt, 7) = Format(dblTotal(7), Currformat)
+        Grid.TextMatrix(icnt, 6) = Format(dblTotal(6), Number_Format)
+        Grid.TextMatrix(icnt, 7) = Format(dblTotal(7), Number_Format)
         For icnt1 = 1 To Grid.Cols - 1
             Grid.Row = icnt
             Grid.Col = icnt1

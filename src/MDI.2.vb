@@ -540,7 +540,9 @@ Partial Public Class MDI
         Frm_Stock_Report.Show()    'Display the form.
         Frm_Stock_Report.Refresh()
     End Sub
-    Private Sub PurchaseReportMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseReportMenu.Click
+    Private Sub PurchaseReportMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseReportMenu.Click, SaleReportMenu.Click
+        ' One form reports the purchases and the sales; the menu item's caption names the report.
+        Rpt_Purchase_Report.Set_Report(Replace(CType(sender, ToolStripItem).Text, "&", ""))
         Rpt_Purchase_Report.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
         Rpt_Purchase_Report.Show()    'Display the form.
         Rpt_Purchase_Report.Refresh()

@@ -1,5 +1,27 @@
 Imports System.Data.Odbc
 Public Class Rpt_Purchase_Report
+  ''' <summary>
+  ''' The invoices the form reports, set by the menu item that opens it (Set_Report): the sale
+  ''' report lists Sales_Master's customers, the purchase report Purchase_Master's vendors.
+  ''' </summary>
+  Dim Voucher_Table As String = "Purchase"
+  Dim Party As String = "Vendor"
+  ''' <summary>
+  ''' The menu handler names the report before it shows the form; a form already open loads again
+  ''' for it and goes back to its choices.
+  ''' </summary>
+  Public Sub Set_Report(ByVal Report As String)
+    Voucher_Table = IIf(Report = "Sale Report", "Sales", "Purchase")
+    Party = IIf(Report = "Sale Report", "Customer", "Vendor")
+    Me.Text = Report
+    Label3.Text = Report
+    Label6.Text = Report
+    Label1.Text = "Select " & Party & " Account No."
+    If Me.IsHandleCreated Then
+      Rpt_Sale_Report_Load(Me, New System.EventArgs)
+      Cmd_Back_Click(Cmd_Back, New System.EventArgs)
+    End If
+  End Sub
 
   Private Sub Cmd_exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
   Me.Close()
@@ -41,10 +63,11 @@ Public Class Rpt_Purchase_Report
     Center_Me(Me)
     Grid1_setting()
     OpenConnection()
-    ' Only vendor codes that have at least one purchase voucher are offered.
-    SQL = "Select distinct Customer_Code from Purchase_Master"
+    ' Only party codes that have at least one invoice of the report's kind are offered.
+    SQL = "Select distinct Customer_Code from " & Voucher_Table & "_Master"
     Cmd = New OdbcCommand(SQL, Conn)
     Reader = Cmd.ExecuteReader
+    ListBox1.Items.Clear()
     While Reader.Read
       ListBox1.Items.Add(Reader("Customer_Code") & "")
     End While
@@ -86,7 +109,7 @@ Public Class Rpt_Purchase_Report
       .ColWidth(2) = 2200
       .TextMatrix(0, 3) = "Account Number"
       .ColWidth(3) = 2500
-      .TextMatrix(0, 4) = "Vendor Name"
+      .TextMatrix(0, 4) = Party & " Name"
       .ColWidth(4) = 2500
       .TextMatrix(0, 5) = "Amount"
       .ColWidth(5) = 2200
@@ -111,7 +134,7 @@ Public Class Rpt_Purchase_Report
     If Check_Financial_DateONLY(Date_To.Value.Date) = False Then Exit Sub
 
     If Get_List_values(ListBox1) = "" Then
-      MsgBox("Please Select atleast one Vendor Name.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
+      MsgBox("Please Select atleast one " & Party & " Name.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
       Exit Sub
     End If
 
@@ -135,7 +158,7 @@ Public Class Rpt_Purchase_Report
     OpenConnection()
     ' ODBC markers are positional: one "?" per checked vendor, bound in the same order as Codes.
     ' The dates are placed between # delimiters as date literals, not bound as parameters.
-    SQL = "Select a.Customer_Code,a.Delivery_date,a.Voucher_No,a.rate as crate,a.currency,a.Customer_name,a.Grand_total From Purchase_Master as a  where a.Customer_Code in(" & Placeholders & ") and a.Delivery_date between #" & Date_From.Value.Date & "# and #" & Date_To.Value.Date & "#"
+    SQL = "Select a.Customer_Code,a.Delivery_date,a.Voucher_No,a.rate as crate,a.currency,a.Customer_name,a.Grand_total From " & Voucher_Table & "_Master as a  where a.Customer_Code in(" & Placeholders & ") and a.Delivery_date between #" & Date_From.Value.Date & "# and #" & Date_To.Value.Date & "#"
     Cmd = New OdbcCommand(SQL, Conn)
     For Each Code As String In Codes
       ' The ODBC provider ignores the parameter name, so every parameter can share the name. Only
@@ -276,7 +299,7 @@ Public Class Rpt_Purchase_Report
       Exit Sub
     End If
     OpenConnection()
-    SQL = "Select Distinct b.Item_Code from Purchase_Details as b,Purchase_Master as a where a.s_no = b.s_no and a.Customer_Code in (" & Value & ")"
+    SQL = "Select Distinct b.Item_Code from " & Voucher_Table & "_Details as b," & Voucher_Table & "_Master as a where a.s_no = b.s_no and a.Customer_Code in (" & Value & ")"
     Cmd = New OdbcCommand(SQL, Conn)
     For Each Code As String In Codes
       Cmd.Parameters.AddWithValue("@Customer_Code", Code)
@@ -341,7 +364,7 @@ Public Class Rpt_Purchase_Report
       .ColWidth(2) = 2200
       .TextMatrix(0, 3) = "Account Number"
       .ColWidth(3) = 2500
-      .TextMatrix(0, 4) = "Vendor Name"
+      .TextMatrix(0, 4) = Party & " Name"
       .ColWidth(4) = 2500
       .TextMatrix(0, 5) = "Total Amount"
       .ColWidth(5) = 2200
