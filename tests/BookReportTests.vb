@@ -159,6 +159,9 @@ Public Class BookReportTests
         Sale(D1, "3")
         Voucher("Frm_Bank", D1, "BANK1", "C001", "120")
         Dim f = Open(Forms.MDI.AccountStatementMenu, Function() Forms.Frm_Book_Report, "Account Statement")
+        Click(f, "Button4")
+        Assert.Equal({"Please Select an Account."}, U.Messages)
+        U.Messages.Clear()
         C(Of ComboBox)(f, "cmb_account").SelectedItem = "C001"
         Dim rows = Show(f, D1, D1.AddMonths(1))
         Assert.Equal("||||Opening Balance||||100.00 Dr; RECEIPT|1|C001|Alpha Traders||120.00||20.00 Cr; SALE|101|C001|Alpha Traders|150.00|||130.00 Dr; ||||Grand Total (Rs.)|150.00|120.00||130.00 Dr", rows.Replace(D1 & "|", ""))
