@@ -44,6 +44,12 @@ Public Class Frm_welcome
     End Sub
 
     Public Sub cmd_newcompany_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_newcompany.Click
+        ' A new company is made from the welcome screen's state: the program folder's database open
+        ' and no company (str_path = ""), whatever the other dialogs left open.
+        Conn.Close()
+        str_path = Application.StartupPath
+        OpenConnection()
+        str_path = ""
         ' Opacity 0 hides this form while it still owns the dialog; it comes back when the dialog
         ' closes, and the dialog is disposed so that the next one starts blank.
         Me.Opacity = 0

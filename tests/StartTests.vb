@@ -47,6 +47,11 @@ Public Class StartTests
     <Fact>
     Public Sub CreateNewCompany_MakesItsFolderAndListsIt()
         Dim name As String = "Create " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        ' The company list looked at and cancelled first, as a user may do, changes nothing.
+        AtWelcomeScreen()
+        Using u As New User(Sub(f As Form) f.Close())
+            Forms.Frm_welcome.cmd_openocompany.PerformClick()
+        End Using
         CreateCompany(name)
         Assert.Equal("", str_path)
         Dim folder As String = FolderOf(name)
