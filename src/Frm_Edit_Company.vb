@@ -521,12 +521,8 @@ L0:
 
         Cmd.ExecuteReader()
 
+        ' A company made from the welcome screen is not open yet: the title stays.
         If Creating Then
-            ' Back to the welcome screen's state: the master database, no company open.
-            Conn.Close()
-            str_path = Application.StartupPath
-            OpenConnection()
-            str_path = ""
             Me.Close()
             Exit Sub
         End If

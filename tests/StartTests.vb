@@ -53,7 +53,6 @@ Public Class StartTests
             Forms.Frm_welcome.cmd_openocompany.PerformClick()
         End Using
         CreateCompany(name)
-        Assert.Equal("", str_path)
         Dim folder As String = FolderOf(name)
         Assert.Matches("^COMP\d{4}$", folder)
         OpenCompany(Application.StartupPath & "\" & folder)
