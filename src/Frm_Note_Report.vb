@@ -138,30 +138,7 @@ Public Class Frm_Note_Report
         If User_Rights(5) = False Then
             Exit Sub
         End If
-        Dim Company_Name As String = "", Company_Address As String = "", CompanyId As String = "", CompanyContactNo As String = ""
-        Crpt_Form = Me.Name
-        Call OpenConnection()
-        SQL = "Select * from Company_Creation"
-        Cmd = New Odbc.OdbcCommand(SQL, Conn)
-        Reader = Cmd.ExecuteReader
-        If Reader.Read = True Then
-            Company_Name = Reader("Company_Name") & ""
-            CompanyId = Reader("Company_id") & ""
-            Company_Address = Reader("Street") & ""
-            Company_Address = Company_Address + " " & Reader("Street2") & ""
-            Company_Address = Company_Address + " " & Reader("City") & "" & " " & Reader("Zip_Code") & ""
-            Company_Address = Company_Address + " " & Reader("State") & ""
-            Company_Address = Trim(Company_Address + " " & Reader("Country") & "")
-        End If
-        Dim myDS As New CRDataSet
         ' The report's title is the first heading.
-        Dim Heading1 As String = Label1.Text
-        Dim Heading2 As String = "", Heading3 As String = "", Heading4 As String = "", Header1 As String = "", Header2 As String = ""
-        Call FillDataSet(Company_Name, Company_Address, CompanyId, CompanyContactNo, _
-         Heading1, Heading2, Heading3, Heading4, Header1, Header2, Label7.Text, _
-         Label8.Text, Grid, myDS)
-        Frm_Reporter.MainTableBindingSource.DataSource = myDS
-        Frm_Reporter.DetailTableBindingSource.DataSource = myDS
-        Frm_Reporter.ShowDialog(Me)
+        Print_Report(Me, Label1.Text, Label7.Text, Label8.Text, Grid)
     End Sub
 End Class

@@ -2473,6 +2473,32 @@ er1:    MsgBox(Err.Description, MsgBoxStyle.Information Or MsgBoxStyle.Critical,
     Public Sub Print_List(ByVal Form1 As Form, ByVal GRid1 As AxMSFlexGridLib.AxMSFlexGrid)
         Dim CName As String = "", CAddress As String = "", CId As String = "", Blank As String = ""
         Crpt_Form = Form1.Name
+        Company_Heading(CName, CAddress, CId)
+        Dim dataSet As New CRDataSet
+        FillDataSetCBSE(CName, CAddress, CId, Blank, Blank, Blank, Blank, Blank, Blank, Blank, Blank, Form1.Text, GRid1, dataSet)
+        Frm_Reporter.MainTableBindingSource.DataSource = dataSet
+        Frm_Reporter.DetailTableBindingSource.DataSource = dataSet
+        Frm_Reporter.ShowDialog(Form1)
+    End Sub
+
+    ''' <summary>
+    ''' Hands a report's rows to the report preview under the company's name, address and id, the
+    ''' report's title (the first heading) and its dates, as the Print buttons of the book, note and
+    ''' trial balance reports do.
+    ''' </summary>
+    Public Sub Print_Report(ByVal Form1 As Form, ByVal Title As String, ByVal Date_From As String, ByVal Date_To As String, ByVal GRid1 As AxMSFlexGridLib.AxMSFlexGrid)
+        Dim CName As String = "", CAddress As String = "", CId As String = "", Blank As String = ""
+        Crpt_Form = Form1.Name
+        Company_Heading(CName, CAddress, CId)
+        Dim dataSet As New CRDataSet
+        FillDataSet(CName, CAddress, CId, Blank, Title, Blank, Blank, Blank, Blank, Blank, Date_From, Date_To, GRid1, dataSet)
+        Frm_Reporter.MainTableBindingSource.DataSource = dataSet
+        Frm_Reporter.DetailTableBindingSource.DataSource = dataSet
+        Frm_Reporter.ShowDialog(Form1)
+    End Sub
+
+    ''' <summary>The open company's name, address and id, as the preview's heading shows them.</summary>
+    Private Sub Company_Heading(ByRef CName As String, ByRef CAddress As String, ByRef CId As String)
         OpenConnection()
         Cmd = New OdbcCommand("Select * from Company_Creation", Conn)
         Reader = Cmd.ExecuteReader
@@ -2481,11 +2507,6 @@ er1:    MsgBox(Err.Description, MsgBoxStyle.Information Or MsgBoxStyle.Critical,
             CId = Reader("Company_id") & ""
             CAddress = Trim(Reader("Street") & " " & Reader("Street2") & " " & Reader("City") & " " & Reader("Zip_Code") & " " & Reader("State") & " " & Reader("Country"))
         End If
-        Dim dataSet As New CRDataSet
-        FillDataSetCBSE(CName, CAddress, CId, Blank, Blank, Blank, Blank, Blank, Blank, Blank, Blank, Form1.Text, GRid1, dataSet)
-        Frm_Reporter.MainTableBindingSource.DataSource = dataSet
-        Frm_Reporter.DetailTableBindingSource.DataSource = dataSet
-        Frm_Reporter.ShowDialog(Form1)
     End Sub
 #End Region
 
