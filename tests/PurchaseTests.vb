@@ -30,18 +30,6 @@ Public Class PurchaseTests
         Return String.Join(";", Rows(sql).Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) CStr(If(IsDBNull(v), "", v))))))
     End Function
 
-    ''' <summary>
-    ''' Clicks the menu item, checks that it took the form into the main window (hidden in a test, so
-    ''' the form is let go), then shows the form afresh.
-    ''' </summary>
-    Private Shared Function Open(Of T As Form)(ByVal item As ToolStripItem, ByVal form As Func(Of T)) As T
-        item.PerformClick()
-        Assert.Same(Forms.MDI, form().MdiParent)
-        form().Dispose()
-        form().Show()
-        Return form()
-    End Function
-
     ''' <summary>Picks an item (column 1 by code, 2 by name) or a bill sundry from the list that a key in the cell opens.</summary>
     Private Shared Sub Pick(ByVal f As Form, ByVal grid As String, ByVal row As Integer, ByVal col As Integer, ByVal text As String)
         Dim g = C(Of AxMSFlexGrid)(f, grid)

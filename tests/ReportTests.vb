@@ -37,22 +37,6 @@ Public Class ReportTests
         Return String.Join("; ", Enumerable.Range(1, g.Rows - 1).Select(Function(r) String.Join("|", cols.Select(Function(c) g.get_TextMatrix(r, c)))))
     End Function
 
-    ''' <summary>Clicks the menu item, checks it took the form into the main window, and shows the form afresh.</summary>
-    Private Shared Function Open(Of T As Form)(ByVal item As ToolStripItem, ByVal form As Func(Of T)) As T
-        item.PerformClick()
-        Assert.Same(Forms.MDI, form().MdiParent)
-        form().Dispose()
-        Return Show(form())
-    End Function
-
-    ''' <summary>Shows the form and activates it, as the main window does when it comes up.</summary>
-    Private Shared Function Show(Of T As Form)(ByVal f As T) As T
-        f.Show()
-        GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
-        Application.DoEvents()
-        Return f
-    End Function
-
     ''' <summary>Enters and saves, on a fresh invoice form, a voucher of one line of Widget dated as given.</summary>
     Private Shared Sub Voucher(ByVal form As Func(Of Form), ByVal party As String, ByVal dated As Date, ByVal qty As String, ByVal rate As String)
         form().Dispose()

@@ -32,25 +32,6 @@ Public Class SalesTests
         Return String.Join("; ", Rows(sql).Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
     End Function
 
-    ''' <summary>
-    ''' Clicks the menu item, checks that it took the form into the main window (hidden in a test,
-    ''' so the form is let go), then shows the form afresh and activates it as the main window does.
-    ''' </summary>
-    Private Shared Function Open(Of T As Form)(ByVal item As ToolStripItem, ByVal form As Func(Of T)) As T
-        item.PerformClick()
-        Assert.Same(Forms.MDI, form().MdiParent)
-        form().Dispose()
-        Return Show(form())
-    End Function
-
-    ''' <summary>Shows the form and activates it, as the main window does when it comes up.</summary>
-    Private Shared Function Show(Of T As Form)(ByVal f As T) As T
-        f.Show()
-        GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
-        Application.DoEvents()
-        Return f
-    End Function
-
     ''' <summary>Types the first letter on the grid's cell, the rest in the pick-list's search box, and Enter.</summary>
     Private Shared Sub Pick(ByVal f As Form, ByVal grid As String, ByVal row As Integer, ByVal text As String)
         Dim g = C(Of AxMSFlexGrid)(f, grid)

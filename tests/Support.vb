@@ -44,6 +44,25 @@ Public Module Support
         Call New Odbc.OdbcCommand(sql, Conn).ExecuteNonQuery()
     End Sub
 
+    ''' <summary>
+    ''' Clicks the menu item, checks that it took the form into the main window (hidden in a test,
+    ''' so the form is let go), then shows the form afresh and activates it as the main window does.
+    ''' </summary>
+    Public Function Open(Of T As Form)(ByVal item As ToolStripItem, ByVal form As Func(Of T)) As T
+        item.PerformClick()
+        Assert.Same(Financial_Accounting.My.MyProject.Forms.MDI, form().MdiParent)
+        form().Dispose()
+        Return Show(form())
+    End Function
+
+    ''' <summary>Shows the form and activates it, as the main window does when it comes up.</summary>
+    Public Function Show(Of T As Form)(ByVal f As T) As T
+        f.Show()
+        GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+        Application.DoEvents()
+        Return f
+    End Function
+
     ''' <summary>A control of the form by its name.</summary>
     Public Function C(Of T As Control)(ByVal f As Form, ByVal name As String) As T
         Return CType(f.Controls.Find(name, True)(0), T)
