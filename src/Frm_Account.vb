@@ -314,13 +314,16 @@ ErrHandler:
         Reader = Cmd.ExecuteReader
         If Reader.Read Then
             LBl_Serial.Text = Reader("S_No") & ""
-            txt_accounttype.Text = Reader("Account_Type") & ""
             txt_groupname.Text = Reader("Group_Name") & ""
+            txt_comments.Text = Reader("Comments") & ""
+            ' The check box refills the parent list through the shared Reader, so the row is read
+            ' before it, and the parent is chosen once the list is filled.
+            Dim Account_Type As String = Reader("Account_Type") & ""
             If Reader("Primary") & "" = "Y" Then
                 CheckBox1.Checked = True
             Else : CheckBox1.Checked = False
             End If
-            txt_comments.Text = Reader("Comments") & ""
+            txt_accounttype.Text = Account_Type
         End If
         GroupBox1.Enabled = True
         GroupBox2.Visible = True

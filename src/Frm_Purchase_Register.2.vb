@@ -152,6 +152,7 @@ Partial Public Class Frm_Purchase_Register
         cmb_Voucher.Text = ""
         txt_customer_name.Text = ""
         cmb_customer.Text = ""
+        cmb_customer.SelectedIndex = -1
         txt_Address.Text = ""
         cmb_Sale_Type.Text = ""
         txt_voucher_no.Text = ""

@@ -202,6 +202,7 @@ Partial Public Class Frm_Purchase_Return
         cmb_Voucher.Text = ""
         txt_customer_name.Text = ""
         cmb_customer.Text = ""
+        cmb_customer.SelectedIndex = -1
         txt_Address.Text = ""
         lbl_serial.Text = ""
         cmb_Sale_Type.Text = ""

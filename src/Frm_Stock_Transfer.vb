@@ -462,6 +462,7 @@ err_button_setting:
         Grid2.Rows = 1 : Grid2.Rows = 2
         lbl_amount.Text = ""
         lbl_qty.Text = ""
+        lbl_total.Text = ""
 
     End Sub
 

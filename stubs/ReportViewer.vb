@@ -48,10 +48,21 @@ Namespace Microsoft.Reporting.WinForms
                 Dim count As Integer = If(rows Is Nothing, 0, rows.Count)
                 grid.Height = grid.ColumnHeadersHeight + count * grid.RowTemplate.Height + SystemInformation.HorizontalScrollBarHeight + 4
                 grid.DataSource = rows
+                AddHandler grid.CellPainting, AddressOf PaintAsItIs
                 mPage.Controls.Add(grid)
                 y += grid.Height + 8
             Next
             mPage.ResumeLayout()
+        End Sub
+
+        ' Mono's grid paints "&" as a mnemonic prefix and drops it: a cell holding one is painted with its text as it is.
+        Private Shared Sub PaintAsItIs(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs)
+            If e.RowIndex < 0 OrElse Not CStr(If(TypeOf e.FormattedValue Is String, e.FormattedValue, "")).Contains("&") Then Return
+            e.Paint(e.CellBounds, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground)
+            Dim selected As Boolean = (e.State And DataGridViewElementStates.Selected) <> 0
+            TextRenderer.DrawText(e.Graphics, CStr(e.FormattedValue), e.CellStyle.Font, e.CellBounds, If(selected, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor),
+                TextFormatFlags.NoPrefix Or TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+            e.Handled = True
         End Sub
 
         ' A BindingSource (over a DataSet table or anything else), a DataTable, a DataSet (its table named after

@@ -90,7 +90,10 @@ Public Class MastersTests
             Click(f.Cmd_Save)
             Click(f.Cmd_Cancel)
             Click(f.Button2)
+            Pick(f.Grid1, 1)
+            Click(f.Button2)
             Pick(f.Grid1, 29)
+            Assert.Equal({"Shop Expenses", "Indirect Expenses", "False"}, {f.txt_groupname.Text, f.txt_accounttype.Text, f.CheckBox1.Checked & ""})
             f.txt_groupname.Text = "Shop Costs"
             Click(f.Cmd_Save)
             Click(f.Button2)

@@ -229,6 +229,17 @@ Public Class PurchaseTests
         Assert.Equal("", Texts("select S_no from Purchase_Order_Master union all select S_no from Purchase_Master union all select S_no from Purchase_Return_Master"))
     End Sub
 
+    <Theory, InlineData(GetType(Frm_Purchase)), InlineData(GetType(Frm_Purchase_Register)), InlineData(GetType(Frm_Purchase_Return))>
+    Public Sub The_party_picked_again_after_Cancel_and_Add_fills_its_name(ByVal form As Type)
+        Dim f = Show(CType(Activator.CreateInstance(form), Form))
+        C(Of ComboBox)(f, "cmb_customer").SelectedItem = "V001"
+        Click(f, "Cmd_Cancel")
+        Click(f, "Cmd_Add")
+        Assert.Equal("", C(Of TextBox)(f, "txt_customer_name").Text)
+        C(Of ComboBox)(f, "cmb_customer").SelectedItem = "V001"
+        Assert.Equal("Vendor One", C(Of TextBox)(f, "txt_customer_name").Text)
+    End Sub
+
     <Fact> Public Sub Order_total_adds_charges_and_percentages_and_takes_off_deductions()
         Using u As New User
             Dim f = EnterOrder(Sub(o)

@@ -127,6 +127,7 @@ Public Class StockTests
             Click(f, "Cmd_delete")
         End Using
         Assert.Equal("", Stock("STOCK TRANSFER"))
+        Assert.Equal("", C(Of Label)(f, "lbl_total").Text)
         Assert.Equal(0, CInt(Scalar("select count(*) from Stock_Transfer_Master")) + CInt(Scalar("select count(*) from Stock_Transfer_Details")))
         f.Close()
     End Sub
