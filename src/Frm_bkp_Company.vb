@@ -84,6 +84,7 @@ Public Class Frm_bkp_Company
 
         Frm_Verify_Remove.label6.Text = Str_Company_ID
         Frm_Verify_Remove.ShowDialog(Me)
+        Me.Close()
     End Sub
 
     Private Sub Grid1_DblClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid1.DblClick

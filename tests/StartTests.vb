@@ -176,26 +176,34 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub DeleteCompany_RemovesItFromTheList()
+    Public Sub DeleteCompany_RemovesItFromTheListAndGivesBackTheWelcomeScreen()
         Dim name As String = "Delete " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        CreateCompany(name & " Kept")
         CreateCompany(name)
         Dim folder As String = FolderOf(name)
         AtWelcomeScreen()
-        Using u As New User(CType(Sub(f As Form)
-                                      Dim l As Frm_bkp_Company = f
-                                      PickRow(l.Grid1, 1, folder)
-                                      l.cmd_show.PerformClick()
-                                  End Sub, Action(Of Form)),
-                            CType(Sub(f As Form)
-                                      Dim v As Frm_Verify_Remove = f
-                                      v.txt_username.Text = "admin"
-                                      v.txt_password.Text = "admin"
-                                      v.cmd_login.PerformClick()
-                                  End Sub, Action(Of Form)),
-                            "Yes", "OK")
+        Dim listed As New List(Of String)
+        Dim pick As Action(Of Form) = Sub(f As Form)
+                                          Dim l As Frm_bkp_Company = f
+                                          listed = Enumerable.Range(1, l.Grid1.Rows - 1).Select(Function(r) l.Grid1.get_TextMatrix(r, 1)).ToList()
+                                          PickRow(l.Grid1, 1, folder)
+                                          l.cmd_show.PerformClick()
+                                      End Sub
+        ' Deleted, then Delete Company again and Exit on the user check: each time the welcome screen is back.
+        Using u As New User(pick, CType(Sub(f As Form)
+                                            Dim v As Frm_Verify_Remove = f
+                                            v.txt_username.Text = "admin"
+                                            v.txt_password.Text = "admin"
+                                            v.cmd_login.PerformClick()
+                                        End Sub, Action(Of Form)), "Yes", "OK",
+                            pick, CType(Sub(f As Form) CType(f, Frm_Verify_Remove).cmd_exit.PerformClick(), Action(Of Form)))
             Forms.Frm_welcome.cmddeltecompany.PerformClick()
             Assert.Contains("Company successfully deleted.", u.Messages)
+            Assert.True(Forms.Frm_welcome.Visible And Forms.Frm_welcome.Enabled)
+            Forms.Frm_welcome.cmddeltecompany.PerformClick()
         End Using
+        Assert.True(Forms.Frm_welcome.Visible And Forms.Frm_welcome.Enabled)
+        Assert.DoesNotContain(folder, listed)
         Assert.Null(FolderOf(name))
     End Sub
 
