@@ -97,7 +97,10 @@ Partial Public Class MDI
     Private Sub MDI_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         If MsgBox("Are you sure you want to exit? ", vbYesNo + MsgBoxStyle.Question, "Financial Accounting (Enterprise Edition)") = vbYes Then
-            End
+            ' End runs from the message loop, the window kept till then: under Application.Exit this
+            ' handler holds the lock on the open forms, which Mono's shutdown waits for.
+            BeginInvoke(New MethodInvoker(Sub() End))
+            e.Cancel = True
         Else
             ' Cancelling keeps the main window and every child open.
             e.Cancel = True
