@@ -69,12 +69,12 @@ Friend Class frmMain
             Exit Sub
         End If
 
-        ' Scans backwards for the last backslash to keep only the folder. For
+        ' Scans backwards for the last backslash, or "/" as Mono's file dialog gives, to keep only the folder. For
         ' "C:\Data\Fineaccounts.mdb" (24 chars) the backslash is at position 8, found when i = 16,
         ' giving "C:\Data".
         For i = 1 To Len(txtDatabasePath.Text)
             path = Mid(txtDatabasePath.Text, Len(txtDatabasePath.Text) - i, 1)
-            If path = "\" Then
+            If path = "\" Or path = "/" Then
                 path = Mid(txtDatabasePath.Text, 1, Len(txtDatabasePath.Text) - i - 1)
                 Exit For
             Else

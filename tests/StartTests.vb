@@ -210,6 +210,8 @@ Public Class StartTests
     <Fact>
     Public Sub DataConnectivity_PointsTheProgramAtACompanyFile()
         Dim folder As String = OpenNewCompany()
+        Dim picked As String = OpenNewCompany().Replace("\", "/") & "/Fineaccounts.mdb"
+        Exec("update Company_Creation set Company_Name = 'Picked'")
         Conn.Close()
         str_path = Application.StartupPath
         Dim d As frmMain = Forms.frmMain
@@ -223,8 +225,20 @@ Public Class StartTests
             d.cmdCreate.PerformClick()
             Assert.Equal({"Connection Failed.", "Data Path Successfully has been created."}, u.Messages)
         End Using
-        d.Close()
         Assert.Equal(folder, str_path)
+        ' Select: Mono's file dialog gives the picked file with "/" separators.
+        Using u As New User(CType(Sub(f As Form)
+                                      f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = picked
+                                      f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                                  End Sub, Action(Of Form)), "OK")
+            d.Button1.PerformClick()
+            Assert.Equal(picked, d.txtDatabasePath.Text)
+            d.cmdCreate.PerformClick()
+            Assert.Equal({"Data Path Successfully has been created."}, u.Messages)
+        End Using
+        d.Close()
+        Assert.Equal(Path.GetDirectoryName(picked), str_path)
+        Assert.Contains("(Picked -F.Y", Forms.MDI.Text)
     End Sub
 
     <Fact>
