@@ -200,6 +200,13 @@ errhdr:
                     Cmd.Parameters.AddWithValue("@Comments", txt_comments.Text)
                     Cmd.ExecuteReader()
                 End If
+                ' The vouchers and books pick accounts by Under and Super_Group, so both are copied
+                ' from the chosen group; a name that no group row holds leaves them empty.
+                Cmd = New OdbcCommand("update Account_Creation set Under = (select Under from Account_Group_Master where Group_Name = ?),Super_Group = (select Superid from Account_Group_Master where Group_Name = ?) where S_no = ?", Conn)
+                Cmd.Parameters.AddWithValue("@Under", txt_accountgroup.Text)
+                Cmd.Parameters.AddWithValue("@Super_Group", txt_accountgroup.Text)
+                Cmd.Parameters.AddWithValue("@S_no", Val(lbl_serial.Text))
+                Cmd.ExecuteReader()
                 ' After a save the input panel is locked until Add or a record pick reopens it.
                 Call button_setting(2)
                 Me.GroupBox1.Enabled = False

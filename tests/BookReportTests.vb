@@ -5,8 +5,9 @@ Imports Financial_Accounting.My.MyProject
 ''' <summary>
 ''' Issue 11: the books, account statement, trial balance, balance sheet, note, production and sale
 ''' reports, each opened from its menu item (or toolbar button) over vouchers entered through their
-''' forms: some dated the first day of the financial year, outside the range shown, the others the
-''' day after, inside it. Show lists them; Print hands the same rows to the preview.
+''' forms on accounts made in Account Creation: some dated the first day of the financial year,
+''' outside the range shown, the others the day after, inside it. Show lists them; Print hands the
+''' same rows to the preview.
 ''' </summary>
 Public Class BookReportTests
     Implements IDisposable
@@ -21,10 +22,7 @@ Public Class BookReportTests
         Currency_Format()
         D0 = CDate(Scalar("select Fine_Year from Company_Creation"))
         D1 = D0.AddDays(1)
-        For Each a As String() In {New String() {"C001", "Alpha Traders", "Sundry Debtors", "27", "3"}, New String() {"CASH1", "Cash", "Cash-in-Hand", "14", "3"},
-                New String() {"BANK1", "Bank", "Bank Accounts", "12", "3"}, New String() {"SUPP1", "Supplier", "Sundry Creditors", "28", "1"}, New String() {"RENT1", "Rent", "Indirect Expenses", "23", "9"}}
-            Exec("insert into Account_Creation (Account_No,Account_Name,Account_Group,Under,Super_Group) values ('" & String.Join("','", a) & "')")
-        Next
+        CreateAccounts("C001|Alpha Traders|Sundry Debtors", "CASH1|Cash|Cash-in-Hand", "BANK1|Bank|Bank Accounts", "SUPP1|Supplier|Sundry Creditors", "RENT1|Rent|Indirect Expenses")
         Exec("insert into Store_Creation (S_No,Store_Name) values (1,'Main')")
         Exec("insert into Item_Creation (S_no,Item_Code,Item_Name,Sale_Price) values (1,'IT01','Widget',50),(2,'IT02','Glue',4)")
         Exec("insert into Stock_Record (S_No,Store_Name,Dated,Item_Code,Qty,""Transaction"") values (0,'Main','2000-01-01','IT01',100,'OPENING'),(0,'Main','2000-01-01','IT02',100,'OPENING')")

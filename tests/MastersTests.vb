@@ -124,7 +124,7 @@ Public Class MastersTests
             Click(f.Cmd_update)
             Pick(f.Grid1, 1)
             Assert.Equal({"Rent", "A1", "Indirect Expenses", "100.00"}, {f.txt_accountname.Text, f.txt_accountno.Text, f.txt_accountgroup.Text, f.txt_openingbalance.Text})
-            f.txt_accountname.Text = "Office Rent"
+            f.txt_accountname.Text = "Office Rent" : f.txt_accountgroup.Text = "Bank OD A/c"
             Click(f.Cmd_Save)
             Click(f.Cmd_update)
             Pick(f.Grid1, 2)
@@ -136,7 +136,7 @@ Public Class MastersTests
             Assert.Equal({"Office Rent"}, printed)
             EscapeTwice(f)
         End Using
-        Assert.Equal("Office Rent|A1|Indirect Expenses|100", String.Join("|", Rows("select Account_Name,Account_No,Account_Group,Opening_Balance from Account_Creation").Rows(0).ItemArray))
+        Assert.Equal("Office Rent|A1|Bank OD A/c|100|13|6", String.Join("|", Rows("select Account_Name,Account_No,Account_Group,Opening_Balance,Under,Super_Group from Account_Creation").Rows(0).ItemArray))
         Assert.Equal(1, Rows("select * from Account_Creation").Rows.Count)
     End Sub
 

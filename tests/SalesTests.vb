@@ -13,7 +13,7 @@ Public Class SalesTests
 
     Public Sub New()
         OpenNewCompany()
-        Exec("insert into Account_Creation (S_no,Account_Group,Account_Name,Account_No,Billing_Address,Super_Group,Under) values (1,'Sundry Debtors','Alpha Traders','C001','1 High St','3','27')")
+        CreateAccounts("C001|Alpha Traders|Sundry Debtors")
         Exec("insert into Store_Creation (S_No,Store_Name) values (1,'Main')")
         Exec("insert into Item_Creation (S_no,Item_Code,Item_Name,Sale_Price,Barcode_Value) values (1,'IT01','Widget',50,'W123'),(2,'IT02','Gadget',120,'G456')")
         Exec("insert into Bill_Sundry_Master (S_no,Sundry_Name,Amount_Type,Amt_Type,Percentage) values (1,'Freight','Amount','Additive',0)")

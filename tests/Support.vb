@@ -55,6 +55,17 @@ Public Module Support
         Return Show(form())
     End Function
 
+    ''' <summary>Accounts made as a user makes them in Masters > Account Creation, each "number|name|group".</summary>
+    Public Sub CreateAccounts(ByVal ParamArray accounts() As String)
+        Dim f = Open(Financial_Accounting.My.MyProject.Forms.MDI.mnuaccount, Function() Financial_Accounting.My.MyProject.Forms.Frm_Accounts_l)
+        For Each a As String() In accounts.Select(Function(x) x.Split("|"c))
+            f.txt_accountno.Text = a(0) : f.txt_accountname.Text = a(1) : f.txt_accountgroup.Text = a(2)
+            Click(f, "Cmd_Save")
+            Click(f, "Cmd_Add")
+        Next
+        f.Dispose()
+    End Sub
+
     ''' <summary>Shows the form and activates it, as the main window does when it comes up.</summary>
     Public Function Show(Of T As Form)(ByVal f As T) As T
         f.Show()

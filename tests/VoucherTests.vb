@@ -13,13 +13,10 @@ Public Class VoucherTests
         DisposeForms()
     End Sub
 
-    ''' <summary>A company with a cash, a bank, a supplier, a customer and an expense account.</summary>
+    ''' <summary>A company with a cash, a bank, a supplier, a customer and an expense account, made in Account Creation.</summary>
     Private Shared Sub NewCompany()
         OpenNewCompany()
-        For Each a As String() In {New String() {"CASH1", "Cash", "14", "3"}, New String() {"BANK1", "Bank", "12", "3"},
-                New String() {"SUPP1", "Supplier", "28", "1"}, New String() {"CUST1", "Customer", "27", "3"}, New String() {"RENT1", "Rent", "23", "9"}}
-            Exec("Insert into Account_Creation(Account_No,Account_Name,Under,Super_Group,Account_Group) values ('" & a(0) & "','" & a(1) & "','" & a(2) & "','" & a(3) & "','G" & a(2) & "')")
-        Next
+        CreateAccounts("CASH1|Cash|Cash-in-Hand", "BANK1|Bank|Bank Accounts", "SUPP1|Supplier|Sundry Creditors", "CUST1|Customer|Sundry Debtors", "RENT1|Rent|Indirect Expenses")
     End Sub
 
     ''' <summary>The voucher from its menu item: the hidden main window takes it in but can't show it, so it is shown afresh.</summary>
