@@ -1,5 +1,10 @@
 Public Class Frm_Vendorr
     Dim Adding As Boolean
+    ''' <summary>
+    ''' The party this form makes, and the Under of the groups it offers and lists: Vendor over 21
+    ''' (Purchase); Frm_Customer sets Customer over 11 (Sales A/c).
+    ''' </summary>
+    Protected Party As String = "Vendor", Party_Under As String = "21"
 
     Private Sub Cmd_exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_exit.Click
         Me.Close()
@@ -16,8 +21,9 @@ Public Class Frm_Vendorr
     Private Sub Frm_Customer_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         OpenConnection()
         ' Account rows copy their group's Under value when saved. That is why accounts in these
-        ' groups are the ones the Under = '21' listing shows.
-        Cmd = New Odbc.OdbcCommand("Select GROUP_NAME from Account_GROUP_MASTER where Under = 21", Conn)
+        ' groups are the ones the Under = Party_Under listing shows.
+        Cmd = New Odbc.OdbcCommand("Select GROUP_NAME from Account_GROUP_MASTER where Under = ?", Conn)
+        Cmd.Parameters.AddWithValue("@Under", Party_Under)
         Reader = Cmd.ExecuteReader
         txt_accountgroup.Items.Clear()
         Do While Reader.Read
@@ -161,7 +167,7 @@ L0:
             txt_accountgroup.Focus()
             Exit Sub
         ElseIf Trim(txt_Customer_name.Text) = "" Then
-            MsgBox("Please enter Vendor name.", MsgBoxStyle.Exclamation, "Financial Accounting (Enterprise Edition)")
+            MsgBox("Please enter " & Party & " name.", MsgBoxStyle.Exclamation, "Financial Accounting (Enterprise Edition)")
             txt_Customer_name.Focus()
             Exit Sub
         ElseIf Trim(txt_customer_id.Text) = "" Then
@@ -331,7 +337,8 @@ L0:
     Private Sub Cmd_update_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_update.Click
         If Not User_Rights(Enum1.Update) Then Exit Sub
         OpenConnection()
-        Cmd = New Odbc.OdbcCommand("Select * from Account_Creation where Under = '21'", Conn)
+        Cmd = New Odbc.OdbcCommand("Select * from Account_Creation where Under = ?", Conn)
+        Cmd.Parameters.AddWithValue("@Under", Party_Under)
         Reader = Cmd.ExecuteReader
         ' Only the header row is kept. Each record adds a row and da tracks its index, so data
         ' rows run from 1 to Rows - 1.
@@ -378,7 +385,7 @@ L0:
             .ColWidth(0) = 700
             .TextMatrix(0, 1) = "Account Number"
             .ColWidth(1) = 2000
-            .TextMatrix(0, 2) = "Vendor Name"
+            .TextMatrix(0, 2) = Party & " Name"
             .ColWidth(2) = 2500
             .TextMatrix(0, 3) = "Account Group"
             .ColWidth(3) = 2000
@@ -631,7 +638,8 @@ L0:
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If Not User_Rights(Enum1.Update) Then Exit Sub
         OpenConnection()
-        Cmd = New Odbc.OdbcCommand("Select * from Account_Creation where Under = '21'", Conn)
+        Cmd = New Odbc.OdbcCommand("Select * from Account_Creation where Under = ?", Conn)
+        Cmd.Parameters.AddWithValue("@Under", Party_Under)
         Reader = Cmd.ExecuteReader
         Grid1.Rows = 1
         Dim da As Integer = 1

@@ -256,9 +256,9 @@ Partial Public Class MDI
         Frm_Accounts_l.Refresh()
     End Sub
     Private Sub mnucustomer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnucustomer.Click
-        Frm_Vendorr.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
-        Frm_Vendorr.Show()    'Display the form.
-        Frm_Vendorr.Refresh()
+        Frm_Customer.MdiParent = Me    'Indicates that the form is an MDI child of the form named me.
+        Frm_Customer.Show()    'Display the form.
+        Frm_Customer.Refresh()
     End Sub
     Private Sub LedgerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub

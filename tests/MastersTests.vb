@@ -140,7 +140,7 @@ Public Class MastersTests
         Assert.Equal(1, Rows("select * from Account_Creation").Rows.Count)
     End Sub
 
-    ''' <summary>Customer and Vendor open the same form over the parties of group Purchase (Under 21).</summary>
+    ''' <summary>Vendor keeps the parties of group Purchase (Under 21); Customer is the same form over Sales A/c (Under 11).</summary>
     <Fact>
     Public Sub CustomerAndVendor()
         OpenNewCompany()
@@ -173,10 +173,11 @@ Public Class MastersTests
         End Using
         Assert.Equal("Acme Traders|V1|21|-500|-1", String.Join("|", Rows("select Account_Name,Account_No,Under,Opening_Balance,Status from Account_Creation").Rows(0).ItemArray))
         Assert.Equal("Acme Traders", Column("select Party_Name from Summery_Record"))
-        Dim c = Open(Of Frm_Vendorr)(Function(m) m.mnucustomer)
+        Dim c = Open(Of Frm_Customer)(Function(m) m.mnucustomer)
         Using u As New User()
+            Assert.Equal({"Sales A/c"}, c.txt_accountgroup.Items.Cast(Of String))
             Click(c.Button3)
-            Assert.Equal("Acme Traders", c.Grid1.TextMatrix(1, 2))
+            Assert.Equal({"No Records Found."}, u.Messages)
         End Using
         c.Close()
     End Sub

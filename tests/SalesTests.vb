@@ -50,9 +50,9 @@ Public Class SalesTests
         Key(C(Of TextBox)(f, editor), Keys.Enter)
     End Sub
 
-    ''' <summary>Party C001, store Main, Widget by code with the quantity given, Gadget by barcode, Freight 20.</summary>
-    Private Shared Sub EnterVoucher(ByVal f As Form, ByVal qty As String)
-        C(Of ComboBox)(f, "cmb_customer").SelectedItem = "C001"
+    ''' <summary>Party C001 (or the one given), store Main, Widget by code with the quantity given, Gadget by barcode, Freight 20.</summary>
+    Private Shared Sub EnterVoucher(ByVal f As Form, ByVal qty As String, Optional ByVal party As String = "C001")
+        C(Of ComboBox)(f, "cmb_customer").SelectedItem = party
         C(Of ComboBox)(f, "cmb_store").SelectedItem = "Main"
         Pick(f, "Grid1", 1, "IT01")
         Edit(f, "Grid1", "txt_grid", 1, 3, qty)
@@ -172,6 +172,33 @@ Public Class SalesTests
             Assert.Equal("0 0 0 0", Table("select (select count(*) from Sales_Return_master),(select count(*) from Sales_Return_Details),(select count(*) from Stock_Record where ""Transaction""='SALE RETURN'),(select count(*) from Summery_Record)"))
             Assert.Empty(u.Messages.Where(Function(m) Not m.StartsWith("Are you sure")))
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' A customer made through Masters > Customer (group Sales A/c) is a party of the sale vouchers,
+    ''' not of the purchase ones, and a sale to it saves, its ledger row under Bank Accounts.
+    ''' </summary>
+    <Fact>
+    Public Sub CustomerFromMastersIsASaleParty()
+        Dim m = Open(Forms.MDI.mnucustomer, Function() Forms.Frm_Customer)
+        Using u As New User()
+            Assert.Equal("Customer Creation", m.Text)
+            m.txt_accountgroup.Text = "Sales A/c" : m.txt_Customer_name.Text = "Beta Stores" : m.txt_customer_id.Text = "C002"
+            Click(m, "Cmd_Save")
+            m.Dispose()
+            For Each f As Form In New Form() {Forms.Frm_Purchase, Forms.Frm_Purchase_Register, Forms.Frm_Purchase_Return}
+                Assert.DoesNotContain("C002", C(Of ComboBox)(Show(f), "cmb_customer").Items.Cast(Of String))
+                f.Dispose()
+            Next
+            For Each f As Form In New Form() {Forms.Frm_Sales, Forms.Frm_Sales_Return, Forms.Frm_Sales_Register}
+                Assert.Contains("C002", C(Of ComboBox)(Show(f), "cmb_customer").Items.Cast(Of String))
+            Next
+            EnterVoucher(Forms.Frm_Sales_Register, "5", "C002")
+            Click(Forms.Frm_Sales_Register, "Cmd_Save")
+            Assert.Empty(u.Messages)
+        End Using
+        Assert.Equal("C002 Beta Stores 390", Table("select Customer_Code,Customer_Name,Grand_Total from Sales_Master"))
+        Assert.Equal("C002 -390 Bank Accounts; C002 370 Sales A/c", Table("select Party_Code,Amount,Account_Group from Summery_Record where Transaction_Type='SALE' and Party_Code='C002'"))
     End Sub
 
     <Fact>
