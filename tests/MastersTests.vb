@@ -127,7 +127,7 @@ Public Class MastersTests
             Click(f.Cmd_update)
             Pick(f.Grid1, 1)
             Assert.Equal({"Rent", "A1", "Indirect Expenses", "100.00"}, {f.txt_accountname.Text, f.txt_accountno.Text, f.txt_accountgroup.Text, f.txt_openingbalance.Text})
-            f.txt_accountname.Text = "Office Rent"
+            f.txt_accountname.Text = "Office Rent" : f.txt_accountgroup.Text = "Bank OD A/c"
             Click(f.Cmd_Save)
             Click(f.Cmd_update)
             Pick(f.Grid1, 2)
@@ -139,11 +139,11 @@ Public Class MastersTests
             Assert.Equal({"Office Rent"}, printed)
             EscapeTwice(f)
         End Using
-        Assert.Equal("Office Rent|A1|Indirect Expenses|100", String.Join("|", Rows("select Account_Name,Account_No,Account_Group,Opening_Balance from Account_Creation").Rows(0).ItemArray))
+        Assert.Equal("Office Rent|A1|Bank OD A/c|100|13|6", String.Join("|", Rows("select Account_Name,Account_No,Account_Group,Opening_Balance,Under,Super_Group from Account_Creation").Rows(0).ItemArray))
         Assert.Equal(1, Rows("select * from Account_Creation").Rows.Count)
     End Sub
 
-    ''' <summary>Customer and Vendor open the same form over the parties of group Purchase (Under 21).</summary>
+    ''' <summary>Vendor keeps the parties of group Purchase (Under 21); Customer is the same form over Sales A/c (Under 11).</summary>
     <Fact>
     Public Sub CustomerAndVendor()
         OpenNewCompany()
@@ -176,10 +176,11 @@ Public Class MastersTests
         End Using
         Assert.Equal("Acme Traders|V1|21|-500|-1", String.Join("|", Rows("select Account_Name,Account_No,Under,Opening_Balance,Status from Account_Creation").Rows(0).ItemArray))
         Assert.Equal("Acme Traders", Column("select Party_Name from Summery_Record"))
-        Dim c = Open(Of Frm_Vendorr)(Function(m) m.mnucustomer)
+        Dim c = Open(Of Frm_Customer)(Function(m) m.mnucustomer)
         Using u As New User()
+            Assert.Equal({"Sales A/c"}, c.txt_accountgroup.Items.Cast(Of String))
             Click(c.Button3)
-            Assert.Equal("Acme Traders", c.Grid1.TextMatrix(1, 2))
+            Assert.Equal({"No Records Found."}, u.Messages)
         End Using
         c.Close()
     End Sub
