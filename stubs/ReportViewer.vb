@@ -57,10 +57,11 @@ Namespace Microsoft.Reporting.WinForms
 
         ' Mono's grid paints "&" as a mnemonic prefix and drops it: a cell holding one is painted with its text as it is.
         Private Shared Sub PaintAsItIs(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs)
-            If e.RowIndex < 0 OrElse Not CStr(If(TypeOf e.FormattedValue Is String, e.FormattedValue, "")).Contains("&") Then Return
+            Dim cellText As String = TryCast(e.FormattedValue, String)
+            If e.RowIndex < 0 OrElse cellText Is Nothing OrElse Not cellText.Contains("&") Then Return
             e.Paint(e.CellBounds, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground)
             Dim selected As Boolean = (e.State And DataGridViewElementStates.Selected) <> 0
-            TextRenderer.DrawText(e.Graphics, CStr(e.FormattedValue), e.CellStyle.Font, e.CellBounds, If(selected, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor),
+            TextRenderer.DrawText(e.Graphics, cellText, e.CellStyle.Font, e.CellBounds, If(selected, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor),
                 TextFormatFlags.NoPrefix Or TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
             e.Handled = True
         End Sub
