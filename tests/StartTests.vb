@@ -226,10 +226,14 @@ Public Class StartTests
             Assert.Equal({"Connection Failed.", "Data Path Successfully has been created."}, u.Messages)
         End Using
         Assert.Equal(folder, str_path)
-        ' Select: Mono's file dialog gives the picked file with "/" separators.
+        ' Select: Mono's file dialog gives the picked file with "/" separators. The user goes to the
+        ' company's folder first, as the dialog may start in one left from another run.
         Using u As New User(CType(Sub(f As Form)
-                                      f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = picked
-                                      f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                                      For Each typed As String In {Path.GetDirectoryName(picked), picked}
+                                          f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = typed
+                                          f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                                          Application.DoEvents()
+                                      Next
                                   End Sub, Action(Of Form)), "OK")
             d.Button1.PerformClick()
             Assert.Equal(picked, d.txtDatabasePath.Text)
