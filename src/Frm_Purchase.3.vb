@@ -443,6 +443,7 @@ Button_Err:
 
     Private Sub Clear_All()
         cmb_Voucher.Text = ""
+        cmb_Voucher.SelectedIndex = -1
         txt_customer_name.Text = ""
         cmb_customer.Text = ""
         cmb_customer.SelectedIndex = -1
@@ -463,6 +464,7 @@ Button_Err:
         lbl_amount.Text = ""
         lbl_qty.Text = ""
         cmb_store.Text = ""
+        cmb_store.SelectedIndex = -1
     End Sub
 
     Private Sub Cmd_update_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_update.Click

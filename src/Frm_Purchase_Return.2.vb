@@ -200,6 +200,7 @@ Partial Public Class Frm_Purchase_Return
 
     Private Sub Clear_All()
         cmb_Voucher.Text = ""
+        cmb_Voucher.SelectedIndex = -1
         txt_customer_name.Text = ""
         cmb_customer.Text = ""
         cmb_customer.SelectedIndex = -1
@@ -224,6 +225,7 @@ Partial Public Class Frm_Purchase_Return
         lbl_amount.Text = ""
         lbl_qty.Text = ""
         cmb_store.Text = ""
+        cmb_store.SelectedIndex = -1
     End Sub
 
     Private Sub Grid1_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid1.KeyPressEvent

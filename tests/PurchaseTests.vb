@@ -232,12 +232,14 @@ Public Class PurchaseTests
     <Theory, InlineData(GetType(Frm_Purchase)), InlineData(GetType(Frm_Purchase_Register)), InlineData(GetType(Frm_Purchase_Return))>
     Public Sub The_party_picked_again_after_Cancel_and_Add_fills_its_name(ByVal form As Type)
         Dim f = Show(CType(Activator.CreateInstance(form), Form))
-        C(Of ComboBox)(f, "cmb_customer").SelectedItem = "V001"
+        Dim picks = {"cmb_customer|V001", "cmb_store|Main", "cmb_Voucher|Purchase"}.Select(Function(p) p.Split("|"c))
+        For Each p In picks : C(Of ComboBox)(f, p(0)).SelectedItem = p(1) : Next
         Click(f, "Cmd_Cancel")
         Click(f, "Cmd_Add")
         Assert.Equal("", C(Of TextBox)(f, "txt_customer_name").Text)
-        C(Of ComboBox)(f, "cmb_customer").SelectedItem = "V001"
+        For Each p In picks : C(Of ComboBox)(f, p(0)).SelectedItem = p(1) : Next
         Assert.Equal("Vendor One", C(Of TextBox)(f, "txt_customer_name").Text)
+        Assert.Equal({"V001", "Main", "Purchase"}, picks.Select(Function(p) C(Of ComboBox)(f, p(0)).Text))
     End Sub
 
     <Fact> Public Sub Order_total_adds_charges_and_percentages_and_takes_off_deductions()
