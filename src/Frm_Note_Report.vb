@@ -18,17 +18,7 @@ Public Class Frm_Note_Report
     Private Sub Frm_Note_Report_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         GroupBox1.Location = New Point(1, 0)
         Call Button5_Click(Button5, New System.EventArgs)
-        Call OpenConnection()
-        SQL = "select  * from Company_Creation"
-        Cmd = New Odbc.OdbcCommand(SQL, Conn)
-        Reader = Cmd.ExecuteReader
-        ' The date pickers start at the financial year of the first company row.
-        If Reader.Read Then
-            DTPFrom.Value = Reader("Fine_Year")
-            DTPTO.Value = Reader("Fine_to")
-        Else
-            MsgBox("Company Detail  Missing.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
-        End If
+        Call Financial_Year_Dates(DTPFrom, DTPTO)
     End Sub
     ''' <summary>
     ''' A note's lines are accounts with their debit, credit and narration; a production's are the
@@ -110,12 +100,7 @@ Public Class Frm_Note_Report
         Grid.TextMatrix(icnt, 5) = "Grand Total"
         Grid.TextMatrix(icnt, 6) = Format(dblTotal(6), Number_Format)
         Grid.TextMatrix(icnt, 7) = Format(dblTotal(7), Number_Format)
-        For icnt1 = 1 To Grid.Cols - 1
-            Grid.Row = icnt
-            Grid.Col = icnt1
-            Grid.CellBackColor = Color.Chartreuse
-            Grid.CellForeColor = Color.Blue
-        Next icnt1
+        Call Colour_Total_Row(Grid, icnt)
         GroupBox1.Visible = True
         GroupBox2.Visible = False
         Me.Size = New Size(841, 589)

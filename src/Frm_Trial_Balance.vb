@@ -17,17 +17,7 @@ Public Class Frm_Trial_Balance
     Private Sub Frm_Trial_Balance_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         GroupBox1.Location = New Point(1, 0)
         Call Button5_Click(Button5, New System.EventArgs)
-        Call OpenConnection()
-        SQL = "select  * from Company_Creation"
-        Cmd = New Odbc.OdbcCommand(SQL, Conn)
-        Reader = Cmd.ExecuteReader
-        ' The date pickers start at the financial year of the first company row.
-        If Reader.Read Then
-            DTPFrom.Value = Reader("Fine_Year")
-            DTPTO.Value = Reader("Fine_to")
-        Else
-            MsgBox("Company Detail  Missing.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
-        End If
+        Call Financial_Year_Dates(DTPFrom, DTPTO)
     End Sub
     ''' <summary>The balance sheet lists groups, so it hides the account column.</summary>
     Private Sub Grid_Setting()
@@ -132,13 +122,7 @@ Public Class Frm_Trial_Balance
         Grid.TextMatrix(icnt, 1) = "Grand Total " & Get_Currencty_Symbol()
         Grid.TextMatrix(icnt, 3) = Format(dblDebitTotal, Currformat)
         Grid.TextMatrix(icnt, 4) = Format(dblCreditTotal, Currformat)
-        Dim icnt1 As Integer
-        For icnt1 = 1 To Grid.Cols - 1
-            Grid.Row = icnt
-            Grid.Col = icnt1
-            Grid.CellBackColor = Color.Chartreuse
-            Grid.CellForeColor = Color.Blue
-        Next icnt1
+        Call Colour_Total_Row(Grid, icnt)
         GroupBox1.Visible = True
         GroupBox2.Visible = False
         Me.Size = New Size(841, 589)

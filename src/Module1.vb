@@ -2497,6 +2497,31 @@ er1:    MsgBox(Err.Description, MsgBoxStyle.Information Or MsgBoxStyle.Critical,
         Frm_Reporter.ShowDialog(Form1)
     End Sub
 
+    ''' <summary>A report's date pickers start at the financial year of the first company row.</summary>
+    Public Sub Financial_Year_Dates(ByVal Date_From As DateTimePicker, ByVal Date_To As DateTimePicker)
+        Call OpenConnection()
+        SQL = "select  * from Company_Creation"
+        Cmd = New OdbcCommand(SQL, Conn)
+        Reader = Cmd.ExecuteReader
+        If Reader.Read Then
+            Date_From.Value = Reader("Fine_Year")
+            Date_To.Value = Reader("Fine_to")
+        Else
+            MsgBox("Company Detail  Missing.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
+        End If
+    End Sub
+
+    ''' <summary>A report grid's totals row is coloured as PLREPORT colours its own.</summary>
+    Public Sub Colour_Total_Row(ByVal Grid As AxMSFlexGridLib.AxMSFlexGrid, ByVal Row As Integer)
+        Dim icnt1 As Integer
+        For icnt1 = 1 To Grid.Cols - 1
+            Grid.Row = Row
+            Grid.Col = icnt1
+            Grid.CellBackColor = Color.Chartreuse
+            Grid.CellForeColor = Color.Blue
+        Next icnt1
+    End Sub
+
     ''' <summary>The open company's name, address and id, as the preview's heading shows them.</summary>
     Private Sub Company_Heading(ByRef CName As String, ByRef CAddress As String, ByRef CId As String)
         OpenConnection()
