@@ -293,14 +293,14 @@ Partial Public Class Frm_Bank
         Dim i As Integer
         OpenConnection()
         ' Total_Qty receives the debit sum; Total_Amount and GTotal receive the credit sum.
-        SQL = "Insert into Bank_Master(S_no,Voucher_no,Voucher_Type,Delivery_Date,Total_Qty,Total_Amount,Narration,GTotal,[Currency],Rate) values (" & Val(lbl_serial.Text) & ",'" & QuoteHandler(txt_voucher_no.Text) & "', '" & QuoteHandler(cmb_Voucher.Text) & "','" & dtp_Date.Value.Date & "'," & Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",'" & QuoteHandler(txt_narration.Text) & "', " & Val(lbl_total.Text) & ",'" & QuoteHandler(cmb_currency.Text) & "'," & Conv_Rate & ")"
+        SQL = "Insert into Bank_Master(S_no,Voucher_no,Voucher_Type,Delivery_Date,Total_Qty,Total_Amount,Narration,GTotal,[Currency],Rate) values (" & Val(lbl_serial.Text) & ",'" & QuoteHandler(txt_voucher_no.Text) & "', '" & QuoteHandler(cmb_Voucher.Text) & "',#" & Format(dtp_Date.Value.Date, "MM\/dd\/yyyy") & "#," & Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",'" & QuoteHandler(txt_narration.Text) & "', " & Val(lbl_total.Text) & ",'" & QuoteHandler(cmb_currency.Text) & "'," & Conv_Rate & ")"
         Cmd = New OdbcCommand(SQL, Conn)
-        Cmd.ExecuteReader()
+        Cmd.ExecuteNonQuery()
 
         For i = 1 To Grid1.Rows - 2
             SQL = "Insert into Bank_Details(S_no,Nature,Account_No,Account_Name,Debit,Credit,Narration) values (" & Val(lbl_serial.Text) & ", '" & QuoteHandler(Grid1.get_TextMatrix(i, 1)) & "', '" & QuoteHandler(Grid1.get_TextMatrix(i, 2)) & "','" & QuoteHandler(Grid1.get_TextMatrix(i, 3)) & "'," & Val(Grid1.get_TextMatrix(i, 4)) & "," & Val(Grid1.get_TextMatrix(i, 5)) & ",'" & QuoteHandler(Grid1.get_TextMatrix(i, 6)) & "')"
             Cmd = New OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
         Next
     End Sub
 
@@ -325,7 +325,7 @@ Partial Public Class Frm_Bank
 
             Case 2
                 ' Dates go into #...# literals with the month first.
-                SQL = "Select A.*,B.* from Bank_Master as A,Bank_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM/dd/yyyy") & "#"
+                SQL = "Select A.*,B.* from Bank_Master as A,Bank_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM\/dd\/yyyy") & "#"
 
             Case 3
                 SQL = "Select A.*,B.* from Bank_Master As A,Bank_Details as B where A.S_no = B.S_no and A.Total_amount >= " & Val(txt_amt_from.Text) & " and A.Total_amount <= " & Val(txt_amt_to.Text) & ""
