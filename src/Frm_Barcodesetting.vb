@@ -89,6 +89,7 @@ Public Class Frm_Barcodesetting
             STOP_CHAR = Reader.Item("StopChar") & ""
             FSIZE = Reader.Item("Size") & ""
         Loop
+        Reader.Close()
     End Sub
 
     Private Sub BtnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCancel.Click
@@ -113,7 +114,7 @@ Public Class Frm_Barcodesetting
         ' reads the empty table as disabled.
         SQL = "Delete * From BarCODE_Setting"
         Cmd = New OdbcCommand(SQL, Conn)
-        Cmd.ExecuteReader()
+        Cmd.ExecuteNonQuery()
         If CheckBoxEnablebarcode.Checked = True Then
             ' ODBC placeholders are positional and the parameter names are ignored. The
             ' AddWithValue calls must stay in ? order: font, back colour, fore colour, start,
@@ -125,7 +126,7 @@ Public Class Frm_Barcodesetting
             Cmd.Parameters.AddWithValue("@ForeColor", GET_COLOR_VALUE(barcodelabel.ForeColor))
             Cmd.Parameters.AddWithValue("@StartChar", START_CHAR)
             Cmd.Parameters.AddWithValue("@StopChar", STOP_CHAR)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
         End If
         ' A disabled Apply button marks a completed save. BtnOk_Click relies on this.
         BtnApply.Enabled = False
