@@ -50,7 +50,7 @@ Partial Public Class Frm_Cash_voucher3
                             Call Adding_Items_To_List(Me, lst_item_code, "Account_Creation", "Account_No", "where under in ('13','12','14')")
                         End If
                         Try
-                            If lst_item_code.Items.Count = 0 Then Exit Sub
+                            If lst_item_code.Items.Count = 0 Then Frm_list.Visible = False : MsgBox("No Cash or Bank account exist.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)") : Exit Sub
                             txt_search.Text = Chr(e.keyAscii)
                         Catch
                             MsgBox("No Cash or Bank account exist.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)") : Exit Sub
@@ -134,6 +134,7 @@ Partial Public Class Frm_Cash_voucher3
             If Reader.Read Then
                 Grid1.TextMatrix(Grid1.Row, 3) = Reader("Account_Name") & ""
             End If
+            Reader.Close()
             Frm_list.Visible = False
             Qty_multi_Rate()
             Show_Qty_Amount()
@@ -150,6 +151,7 @@ Partial Public Class Frm_Cash_voucher3
             If Reader.Read Then
                 Grid1.TextMatrix(Grid1.Row, 2) = Reader("Account_No") & ""
             End If
+            Reader.Close()
             Frm_list.Visible = False
             Qty_multi_Rate()
             Show_Qty_Amount()
@@ -268,6 +270,7 @@ Partial Public Class Frm_Cash_voucher3
         Reader = Cmd.ExecuteReader
         Dim voucher_auto As String = ""
         If Reader.Read Then voucher_auto = Reader("Voucher_Numbering") & ""
+        Reader.Close()
         ' Only "Manual" numbering keeps the typed number. Any other setting, or a voucher name
         ' with no match, clears the box.
         If voucher_auto = "Manual" Then Exit Sub
@@ -303,15 +306,15 @@ Partial Public Class Frm_Cash_voucher3
         ' hashes, not quotes.
         SQL = "Insert into Cash_Master(S_no,Voucher_no,Voucher_Type,Delivery_Date,Total_Qty,Total_Amount,Narration,GTotal,[Currency],Rate) values (" & _
         Val(lbl_serial.Text) & ",'" & QuoteHandler(txt_voucher_no.Text) & "', '" & QuoteHandler(cmb_Voucher.Text) & _
-        "',#" & dtp_Date.Value.Date & "#," & Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",'" & QuoteHandler(txt_narration.Text) & "', " & Val(lbl_total.Text) & ",'" & QuoteHandler(cmb_currency.Text) & "'," & Conv_Rate & ")"
+        "',#" & dtp_Date.Value.Date.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#," & Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",'" & QuoteHandler(txt_narration.Text) & "', " & Val(lbl_total.Text) & ",'" & QuoteHandler(cmb_currency.Text) & "'," & Conv_Rate & ")"
         Cmd = New OdbcCommand(SQL, Conn)
-        Cmd.ExecuteReader()
+        Cmd.ExecuteNonQuery()
         ' The upper bound is Rows - 2 so the trailing blank entry row is never saved.
         For i = 1 To Grid1.Rows - 2
             SQL = "Insert into Cash_Details(S_no,Nature,Account_No,Account_Name,Debit,Credit,Narration) values (" & _
             Val(lbl_serial.Text) & ", '" & QuoteHandler(Grid1.TextMatrix(i, 1)) & "', '" & QuoteHandler(Grid1.TextMatrix(i, 2)) & "','" & QuoteHandler(Grid1.TextMatrix(i, 3)) & "'," & Val(Grid1.TextMatrix(i, 4)) & "," & Val(Grid1.TextMatrix(i, 5)) & ",'" & QuoteHandler(Grid1.TextMatrix(i, 6)) & "')"
             Cmd = New OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
         Next i
     End Sub
     Private Sub Display_Records()
@@ -327,7 +330,7 @@ Partial Public Class Frm_Cash_voucher3
                 ' line of a voucher.
                 SQL = "select a.*,b.* from Cash_Master as a,Cash_Details as b where a.S_no =b.s_no and a.voucher_no = " & Val(Rpt_voucher.Text) & ""
             Case 2
-                SQL = "Select A.*,B.* from Cash_Master as A,Cash_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & dtp1.Value.Date & "# and #" & DTP2.Value.Date & "#"
+                SQL = "Select A.*,B.* from Cash_Master as A,Cash_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & dtp1.Value.Date.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & DTP2.Value.Date.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
             Case 3
                 SQL = "Select A.*,B.* from Cash_Master As A,Cash_Details as B where A.S_no = B.S_no and A.Total_amount >= " & Val(txt_amt_from.Text) & " and A.Total_amount <= " & Val(txt_amt_to.Text) & ""
         End Select
@@ -357,13 +360,15 @@ Partial Public Class Frm_Cash_voucher3
         End While
         If Grid3.Rows = 1 Then
             ' The reader is already exhausted here, so the message shows whenever no rows matched.
-            If Not Reader.Read Then MsgBox("No Records Found.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)") : Exit Sub
+            If Not Reader.Read Then Reader.Close() : MsgBox("No Records Found.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)") : Exit Sub
         End If
+        Reader.Close()
         cmd_back.Visible = True
         Grid3.Visible = True
         Grid3.Focus()
         Exit Sub
 L0:
+        If Reader IsNot Nothing AndAlso Not Reader.IsClosed Then Reader.Close()
     End Sub
     Private Sub txt_narration_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_narration.KeyDown
         If e.KeyCode = Windows.Forms.Keys.Tab Or e.KeyCode = Windows.Forms.Keys.Enter Then Cmd_Save.Focus() Else Exit Sub
