@@ -99,6 +99,8 @@ Partial Public Class Frm_Cash_voucher3
             ' controls.
             cmb_Voucher.Text = Reader("Voucher_Type") & ""
             txt_voucher_no.Text = Reader("Voucher_No") & ""
+            dtp_Date.MaxDate = #12/31/9998#
+            dtp_Date.MinDate = #1/1/1753#
             dtp_Date.Text = Reader("Delivery_Date") & ""
             txt_narration.Text = Reader("Narration") & ""
             cmb_currency.Text = Reader("Currency") & ""
@@ -213,12 +215,14 @@ Partial Public Class Frm_Cash_voucher3
         On Error Resume Next
         ' Here the nature is always written to column 1, while the Enter handler writes to the
         ' current column.
-        Grid1.set_TextMatrix(Grid1.Row, 1, cmb_nature.Text)
-        Grid1.set_TextMatrix(Grid1.Row, 2, "")
-        Grid1.set_TextMatrix(Grid1.Row, 3, "")
-        Grid1.set_TextMatrix(Grid1.Row, 4, "")
-        Grid1.set_TextMatrix(Grid1.Row, 5, "")
-        Grid1.set_TextMatrix(Grid1.Row, 6, "")
+        If Grid1.get_TextMatrix(Grid1.Row, 1) <> cmb_nature.Text Then
+            Grid1.set_TextMatrix(Grid1.Row, 1, cmb_nature.Text)
+            Grid1.set_TextMatrix(Grid1.Row, 2, "")
+            Grid1.set_TextMatrix(Grid1.Row, 3, "")
+            Grid1.set_TextMatrix(Grid1.Row, 4, "")
+            Grid1.set_TextMatrix(Grid1.Row, 5, "")
+            Grid1.set_TextMatrix(Grid1.Row, 6, "")
+        End If
         cmb_nature.Visible = False
     End Sub
     Private Sub Grid1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid1.Enter
