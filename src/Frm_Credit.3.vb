@@ -308,7 +308,7 @@ Partial Public Class Frm_Credit
         Cmd.Parameters.AddWithValue("@Voucher_Type", cmb_Voucher.Text)
         Cmd.Parameters.AddWithValue("@Narration", txt_narration.Text)
         Cmd.Parameters.AddWithValue("@Currency", cmb_currency.Text)
-        Cmd.ExecuteReader()
+        Cmd.ExecuteNonQuery()
 
         ' Row 0 is the header and the last row is the blank entry row, so only rows 1 to Rows-2
         ' are saved.
@@ -320,11 +320,11 @@ Partial Public Class Frm_Credit
             Cmd.Parameters.AddWithValue("@Account_No", Grid1.TextMatrix(I, 2))
             Cmd.Parameters.AddWithValue("@Account_Name", Grid1.TextMatrix(I, 3))
             Cmd.Parameters.AddWithValue("@Narration", Grid1.TextMatrix(I, 6))
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
         Next
     End Sub
     Private Sub Display_Records()
-        ' Any error jumps to L0 and leaves the method with no message.
+        ' Any error jumps to L0, which clears the grid and shows the error.
         On Error GoTo L0
         Grid3.Rows = 1
         Dim I As Integer = 1
@@ -336,7 +336,7 @@ Partial Public Class Frm_Credit
             Case 2
                 ' Dates are written as MM/dd/yyyy inside # delimiters so the day and month order
                 ' does not depend on the machine's locale.
-                SQL = "Select A.*,B.* from Credit_Master as A,Credit_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM/dd/yyyy") & "#"
+                SQL = "Select A.*,B.* from Credit_Master as A,Credit_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM\/dd\/yyyy") & "#"
             Case 3
                 SQL = "Select A.*,B.* from Credit_Master As A,Credit_Details as B where A.S_no = B.S_no and A.Total_amount >= " & Val(txt_amt_from.Text) & " and A.Total_amount <= " & Val(txt_amt_to.Text) & ""
         End Select
@@ -377,6 +377,10 @@ Partial Public Class Frm_Credit
         Grid3.Visible = True
         Grid3.Focus()
 L0:
+        If Err.Number <> 0 Then
+            Grid3.Rows = 1
+            MsgBox(Err.Description, MsgBoxStyle.Critical, "Financial Accounting (Enterprise Edition)")
+        End If
 
     End Sub
     Private Sub txt_narration_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_narration.KeyDown
