@@ -42,6 +42,7 @@ Partial Public Class Frm_Credit
             Grid1.TextMatrix(Grid1.Rows - 1, 6) = Reader("sale_Price") & ""
             Grid1.Rows = Grid1.Rows + 1
         End If
+        Reader.Close()
     End Sub
 
     Private Sub txt_barread_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_barread.KeyDown
