@@ -234,6 +234,7 @@ line:
 
     Private Sub Cmd_Add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Add.Click
         Adding = True
+        lbl_serial.Text = ""
         Call Clear_All()
         button_setting(1)
         GroupBox1.Enabled = True
@@ -315,10 +316,10 @@ line:
     Private Sub Show_Record()
 
         OpenConnection()
-        Cmd = New Odbc.OdbcCommand("Select * from Currency_Creation where currency_name = ?", Conn)
-        ' The record is looked up by the name in column 1, not by the hidden ID in column 5. If
-        ' several rows share that name, the loop leaves the fields of the last one read.
-        Cmd.Parameters.AddWithValue("?", Grid1.TextMatrix(Grid1.Row, 1))
+        Cmd = New Odbc.OdbcCommand("Select * from Currency_Creation where S_no = ?", Conn)
+        ' The record is looked up by the hidden ID in column 5, so rows sharing a name are
+        ' told apart.
+        Cmd.Parameters.AddWithValue("?", Val(Grid1.TextMatrix(Grid1.Row, 5)))
         Reader = Cmd.ExecuteReader
         While Reader.Read
             lbl_serial.Text = Reader("S_No") & ""
