@@ -160,6 +160,7 @@ Err1:
     Private Sub Cmd_Add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Add.Click
         Adding = True
         Clear_All()
+        lbl_serial.Text = ""
         button_setting(1)
         GroupBox1.Enabled = True
         currency1.Focus()
