@@ -45,7 +45,11 @@ Partial Public Class Frm_Debit
                         Call Adding_Items_To_List(Me, lst_item_code, "Account_Creation", "Account_No", "where Under not in ('27','28')")
                     End If
                     Try
-                        If lst_item_code.Items.Count = 0 Then Exit Sub
+                        If lst_item_code.Items.Count = 0 Then
+                            Frm_list.Visible = False
+                            MsgBox("No Cash or Bank account exist.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
+                            Exit Sub
+                        End If
                         ' The key that opened the list seeds the search box so the first typed
                         ' character is not lost. Setting Text fires TextChanged, which runs
                         ' Find_Record.
@@ -127,6 +131,7 @@ Partial Public Class Frm_Debit
             Cmd = New OdbcCommand(SQL, Conn)
             Reader = Cmd.ExecuteReader
             If Reader.Read Then Grid1.TextMatrix(Grid1.Row, 3) = Reader("Account_Name") & ""
+            Reader.Close()
             Frm_list.Visible = False
             Call Qty_multi_Rate()
             Call Show_Qty_Amount()
@@ -141,6 +146,7 @@ Partial Public Class Frm_Debit
             Cmd = New OdbcCommand(SQL, Conn)
             Reader = Cmd.ExecuteReader
             If Reader.Read Then Grid1.TextMatrix(Grid1.Row, 2) = Reader("Account_No") & ""
+            Reader.Close()
             Frm_list.Visible = False
             Call Qty_multi_Rate()
             Call Show_Qty_Amount()
@@ -252,6 +258,7 @@ Partial Public Class Frm_Debit
         Reader = Cmd.ExecuteReader
         Numbers = ""
         If Reader.Read Then Numbers = Reader("Voucher_Numbering") & ""
+        Reader.Close()
         ' Only a voucher type with Manual numbering keeps the typed voucher number. Any other
         ' type, or a type with no matching row, clears it.
         If Numbers = "Manual" Then
@@ -285,13 +292,13 @@ Partial Public Class Frm_Debit
         ' and the amount-range search compares against it.
         SQL = "Insert into Debit_Master(S_no,Voucher_no,Voucher_Type,Delivery_Date,Total_Qty,Total_Amount,Narration,GTotal,[Currency],Rate) values (" & Val(lbl_serial.Text) & "," & Val(txt_voucher_no.Text) & ", '" & QuoteHandler(cmb_Voucher.Text) & "','" & dtp_Date.Value.Date & "'," & Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",'" & QuoteHandler(txt_narration.Text) & "', " & Val(lbl_total.Text) & ",'" & QuoteHandler(cmb_currency.Text) & "'," & Conv_Rate & ")"
         Cmd = New OdbcCommand(SQL, Conn)
-        Cmd.ExecuteReader()
+        Cmd.ExecuteNonQuery()
 
         ' The loop stops at Rows - 2 so the trailing blank entry row is not saved.
         For Iteratos = 1 To Grid1.Rows - 2
             SQL = "Insert into Debit_Details(S_no,Nature,Account_No,Account_Name,Debit,Credit,Narration) values (" & Val(lbl_serial.Text) & ", '" & QuoteHandler(Grid1.TextMatrix(Iteratos, 1)) & "', '" & QuoteHandler(Grid1.TextMatrix(Iteratos, 2)) & "','" & QuoteHandler(Grid1.TextMatrix(Iteratos, 3)) & "'," & Val(Grid1.TextMatrix(Iteratos, 4)) & "," & Val(Grid1.TextMatrix(Iteratos, 5)) & ",'" & QuoteHandler(Grid1.TextMatrix(Iteratos, 6)) & "')"
             Cmd = New OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
 
         Next
     End Sub
