@@ -271,12 +271,14 @@ Partial Public Class Frm_Debit
         ' The cell is committed when focus leaves. Errors here are ignored so that leaving the
         ' editor never stops the user.
         On Error Resume Next
-        Grid1.set_TextMatrix(Grid1.Row, 1, cmb_nature.Text)
-        Grid1.set_TextMatrix(Grid1.Row, 2, "")
-        Grid1.set_TextMatrix(Grid1.Row, 3, "")
-        Grid1.set_TextMatrix(Grid1.Row, 4, "")
-        Grid1.set_TextMatrix(Grid1.Row, 5, "")
-        Grid1.set_TextMatrix(Grid1.Row, 6, "")
+        If Grid1.get_TextMatrix(Grid1.Row, 1) <> cmb_nature.Text Then
+            Grid1.set_TextMatrix(Grid1.Row, 1, cmb_nature.Text)
+            Grid1.set_TextMatrix(Grid1.Row, 2, "")
+            Grid1.set_TextMatrix(Grid1.Row, 3, "")
+            Grid1.set_TextMatrix(Grid1.Row, 4, "")
+            Grid1.set_TextMatrix(Grid1.Row, 5, "")
+            Grid1.set_TextMatrix(Grid1.Row, 6, "")
+        End If
         cmb_nature.Visible = False
     End Sub
 
@@ -345,6 +347,11 @@ Partial Public Class Frm_Debit
     End Sub
 
     Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If Trim(Rpt_voucher.Text) = "" Then
+            MsgBox("Please enter Voucher No.", MsgBoxStyle.Exclamation, "Financial Accounting (Enterprise Edition)")
+            Rpt_voucher.Focus()
+            Exit Sub
+        End If
         Filter = 1
         Display_Records()
     End Sub
@@ -484,6 +491,7 @@ L0:
         Dim ComName As String, Street As String, HeaderStreet As String, TelNo As String
         Dim Rpt_Head As String
         Dim VoucherDate As String
+        Dim BlankRemoved As Boolean
 
         ' Cmd_Save being enabled means there are unsaved changes, so printing them needs
         ' confirmation.
@@ -524,6 +532,7 @@ L0:
         ' after the dataset is filled.
         If Grid1.Rows > 2 Then
             Grid1.RemoveItem((Grid1.Rows - 1))
+            BlankRemoved = True
         End If
 
 
@@ -539,7 +548,9 @@ L0:
         Frm_Reporter.DetailTableBindingSource.DataSource = RecAffected
 
         ' Restores the blank entry row that was removed for printing.
-        Grid1.Rows = Grid1.Rows + 1
+        If BlankRemoved Then
+            Grid1.Rows = Grid1.Rows + 1
+        End If
 
         Frm_Reporter.ShowDialog(Me)
     End Sub
@@ -576,6 +587,9 @@ L0:
         ' Stops at Rows - 2 because the grid always keeps one blank entry row at the bottom
         ' after the header, so the last row is never posted.
         For Counter = 1 To Grid1.Rows - 2
+            GroupSeq = ""
+            Sup_Grp = ""
+            UnderGroup = ""
             SQL = "Select Account_Group,Super_Group,Under From Account_Creation wHere Account_No = '" & QuoteHandler(Trim(Grid1.get_TextMatrix(Counter, 2))) & "'"
             Cmd = New OdbcCommand(SQL, Conn)
             Reader = Cmd.ExecuteReader
@@ -585,6 +599,7 @@ L0:
                 UnderGroup = Reader("Under") & ""
 
             End If
+            Reader.Close()
 
             CR_Amt = 0
             DR_Amt = 0
