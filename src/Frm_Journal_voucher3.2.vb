@@ -138,6 +138,7 @@ Partial Public Class Frm_Journal_voucher3
             Reader = Cmd.ExecuteReader
             ' If no account matches, the other column keeps whatever it held before.
             If Reader.Read Then Grid1.TextMatrix(Grid1.Row, 3) = Reader("Account_Name") & ""
+            Reader.Close()
 
             Frm_list.Visible = False
             Qty_multi_Rate()
@@ -153,6 +154,7 @@ Partial Public Class Frm_Journal_voucher3
             Cmd = New OdbcCommand(SQL, Conn)
             Reader = Cmd.ExecuteReader
             If Reader.Read Then Grid1.TextMatrix(Grid1.Row, 2) = Reader("Account_No") & ""
+            Reader.Close()
             Frm_list.Visible = False
             Qty_multi_Rate()
             Show_Qty_Amount()
@@ -272,6 +274,7 @@ Partial Public Class Frm_Journal_voucher3
         If Reader.Read = True Then
             voucher_num = Reader("Voucher_Numbering") & ""
         End If
+        Reader.Close()
         ' With any numbering other than "Manual", including no matching voucher, the number box is
         ' cleared. SAVE_Details then stores Val("") = 0 as Voucher_no.
         If voucher_num = "Manual" Then
@@ -304,13 +307,13 @@ Partial Public Class Frm_Journal_voucher3
         ' Val turns a blank serial, voucher number or total into 0 rather than failing.
         SQL = "Insert into Journal_Master(S_no,Voucher_no,Voucher_Type,Delivery_Date,Total_Qty,Total_Amount,Narration,GTotal,[Currency],Rate) values (" & Val(lbl_serial.Text) & "," & Val(txt_voucher_no.Text) & ", '" & QuoteHandler(cmb_Voucher.Text) & "','" & dtp_Date.Value.Date & "'," & Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",'" & QuoteHandler(txt_narration.Text) & "', " & Val(lbl_total.Text) & ",'" & QuoteHandler(cmb_currency.Text) & "'," & Conv_Rate & ")"
         Cmd = New OdbcCommand(SQL, Conn)
-        Cmd.ExecuteReader()
+        Cmd.ExecuteNonQuery()
         ' The loop stops at Rows - 2 so the blank placeholder row is never saved. Every detail
         ' line shares the master's S_no from lbl_serial, which links the two tables.
         For i = 1 To Grid1.Rows - 2
             SQL = "Insert into Journal_Details(S_no,Nature,Account_No,Account_Name,Debit,Credit,Narration) values (" & Val(lbl_serial.Text) & ", '" & QuoteHandler(Grid1.TextMatrix(i, 1)) & "', '" & QuoteHandler(Grid1.TextMatrix(i, 2)) & "','" & QuoteHandler(Grid1.TextMatrix(i, 3)) & "'," & Val(Grid1.TextMatrix(i, 4)) & "," & Val(Grid1.TextMatrix(i, 5)) & ",'" & QuoteHandler(Grid1.TextMatrix(i, 6)) & "')"
             Cmd = New OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
         Next
     End Sub
     Private Sub Display_Records()
@@ -327,7 +330,7 @@ Partial Public Class Frm_Journal_voucher3
             Case 2
                 ' The #MM/dd/yyyy# literal is Access/Jet date syntax, so the format must stay
                 ' month-first whatever the machine's locale. Both ends of the range are included.
-                SQL = "Select A.*,B.* from Journal_Master as A,Journal_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM/dd/yyyy") & "#"
+                SQL = "Select A.*,B.* from Journal_Master as A,Journal_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM\/dd\/yyyy") & "#"
             Case 3
                 SQL = "Select A.*,B.* from Journal_Master As A,Journal_Details as B where A.S_no = B.S_no and A.Total_amount >= " & Val(txt_amt_from.Text) & " and A.Total_amount <= " & Val(txt_amt_to.Text) & ""
         End Select
@@ -358,15 +361,18 @@ Partial Public Class Frm_Journal_voucher3
         End While
         If Grid3.Rows = 1 Then
             If Not Reader.Read() Then
+                Reader.Close()
                 MsgBox("No Records Found.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Financial Accounting (Enterprise Edition)")
                 Exit Sub
             End If
         End If
+        Reader.Close()
         cmd_back.Visible = True
         Grid3.Visible = True
         Grid3.Focus()
         Exit Sub
 L0:
+        If Reader IsNot Nothing Then Reader.Close()
     End Sub
     Private Sub txt_narration_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_narration.KeyDown
         If e.KeyCode = Keys.Tab Or e.KeyCode = Keys.Enter Then Cmd_Save.Focus() Else
