@@ -23,6 +23,7 @@ Partial Public Class Frm_Journal_voucher3
             Grid1.TextMatrix(Grid1.Rows - 1, 6) = Reader.Item("sale_Price") & ""
             Grid1.Rows = Grid1.Rows + 1
         End If
+        Reader.Close()
 
     End Sub
 
