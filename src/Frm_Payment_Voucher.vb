@@ -542,13 +542,17 @@ L0:
         OpenConnection()
         ' Total_Qty receives the debit total and Total_Amount the credit total; the amount filter
         ' later searches Total_Amount.
-        SQL = "Insert into Payment_Voucher_Master(S_no,Voucher_no,Voucher_Type,Delivery_Date,Total_Qty,Total_Amount,Narration,GTotal) values (" & Val(lbl_serial.Text) & ",?, ?,'" & dtp_Date.Value.Date & "'," & Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",?, " & Val(lbl_total.Text) & ")"
+        SQL = "Insert into Payment_Voucher_Master(S_no,Voucher_no,Voucher_Type,Delivery_Date,Total_Qty,Total_Amount,Narration,GTotal) values (" & Val(lbl_serial.Text) & ",?, ?, ?, ?, ?, ?, ?)"
         Cmd = New OdbcCommand(SQL, Conn)
         ' ODBC ignores the "?" parameter names and binds by position, so these AddWithValue calls
         ' must stay in the order the placeholders appear in the SQL.
         Cmd.Parameters.AddWithValue("?", txt_voucher_no.Text)
         Cmd.Parameters.AddWithValue("?", cmb_Voucher.Text)
+        Cmd.Parameters.AddWithValue("?", dtp_Date.Value.Date)
+        Cmd.Parameters.AddWithValue("?", Val(lbl_qty.Text))
+        Cmd.Parameters.AddWithValue("?", Val(lbl_amount.Text))
         Cmd.Parameters.AddWithValue("?", txt_narration.Text)
+        Cmd.Parameters.AddWithValue("?", Val(lbl_total.Text))
         Cmd.ExecuteReader()
         Dim i As Integer
         ' Same Rows - 2 bound as the save check, so the blank entry row is never inserted. Every
@@ -834,6 +838,10 @@ Line1:
         If MsgBox("Are you sure want to Delete ?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Financial Accounting (Enterprise Edition)") = MsgBoxResult.Yes Then
             OpenConnection()
             SQL = "Delete from Payment_Voucher_Master where s_no = " & Val(lbl_serial.Text) & ""
+            Cmd = New OdbcCommand(SQL, Conn)
+            Cmd.ExecuteReader()
+            OpenConnection()
+            SQL = "Delete From Payment_Details where S_No  = " & Val(lbl_serial.Text) & ""
             Cmd = New OdbcCommand(SQL, Conn)
             Cmd.ExecuteReader()
             ' Reuses the Cancel handler to clear the form and set the idle button state.
