@@ -10,6 +10,7 @@ Partial Public Class Frm_Production
     Dim Identifier As Integer
     Dim Isshow As Boolean
     Dim Symbology As String
+    Private Txt_Grid2_Committing As Boolean
     ''' <summary>
     ''' Written to the Rate column of Production_Master together with the chosen currency.
     ''' </summary>
@@ -104,8 +105,10 @@ Partial Public Class Frm_Production
                 ' Only an accepted value is written back, then the editor is hidden and focus
                 ' moves to the next cell.
                 Grid2.TextMatrix(Grid2.Row, Grid2.Col) = Format(Val(Txt_Grid2.Text), Currformat)
+                Txt_Grid2_Committing = True
                 Txt_Grid2.Visible = False
                 Grid2.Focus()
+                Txt_Grid2_Committing = False
                 Move_Next_Panal(Grid2)
                 Grand_Total()
             End If
@@ -139,6 +142,7 @@ Partial Public Class Frm_Production
             ' cannot fail on null.
             Number = Reader("Voucher_Numbering") & ""
         End If
+        Reader.Close()
         If Number = "Manual" Then Exit Sub
         txt_voucher_no.Text = ""
     End Sub
@@ -156,7 +160,8 @@ Partial Public Class Frm_Production
     Private Sub Grand_Total()
     End Sub
     Private Sub Txt_Grid2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Grid2.LostFocus
-        Txt_Grid2_KeyDown(Txt_Grid2, e)
+        If Txt_Grid2_Committing Then Exit Sub
+        Txt_Grid2_KeyDown(Txt_Grid2, New System.Windows.Forms.KeyEventArgs(Keys.Enter))
         Txt_Grid2.Visible = False
     End Sub
     ''' <summary>
@@ -184,12 +189,12 @@ Partial Public Class Frm_Production
         ' 1. Shipping_Charge is always stored as 0.
         SQL = "Insert into Production_Master(S_no,Store_Name,Customer_Name,Address,Voucher_Type,Voucher_no,Dated,Expiration_Date,Total_Qty,Total_Amount,Shipping_Charge,Grand_Total,Memo,Sale_Type,Fontname,Forcol,Bakcol,[Currency],Rate) values (" & Val(lbl_serial.Text) & ",'" & QuoteHandler(cmb_customer.Text) & "','" & QuoteHandler(txt_customer_name.Text) & "','" & QuoteHandler(txt_Address.Text) & "', '" & QuoteHandler(cmb_Voucher.Text) & "','" & QuoteHandler(txt_voucher_no.Text) & "','" & dtp_Date.Value.Date & "','" & dtp_expiration_date.Value.Date & "'," & Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",0, " & Val(lbl_total.Text) & ",'" & QuoteHandler(txt_narration.Text) & "','" & QuoteHandler(Trim$(cmb_Sale_Type.Text)) & "','" & Symbology_Name & "','" & ForeColor & "','" & BackColor & "','" & QuoteHandler(cmb_currency.Text) & "'," & Conv_Rate & ")"
         Cmd = New OdbcCommand(SQL, Conn)
-        Cmd.ExecuteReader()
+        Cmd.ExecuteNonQuery()
         ' The trailing entry row (Rows - 1) is never saved.
         For Count = 1 To Grid1.Rows - 2
             SQL = "Insert into Production_Details(S_no,Item_COde,Item_Name,Qty,Rate,Amount) values (" & Val(lbl_serial.Text) & ", '" & QuoteHandler(Grid1.TextMatrix(Count, 1)) & "', '" & QuoteHandler(Grid1.TextMatrix(Count, 2)) & "'," & Val(Grid1.TextMatrix(Count, 3)) & "," & Val(Grid1.TextMatrix(Count, 5)) & "," & Val(Grid1.TextMatrix(Count, 6)) & ")"
             Cmd = New OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
         Next
         Save_Tax_Detail()
         Call Go_For_Stock()
@@ -221,8 +226,8 @@ Partial Public Class Frm_Production
                 ' DateTimePicker4 is the start date and DateTimePicker3 the end date.
                 SQL = "Select A.*,B.* from Production_Master as A,Production_Details as B where A.S_No = b.S_No and B.Item_Code = '" & QuoteHandler(TextBox1.Text) & "' and A.Dated between #" & Format(DateTimePicker4.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM/dd/yyyy") & "# "
             Case 4
-                ' Matches Customer_Code against the text typed into the account box.
-                SQL = "Select A.*,B.* from Production_Master as A,Production_Details As B where A.s_no = B.S_no and Customer_Code = '" & QuoteHandler(TextBox2.Text) & "'"
+                ' Matches Store_Name, where the account is saved, against the text typed into the account box.
+                SQL = "Select A.*,B.* from Production_Master as A,Production_Details As B where A.s_no = B.S_no and A.Store_Name = '" & QuoteHandler(TextBox2.Text) & "'"
             Case 5
                 ' Both bounds are inclusive. An empty box reads as 0 through Val.
                 SQL = "Select A.*,B.* from Production_Master As A,Production_Details as B where A.S_no = B.S_no and A.Total_amount >= " & Val(txt_amt_from.Text) & " and A.Total_amount <= " & Val(txt_amt_to.Text) & ""
@@ -253,10 +258,12 @@ Partial Public Class Frm_Production
         ' made visible.
         If Grid3.Rows = 1 Then
             If Not Reader.Read Then
+                Reader.Close()
                 MsgBox("No Records Found.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Financial Accounting (Enterprise Edition)")
                 Exit Sub
             End If
         End If
+        Reader.Close()
         cmd_back.Visible = True
         Grid3.Visible = True
         Grid3.Focus()
@@ -264,6 +271,7 @@ Partial Public Class Frm_Production
 Err_Handler:
         ' Any error in building or reading the results ends here, with Err.Number shown as the box
         ' title.
+        If Not Reader Is Nothing Then Reader.Close()
         MsgBox(Err.Description, MsgBoxStyle.Information, Err.Number)
     End Sub
     Private Sub txt_narration_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_narration.KeyDown
@@ -467,20 +475,20 @@ Err_Handler:
             ' All of them key on the S_no in lbl_serial.
             SQL = "Delete from Production_Master where s_no = " & Val(lbl_serial.Text) & ""
             Cmd = New OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
             OpenConnection()
             SQL = "Delete from Production_Details where s_no = " & Val(lbl_serial.Text) & ""
             Cmd = New OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
             OpenConnection()
             SQL = "Delete from Production_Consumed where s_no = " & Val(lbl_serial.Text) & ""
             Cmd = New OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
             ' Only stock rows tagged 'PRODUCTION' are removed, so rows of other transaction types
             ' that share this S_no remain.
             SQL = "Delete * from Stock_Record where Transaction = 'PRODUCTION' and S_No  = " & Val(lbl_serial.Text) & ""
             Cmd = New OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
             Call Cmd_Cancel_Click(Cmd_Cancel, New System.EventArgs)
         End If
     End Sub
