@@ -174,10 +174,12 @@ Partial Public Class Frm_Production
             Call OpenConnection()
             SQL = "Delete From SUMMERY_Saving Where Transaction_Type ='PRODUCTION' and S_No = '" & QuoteHandler(Trim(lbl_serial.Text)) & "'"
             Cmd = New OdbcCommand(SQL, Conn)
+            Cmd.ExecuteReader()
         End If
         Call OpenConnection()
         SQL = "Select Account_Group,Super_Group From Account_Creation wHere Account_No = '" & QuoteHandler(Trim(cmb_customer.Text)) & "'"
         Cmd = New OdbcCommand(SQL, Conn)
+        Reader = Cmd.ExecuteReader
         If Reader.Read() Then
             Found = "" & Reader("Account_Group") & ""
             Super_Group = "" & Reader("Super_Group") & ""
@@ -280,10 +282,10 @@ L:      MsgBox(Err.Description, MsgBoxStyle.Critical, CStr(Err.Number))
     End Sub
     Private Sub Show_Qty_Amount1()
         Dim GADTOL As Double
-        ' The quantity total is an Integer, so each running sum is rounded to a whole number as it
-        ' is stored. The loop runs to Rows - 1 and takes in the blank entry row, whose empty cells
+        ' The quantity total is a Double, so fractional quantities are kept in the running sum.
+        ' The loop runs to Rows - 1 and takes in the blank entry row, whose empty cells
         ' add 0.
-        Dim GTQT As Integer
+        Dim GTQT As Double
         For ROW As Integer = 1 To Grid2.Rows - 1
             GADTOL = GADTOL + Val(Grid2.get_TextMatrix(ROW, 6))
             GTQT = GTQT + Val(Grid2.get_TextMatrix(ROW, 3))
