@@ -554,7 +554,7 @@ err_button_setting:
                 End If
                 Frm_list.Visible = False
                 Qty_multi_Rate1()
-                Show_Qty_Amount()
+                Show_Qty_Amount1()
                 Grand_Total()
                 Grid2.Focus()
                 Move_Next_Panal(Grid2)
@@ -571,7 +571,7 @@ err_button_setting:
                 End If
                 Frm_list.Visible = False
                 Qty_multi_Rate1()
-                Show_Qty_Amount()
+                Show_Qty_Amount1()
                 Grand_Total()
                 Grid2.Focus()
                 Move_Next_Panal(Grid2)
