@@ -3,6 +3,7 @@ Partial Public Class Frm_Purchase_Register
     Inherits System.Windows.Forms.Form
 
     Dim Filter As Integer
+    Private Txt_Grid2_Committing As Boolean
 
     Friend WithEvents cmd_orderno As System.Windows.Forms.Button
     Friend WithEvents cmd_amount As System.Windows.Forms.Button
@@ -30,8 +31,10 @@ Partial Public Class Frm_Purchase_Register
                 Grid2.Focus()
             Else
                 Grid2.TextMatrix(Grid2.Row, Grid2.Col) = Format(Val(Txt_Grid2.Text), Currformat)
+                Txt_Grid2_Committing = True
                 Txt_Grid2.Visible = False
                 Grid2.Focus()
+                Txt_Grid2_Committing = False
                 Move_Next_Panal(Grid2)
                 Grand_Total()
             End If
@@ -120,6 +123,7 @@ Partial Public Class Frm_Purchase_Register
     Private Sub Txt_Grid2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Grid2.LostFocus
         ' Any error while writing back to the grid is ignored here.
         On Error Resume Next
+        If Txt_Grid2_Committing Then Exit Sub
         If Grid2.Col = 2 And Val(Txt_Grid2.Text) >= 100 Then
             MsgBox("Please enter valid rate amount.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
             Grid2.Focus()
