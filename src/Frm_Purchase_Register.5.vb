@@ -9,7 +9,7 @@ Partial Public Class Frm_Purchase_Register
         OpenConnection()
         SQL = "Delete * from Stock_Record where Transaction = 'PURCHASE' and S_No  = " & Val(lbl_serial.Text) & ""
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
-        Cmd.ExecuteReader()
+        Cmd.ExecuteNonQuery()
         ' Row 0 is the header and the last row is the blank entry row, so only rows 1 to Rows-2
         ' hold items. For example, Rows = 5 writes rows 1 to 3.
         For i As Integer = 1 To Grid1.Rows - 2
@@ -17,7 +17,7 @@ Partial Public Class Frm_Purchase_Register
             ' in the grid. With amount 100 and Conv_Rate 3, the stored amount is 300.
             SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",'" & QuoteHandler(cmb_store.Text) & "',#" & dtp_Date.Value.Date & "#,'" & QuoteHandler(Grid1.TextMatrix(i, 1)) & "','" & QuoteHandler(Grid1.TextMatrix(i, 2)) & "'," & Val(Grid1.TextMatrix(i, 3)) & "," & Val(Grid1.TextMatrix(i, 5)) & "," & Val(Grid1.TextMatrix(i, 6)) * Conv_Rate & ",'PURCHASE')"
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
         Next
     End Sub
     Private Sub txt_grid_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_grid.TextChanged
@@ -213,7 +213,7 @@ Partial Public Class Frm_Purchase_Register
         Show_Qty_Amount()
         Exit Sub
 L0:
-        Call Button11_Click(Button11, e)
+        MsgBox(Err.Description, MsgBoxStyle.Critical, "Financial Accounting (Enterprise Edition)")
     End Sub
     Private Sub cmb_currency_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmb_currency.KeyDown
         Call sendKeyss(e)
