@@ -451,7 +451,7 @@ Partial Public Class Frm_Purchase_Return
                         Grid2.set_TextMatrix(Grid2.Row, 2, "")
                         Grid2.set_TextMatrix(Grid2.Row, 3, Amount_Type)
                     End If
-                    Percentage = Reader.Item("Percentage") & ""
+                    Percentage = Val(Reader.Item("Percentage") & "")
 
                 End If
 
