@@ -162,7 +162,7 @@ Partial Public Class Frm_Purchase_Return
         OpenConnection()
         SQL = "Delete from Purchase_Return_Tax where S_No = " & Val(lbl_serial.Text) & ""
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
-        Cmd.ExecuteReader()
+        Cmd.ExecuteNonQuery()
 
         Dim I As Integer
         ' The grid always ends with one blank entry row, so Rows - 2 is the last filled row; with
@@ -173,7 +173,7 @@ Partial Public Class Frm_Purchase_Return
             "" & Val(Grid2.get_TextMatrix(I, 2)) & ",'" & QuoteHandler(Grid2.get_TextMatrix(I, 3)) & "','" & QuoteHandler(Grid2.get_TextMatrix(I, 4)) & "'," & _
             "" & Val(Grid2.get_TextMatrix(I, 5)) & "," & Val(Grid2.get_TextMatrix(I, 6)) & ")"
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
         Next
     End Sub
 
