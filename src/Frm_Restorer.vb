@@ -39,7 +39,7 @@ Public Class Frm_Restorer
         If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
         Else
             If Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4) <> ".mdb" Then
-                txt_to.Text = SaveFileDialog1.FileName & ".mdb"
+                SaveFileDialog1.FileName = SaveFileDialog1.FileName & ".mdb"
             Else
                 txt_to.Text = SaveFileDialog1.FileName
             End If
@@ -258,7 +258,7 @@ Public Class Frm_Restorer
             Cmd = New OdbcCommand(SQL, Conn)
             Cmd.ExecuteReader()
 
-            For i = 0 To User_details.Length - 1
+            For i = 0 To User_details.GetUpperBound(0)
                 ' Stops at the first row whose S_No is zero or blank. A saved user with S_No 0
                 ' ends the copy there.
                 If Val(User_details(i, 0)) = 0 Then Exit For
@@ -274,7 +274,7 @@ Public Class Frm_Restorer
                 Cmd.ExecuteReader()
             Next
 
-            For i = 0 To User_permission.Length - 1
+            For i = 0 To User_permission.GetUpperBound(0)
                 If Val(User_permission(i, 0)) = 0 Then Exit For
                 OpenConnection()
                 SQL = "insert into User_Permission(S_no,User_ID,User_name,Permission,Operation) values (?,?,?,?,?)"
