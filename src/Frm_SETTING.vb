@@ -5,7 +5,7 @@ Public Class Frm_SETTING
 
     Private lLocal As Long
     'Global Variable Use In ODBC Connection 
-    Private Declare Function SQLConfigDataSource Lib "ODBCCP32.DLL" (ByVal hwndParent As Long, ByVal fRequest As Long, ByVal lpszDriver As String, ByVal lpszAttributes As String) As Long
+    Private Declare Function SQLConfigDataSource Lib "ODBCCP32.DLL" (ByVal hwndParent As Integer, ByVal fRequest As Integer, ByVal lpszDriver As String, ByVal lpszAttributes As String) As Integer
     ''' <summary>
     ''' fRequest codes for SQLConfigDataSource: 1 adds a user DSN, 4 a system DSN, 2 changes one, 3
     ''' removes one.
@@ -81,7 +81,7 @@ Public Class Frm_SETTING
         Thread.CurrentThread.CurrentUICulture = New CultureInfo("en-US")
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Thread.CurrentThread.CurrentUICulture = New CultureInfo("fr-FR")
 
     End Sub
@@ -145,14 +145,16 @@ Public Class Frm_SETTING
             theRegion = New RegionInfo(New CultureInfo(ci.Name, False).Name)
             co.Add(theRegion.DisplayName)
         Next
+        RemoveHandler ComboBox1.SelectedIndexChanged, AddressOf ddlCountry_SelectedIndexChanged
         Me.ComboBox1.DataSource = co
-        GetAllLanguages(ComboBox1.SelectedItem.Text)
+        AddHandler ComboBox1.SelectedIndexChanged, AddressOf ddlCountry_SelectedIndexChanged
+        GetAllLanguages(ComboBox1.Text)
     End Sub
 
 
     'Here we get data based on user selection
     Protected Sub ddlCountry_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
-        GetAllLanguages(ComboBox1.SelectedItem.Text)
+        GetAllLanguages(ComboBox1.Text)
         GetAllRegions()
     End Sub
 
@@ -171,7 +173,7 @@ Public Class Frm_SETTING
         ' A return of 0 means the DSN key already exists under the current user; its DBQ value
         ' holds the database path of an Access DSN.
         If RegOpenKeyEx(HKEY_CURRENT_USER, sDSNKey, 0, KEY_ALL_ACCESS, hKey) = 0 Then
-            tbuf = StrComp(1024, 0) 'Create varaible
+            tbuf = New String(Chr(0), 1024) 'Create varaible
             dBufLen = Len(tbuf)
             ' On return dBufLen holds the number of bytes actually written into tbuf.
             If RegQueryValueEx(hKey, "DBQ", 0, lType, tbuf, dBufLen) = 0 Then
