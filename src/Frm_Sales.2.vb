@@ -153,7 +153,7 @@ Partial Public Class Frm_Sales
         ' the grid is written back.
         SQL = "Delete from Sale_Tax_Details where S_No = " & Val(lbl_serial.Text) & ""
         Cmd = New OdbcCommand(SQL, Conn)
-        Cmd.ExecuteReader()
+        Cmd.ExecuteNonQuery()
         ' Rows 1 to Rows - 2 skip the header and the blank entry row at the bottom. With Rows = 4,
         ' only rows 1 and 2 are saved. With Rows = 2, nothing is inserted, so the delete above
         ' leaves the order with no tax lines.
@@ -162,7 +162,7 @@ Partial Public Class Frm_Sales
             ' cell text is stored as 0.
             SQL = "Insert into Sale_Tax_Details(S_no,Tax_Name,Rate,Percentage,Nature,Amt,ByRate) values (" & Val(lbl_serial.Text) & ",'" & QuoteHandler(Grid2.get_TextMatrix(i, 1)) & "'," & Val(Grid2.get_TextMatrix(i, 2)) & ",'" & QuoteHandler(Grid2.get_TextMatrix(i, 3)) & "','" & QuoteHandler(Grid2.get_TextMatrix(i, 4)) & "'," & Val(Grid2.get_TextMatrix(i, 5)) & "," & Val(Grid2.get_TextMatrix(i, 6)) & ")"
             Cmd = New OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
         Next
     End Sub
 
