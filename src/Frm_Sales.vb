@@ -8,6 +8,7 @@ Partial Public Class Frm_Sales
     Dim Symbology As String
 
     Dim Chk_Delete As Boolean
+    Dim Grid2_Enter_Handled As Boolean
     Public Adding As Boolean
 
     Friend WithEvents cmd_orderno As System.Windows.Forms.Button
@@ -62,8 +63,10 @@ Partial Public Class Frm_Sales
                 Exit Sub
             End If
             Grid2.TextMatrix(Grid2.Row, Grid2.Col) = Format(Val(Txt_Grid2.Text), Currformat)
+            Grid2_Enter_Handled = True
             Txt_Grid2.Visible = False
             Grid2.Focus()
+            Grid2_Enter_Handled = False
             ' The total is worked out after the cell is written, so it includes the value just
             ' entered.
             Move_Next_Panal(Grid2)
@@ -170,6 +173,7 @@ Partial Public Class Frm_Sales
         ' Repeats the Enter handling when the editor loses focus, including the rate check. On
         ' Error Resume Next lets a failing step be skipped without stopping the rest.
         On Error Resume Next
+        If Grid2_Enter_Handled Then Exit Sub
         If Grid2.Col = 2 And Val(Txt_Grid2.Text) >= 100 Then
             MsgBox("Please enter valid rate amount.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
             Grid2.Focus()
