@@ -118,10 +118,12 @@ Partial Public Class Frm_Sales_Register
         Cmd = New OdbcCommand(SQL, Conn)
         Reader = Cmd.ExecuteReader()
         If Reader.Read = True Then
+            Reader.Close()
             MsgBox("Voucher No. already exist.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
             txt_voucher_no.Focus()
             Exit Sub
         End If
+        Reader.Close()
 
         ' A True result from Check_item_Stock stops the save before any serial is taken or row is
         ' written.
@@ -167,12 +169,12 @@ Partial Public Class Frm_Sales_Register
             ' then writes them again under the same number.
             SQL = "delete from Sales_Master where S_No = " & Val(lbl_serial.Text) & ""
             Cmd = New OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
 
             SQL = "Delete From Sales_Details where S_No  = " & Val(lbl_serial.Text) & ""
 
             Cmd = New OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
 
 
             SAVE_Details()
@@ -383,6 +385,7 @@ Partial Public Class Frm_Sales_Register
                 Grid1.TextMatrix(Grid1.Row, 5) = Format(Val(Reader("Sale_Price") & ""), Currformat)
 
             End If
+            Reader.Close()
             Frm_list.Visible = False
 
             Qty_multi_Rate()
@@ -410,6 +413,7 @@ Partial Public Class Frm_Sales_Register
                 Grid1.TextMatrix(Grid1.Row, 5) = Format(Val(Reader("Sale_Price") & ""), Currformat)
 
             End If
+            Reader.Close()
             Frm_list.Visible = False
             Qty_multi_Rate()
             Show_Qty_Amount()
@@ -445,9 +449,10 @@ Partial Public Class Frm_Sales_Register
                     Grid2.TextMatrix(Grid2.Row, 3) = Amount_Type
                 End If
 
-                Perc = Reader("Percentage") & ""
+                Perc = Val(Reader("Percentage") & "")
 
             End If
+            Reader.Close()
             Grand_Total()
 
             Frm_list.Visible = False
