@@ -167,7 +167,7 @@ Partial Public Class Frm_Sales_Register
         Cmd.Parameters.AddWithValue("@Forcol", FOR_COL)
         Cmd.Parameters.AddWithValue("@Bakcol", Back_COL)
         Cmd.Parameters.AddWithValue("@currency", CmB_cURRENCY.Text)
-        Cmd.ExecuteReader()
+        Cmd.ExecuteNonQuery()
 
         ' Lines go under the same S_no as the master row. The last Grid1 row is not saved.
         For t = 1 To Grid1.Rows - 2
@@ -175,7 +175,7 @@ Partial Public Class Frm_Sales_Register
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
             Cmd.Parameters.AddWithValue("@Item_Code", Grid1.TextMatrix(t, 1))
             Cmd.Parameters.AddWithValue("@Item_Name", Grid1.TextMatrix(t, 2))
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
         Next
         ' Tax lines and stock records are written after the master and detail rows.
         Call Save_Tax_Detail()
@@ -213,9 +213,9 @@ Partial Public Class Frm_Sales_Register
             Case 2
                 ' Dates go in as #MM/dd/yyyy# literals, so this format must stay month-first
                 ' whatever the machine's locale is.
-                SQL = "Select A.*,B.* from Sales_Master as A,Sales_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM/dd/yyyy") & "#"
+                SQL = "Select A.*,B.* from Sales_Master as A,Sales_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM\/dd\/yyyy") & "#"
             Case 3
-                SQL = "Select A.*,B.* from Sales_Master as A,Sales_Details as B where A.S_No = b.S_No and B.Item_Code = ? and A.Delivery_Date between #" & Format(DateTimePicker4.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM/dd/yyyy") & "# "
+                SQL = "Select A.*,B.* from Sales_Master as A,Sales_Details as B where A.S_No = b.S_No and B.Item_Code = ? and A.Delivery_Date between #" & Format(DateTimePicker4.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM\/dd\/yyyy") & "# "
                 Search_Value = Trim(TextBox1.Text)
             Case 4
                 SQL = "Select A.*,B.* from Sales_Master as A,Sales_Details As B where A.s_no = B.S_no and Customer_Code = ?"
