@@ -100,8 +100,8 @@ Partial Public Class Frm_Sales_Register
         ' Setting the combo boxes below runs their handlers, which reuse the shared Reader; this
         ' record is read through a reader of its own.
         Dim Reader As OdbcDataReader
-        ' A failing statement is skipped and the load carries on with the next one.
-        On Error Resume Next
+        ' A failing statement stops the load and its error is shown.
+        On Error GoTo Load_Error
         Dim i As Integer
         Dim Bar_Array As String = ""
         Dim s_no As Integer
@@ -218,6 +218,9 @@ Partial Public Class Frm_Sales_Register
             i = i + 1
         Loop
         Call Show_Qty_Amount()
+        Exit Sub
+Load_Error:
+        MsgBox("Unable to load the voucher: " & Err.Description, MsgBoxStyle.Critical, "Financial Accounting (Enterprise Edition)")
     End Sub
     Private Function show_please() As Boolean
         Dim i As Integer
@@ -304,6 +307,7 @@ Partial Public Class Frm_Sales_Register
             Loop
             Call Show_Qty_Amount()
         Catch ex As Exception
+            MsgBox("Unable to load the voucher: " & ex.Message, MsgBoxStyle.Critical, "Financial Accounting (Enterprise Edition)")
         End Try
     End Function
 
