@@ -161,10 +161,10 @@ Partial Public Class Frm_Sales_Return
             ' returns False the stored rows stay untouched.
             SQL = "delete from Sales_Return_master where S_No = " & Val(lbl_serial.Text) & ""
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
             SQL = "Delete From Sales_Return_Details where S_No  = " & Val(lbl_serial.Text) & ""
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
             SAVE_Details()
         End If
         ' After a save the entry group is locked until another action re-enables it.
@@ -427,7 +427,7 @@ Partial Public Class Frm_Sales_Return
                     Grid2.set_TextMatrix(Grid2.Row, 2, "")
                     Grid2.set_TextMatrix(Grid2.Row, 3, B_type)
                 End If
-                Percentage = (Reader("Percentage") & "")
+                Percentage = Val(Reader("Percentage") & "")
             End If
             Call Grand_Total()
             Frm_list.Visible = False
