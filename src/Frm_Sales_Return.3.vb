@@ -65,6 +65,7 @@ Partial Public Class Frm_Sales_Return
         If Reader.Read Then
             Via = Reader("Voucher_Numbering") & ""
         End If
+        Reader.Close()
         ' For "Manual" numbering the typed voucher number is kept. Any other value, or no matching
         ' voucher, clears it.
         If Via = "Manual" Then Exit Sub
@@ -161,13 +162,13 @@ Partial Public Class Frm_Sales_Return
         SQL = "Insert into Sales_Return_master(S_no,Customer_Code,Customer_Name,Address,Voucher_Type,Voucher_no,Delivery_Date,Expiration_Date,Total_Qty,Total_Amount,Shipping_Charge,Grand_Total,Memo,Sale_Type,Store_Name,Fontname,Forcol,Bakcol,[Currency],Rate) values (" & Val(lbl_serial.Text) & ",'" & QuoteHandler(cmb_customer.Text) & "','" & QuoteHandler(txt_customer_name.Text) & "','" & QuoteHandler(txt_Address.Text) & "', '" & QuoteHandler(cmb_Voucher.Text) & "'," & Val(txt_voucher_no.Text) & ",'" & dtp_Date.Value.Date & "','" & dtp_expiration_date.Value.Date & "'," & Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",0, " & Val(lbl_total.Text) & ",'" & QuoteHandler(txt_narration.Text) & "','" & QuoteHandler(Trim(cmb_Sale_Type.Text)) & "','" & QuoteHandler(cmb_store.Text) & "','" & Font_Name & "','" & Forcolor & "','" & BAckcolor & "','" & QuoteHandler(cmb_currency.Text) & "'," & Conv_Rate & ")"
 
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
-        Cmd.ExecuteReader()
+        Cmd.ExecuteNonQuery()
         ' Grid1 rows 1 to Rows - 2 are saved; the last row is left out. Columns 1, 2, 3, 5 and 6
         ' map to code, name, qty, rate and amount; column 4 is not stored.
         For I = 1 To Grid1.Rows - 2
             SQL = "Insert into Sales_Return_Details(S_no,Item_COde,Item_Name,Qty,Rate,Amount) values (" & Val(lbl_serial.Text) & ", '" & QuoteHandler(Grid1.TextMatrix(I, 1)) & "', '" & QuoteHandler(Grid1.TextMatrix(I, 2)) & "'," & Val(Grid1.TextMatrix(I, 3)) & "," & Val(Grid1.TextMatrix(I, 5)) & "," & Val(Grid1.TextMatrix(I, 6)) & ")"
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
         Next
         ' Tax details and stock run after the master and detail inserts, using the same serial.
         Call Save_Tax_Detail()
@@ -233,9 +234,11 @@ Partial Public Class Frm_Sales_Return
             ' Only row 0, the header, exists when nothing matched, so the grid stays hidden and
             ' the back button is not shown.
             If .Rows = 1 AndAlso Reader.Read = False Then
+                Reader.Close()
                 MsgBox("No Records Found.", vbInformation, "Financial Accounting (Enterprise Edition)")
                 Exit Sub
             End If
+            Reader.Close()
             cmd_back.Visible = True
             .Visible = True
             .Focus()
@@ -243,6 +246,7 @@ Partial Public Class Frm_Sales_Return
         End With
         Exit Sub
 1:
+        If Not Reader Is Nothing AndAlso Not Reader.IsClosed Then Reader.Close()
         MsgBox(Err.Description, MsgBoxStyle.Information, Err.Number)
     End Sub
 
