@@ -148,7 +148,7 @@ Partial Public Class Frm_Sales_Return
         ' nothing is inserted.
         SQL = "Delete from Sales_Return_Tax_Detail where S_No = " & Val(lbl_serial.Text) & ""
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
-        Cmd.ExecuteReader()
+        Cmd.ExecuteNonQuery()
         Dim i As Integer
         ' Row 0 is the header and the last row is the blank entry row, so data rows run from 1 to
         ' Rows - 2. With three tax lines Rows is 5, so rows 1 to 3 are saved.
@@ -170,7 +170,7 @@ Partial Public Class Frm_Sales_Return
                   "," & Val(Grid2.TextMatrix(i, 6)) & "" & _
                   ")"
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
         Next
     End Sub
     Private Sub cmb_Sale_Type_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmb_Sale_Type.KeyDown
@@ -248,7 +248,7 @@ AbortTrans:
             com_add = Reader.Item("Street") & ""
             ' Address parts are joined with single spaces. Trim removes only the leading and
             ' trailing spaces, so a blank part inside the address leaves a double space.
-            com_add = Trim(com_add & Reader.Item("Street2") & "" & " " & Reader.Item("City") & "" & " " & Reader.Item("Zip_Code") & " " & Reader.Item("State") & "" & " " & Reader.Item("Country") & "")
+            com_add = Trim(com_add & " " & Reader.Item("Street2") & "" & " " & Reader.Item("City") & "" & " " & Reader.Item("Zip_Code") & " " & Reader.Item("State") & "" & " " & Reader.Item("Country") & "")
         End If
         cds = New CRDataSet
         ' A hidden barcode prints as an empty string.
@@ -273,13 +273,6 @@ AbortTrans:
         Dim AcNature As String = ""
         Trans_Summery = False
         OpenConnection()
-        ' On an edit, the earlier summary rows of this return are removed first, so a second save
-        ' does not post the same amounts twice.
-        If Adding = False Then
-            SQL = "Delete From SUMMERY_Record Where Transaction_Type ='SALE RETURN' and ID = " & Val(lbl_serial.Text) & ""
-            Cmd = New Odbc.OdbcCommand(SQL, Conn)
-            Cmd.ExecuteReader()
-        End If
         SQL = "Select Account_Group,Super_Group,Under From Account_Creation wHere Account_No = '" & QuoteHandler(Trim(cmb_customer.Text)) & "'"
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
         Reader = Cmd.ExecuteReader
@@ -296,10 +289,17 @@ AbortTrans:
                 Under = "12"
             End If
         Else
-            ' Without a matching account the function returns False and posts nothing past the
-            ' delete above.
+            ' Without a matching account the function returns False, posts nothing and keeps the
+            ' earlier summary rows.
             MsgBox("Check Account Group....", MsgBoxStyle.Critical, "Financial Accounting (Enterprise Edition)")
             Exit Function
+        End If
+        ' On an edit, the earlier summary rows of this return are removed first, so a second save
+        ' does not post the same amounts twice.
+        If Adding = False Then
+            SQL = "Delete From SUMMERY_Record Where Transaction_Type ='SALE RETURN' and ID = " & Val(lbl_serial.Text) & ""
+            Cmd = New Odbc.OdbcCommand(SQL, Conn)
+            Cmd.ExecuteReader()
         End If
         ' The customer line carries the total converted by Conv_Rate. The line after it posts the
         ' negative sale value to Sales A/c.
