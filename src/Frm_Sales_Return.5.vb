@@ -10,7 +10,7 @@ Partial Public Class Frm_Sales_Return
         OpenConnection()
         SQL = "Delete * from Stock_Record where Transaction = 'SALE RETURN' and S_No  = " & Val(lbl_serial.Text) & ""
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
-        Cmd.ExecuteReader()
+        Cmd.ExecuteNonQuery()
         ' Row 0 is the header and the last row is the blank entry row, so items sit in rows 1 to
         ' Rows-2. With only header and blank row (Rows = 2) nothing is inserted after the delete.
         For ix As Integer = 1 To Grid1.Rows - 2
@@ -28,7 +28,7 @@ Partial Public Class Frm_Sales_Return
             ' Only the amount is converted, e.g. 250 at a rate of 1.5 stores 375. Conv_Rate
             ' changes only when a currency is picked and starts at 0.
             Cmd.Parameters.AddWithValue("@Amount", Val(Grid1.TextMatrix(ix, 6)) * Conv_Rate)
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
         Next
     End Sub
 
@@ -92,6 +92,7 @@ Partial Public Class Frm_Sales_Return
             MsgBox("Record not found.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
             txt_barread.Focus()
         End If
+        Reader.Close()
     End Sub
 
     Private Sub CMD_READ_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CMD_READ.KeyDown
@@ -211,11 +212,13 @@ Partial Public Class Frm_Sales_Return
             Cnt = Cnt + 1
 
         End While
+        Reader.Close()
         Show_Qty_Amount()
         Exit Sub
-' Any runtime error starts the whole load again, and the load clears the form first.
+' Any runtime error stops the load and reports the error.
 Hell:
-        Button11_Click(Button11, e)
+        If Reader IsNot Nothing AndAlso Not Reader.IsClosed Then Reader.Close()
+        MsgBox(Err.Description, MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
     End Sub
 
     Private Sub cmb_currency_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmb_currency.KeyDown
