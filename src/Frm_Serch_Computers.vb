@@ -11,14 +11,18 @@ Public Class Frm_Serch_Computers
         Dim decry_des As DirectorySearcher = New DirectorySearcher(decry_de)
         decry_des.Filter = "(objectClass=computer)"
         Dim Srch_RSLT As DirectoryServices.SearchResult
-        For Each Srch_RSLT In decry_des.FindAll()
-            Dim Compname As String
-            ' Entry names take the form "CN=name", so keeping what follows the first "=" turns
-            ' "CN=PC01" into "PC01". With no "=", IndexOf gives -1 and the whole name is kept.
-            intindex = Srch_RSLT.GetDirectoryEntry.Name.IndexOf("=")
-            Compname = Srch_RSLT.GetDirectoryEntry.Name.Substring(intindex + 1)
-            ListBox1.Items.Add(Compname)
-        Next
+        Using Srch_RSLTS As SearchResultCollection = decry_des.FindAll()
+            For Each Srch_RSLT In Srch_RSLTS
+                Dim Compname As String
+                ' Entry names take the form "CN=name", so keeping what follows the first "=" turns
+                ' "CN=PC01" into "PC01". With no "=", IndexOf gives -1 and the whole name is kept.
+                intindex = Srch_RSLT.GetDirectoryEntry.Name.IndexOf("=")
+                Compname = Srch_RSLT.GetDirectoryEntry.Name.Substring(intindex + 1)
+                ListBox1.Items.Add(Compname)
+            Next
+        End Using
+        decry_des.Dispose()
+        decry_de.Dispose()
         decry_de = Nothing
     End Sub
 
@@ -26,6 +30,7 @@ Public Class Frm_Serch_Computers
         Dim myFile As FileStream
         ' Creates an empty AB.UDL in the current directory, replacing any existing one.
         myFile = File.Create("AB.UDL")
+        myFile.Close()
     End Sub
 
     Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
