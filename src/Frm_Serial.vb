@@ -183,12 +183,13 @@ err_dd:
                 OpenConnection()
 
                 ' Val reads leading digits only: "12ab" stores 12, while "" or "abc" store 0.
-                SQL = "insert into Serial_Creation(S_no,Serial_name,Voucher_name,Prefix,Start_From,Postfix) values (" & pCode & " ,?,?,?," & Val(txt_start_from.Text) & ",?)"
+                SQL = "insert into Serial_Creation(S_no,Serial_name,Voucher_name,Prefix,Start_From,Postfix,Comments) values (" & pCode & " ,?,?,?," & Val(txt_start_from.Text) & ",?,?)"
                 Cmd = New OdbcCommand(SQL, Conn)
                 Cmd.Parameters.AddWithValue("@Serial_name", Trim(txt_serial.Text))
                 Cmd.Parameters.AddWithValue("@Voucher_name", Trim(cmb_Voucher.Text))
                 Cmd.Parameters.AddWithValue("@Prefix", txt_prefix.Text)
                 Cmd.Parameters.AddWithValue("@Postfix", txt_postfix.Text)
+                Cmd.Parameters.AddWithValue("@Comments", txt_comments.Text)
                 Cmd.ExecuteReader()
 
             Else
