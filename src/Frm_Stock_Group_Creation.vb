@@ -325,7 +325,7 @@ Error_Renamed:
             C_id = Reader("Company_id") & ""
             ' For example, Street "1 Main", Street2 "" and City "Town" give "1 Main Town". The
             ' final Trim removes the leading and trailing spaces.
-            C_Address = Reader("Street") & "" & " " & Reader("Street2") & "" & Reader("City") & "" & " " & Reader("Zip_Code") & "" & " " & Reader("State") & " "
+            C_Address = Reader("Street") & "" & " " & Reader("Street2") & "" & IIf(Trim(Reader("Street2") & "") = "", "", " ") & Reader("City") & "" & " " & Reader("Zip_Code") & "" & " " & Reader("State") & " "
             C_Address = Trim(C_Address & " " & Reader("Country") & "")
         End If
 
