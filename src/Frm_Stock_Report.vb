@@ -13,9 +13,17 @@ Public Class Frm_Stock_Report
     End Sub
     ''' <summary>
     ''' Runs on every activation, including return from the print preview dialog. Both lists are
-    ''' rebuilt each time, so any checked items are cleared.
+    ''' rebuilt each time, and items that were checked are checked again.
     ''' </summary>
     Private Sub Frm_Stock_Report_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        Dim Checked1 As New System.Collections.Generic.List(Of String)
+        Dim Checked2 As New System.Collections.Generic.List(Of String)
+        For Each Itm As Object In LISTBOX1.CheckedItems
+            Checked1.Add(Itm.ToString)
+        Next
+        For Each Itm As Object In ListBox2.CheckedItems
+            Checked2.Add(Itm.ToString)
+        Next
         Call OpenConnection()
         SQL = "Select * from Item_Creation"
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
@@ -23,7 +31,7 @@ Public Class Frm_Stock_Report
         LISTBOX1.Items.Clear()
         While Reader.Read = True
             ' Appending "" turns a DBNull field into an empty string before it is added.
-            LISTBOX1.Items.Add(Reader.Item("Item_Code") & "")
+            LISTBOX1.Items.Add(Reader.Item("Item_Code") & "", Checked1.Contains(Reader.Item("Item_Code") & ""))
         End While
 
         OpenConnection()
@@ -32,7 +40,7 @@ Public Class Frm_Stock_Report
         Reader = Cmd.ExecuteReader
         ListBox2.Items.Clear()
         Do While Reader.Read = True
-            ListBox2.Items.Add(Reader.Item("Store_Name") & "")
+            ListBox2.Items.Add(Reader.Item("Store_Name") & "", Checked2.Contains(Reader.Item("Store_Name") & ""))
         Loop
     End Sub
     Private Sub Frm_Stock_Report_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -124,8 +132,8 @@ Public Class Frm_Stock_Report
         OpenConnection()
         ' BETWEEN includes both end dates.
         SQL = "Select * from Stock_Record where Item_Code in (" & Materials & ") and Store_name  in (" & Stores & ") and Dated between #" & _
-        Format(DTP1.Value.Date, "") & "# and #" & _
-        Format(DTP2.Value.Date, "") & "#"
+        Format(DTP1.Value.Date, "yyyy-MM-dd") & "# and #" & _
+        Format(DTP2.Value.Date, "yyyy-MM-dd") & "#"
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
         Reader = Cmd.ExecuteReader
         Dim i As Integer = 1
@@ -162,7 +170,7 @@ Public Class Frm_Stock_Report
             Grand_total = Grand_total + Val(Grid1.TextMatrix(i, 7))
         Next
         Grid1.TextMatrix(Grid1.Rows - 1, 4) = "Grand Total"
-        Grid1.TextMatrix(Grid1.Rows - 1, 5) = Format(total, Currformat)
+        Grid1.TextMatrix(Grid1.Rows - 1, 5) = Format(total, "#.00")
         Grid1.TextMatrix(Grid1.Rows - 1, 7) = Format(Grand_total, Currformat)
 
         ' Column 0 is skipped. Row and Col select the cell that the Cell properties style.
@@ -270,10 +278,7 @@ ERR1:    MsgBox(Err.Description)
         Crpt_Form = Me.Name
 
 
-        ' The printed range comes from the current pickers. The rows come from the grid as last
-        ' filled by Show.
-        Label9.Text = DTP1.Value.Date
-        Label8.Text = DTP2.Value.Date
+        ' The printed range and the rows both come from the grid as last filled by Show.
 
         OpenConnection()
 
