@@ -235,10 +235,10 @@ Partial Public Class Frm_Stock_Transfer
                     Vat_Per = Reader("Percentage") & ""
                 End If
                 Grid2.Focus()
+                Grand_Total()
+                Frm_list.Visible = False
+                Move_Next_Panal(Grid2)
             End If
-            Grand_Total()
-            Frm_list.Visible = False
-            Move_Next_Panal(Grid2)
         End If
     End Sub
     Private Sub lst_item_code_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lst_item_code.KeyDown
