@@ -22,9 +22,9 @@ Partial Public Class Frm_Stock_Transfer
             Case 2
                 ' The #...# literals are read month-first, so the pickers are formatted
                 ' MM/dd/yyyy. .Date drops the time, and BETWEEN includes both end days.
-                SQL = "Select A.*,B.* from Stock_Transfer_Master as A,Stock_Transfer_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM/dd/yyyy") & "#"
+                SQL = "Select A.*,B.* from Stock_Transfer_Master as A,Stock_Transfer_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM\/dd\/yyyy") & "#"
             Case 3
-                SQL = "Select A.*,B.* from Stock_Transfer_Master as A,Stock_Transfer_Details as B where A.S_No = b.S_No and B.Item_Code = '" & QuoteHandler(Trim(TextBox1.Text)) & "' and A.Delivery_Date between #" & Format(DateTimePicker4.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM/dd/yyyy") & "# "
+                SQL = "Select A.*,B.* from Stock_Transfer_Master as A,Stock_Transfer_Details as B where A.S_No = b.S_No and B.Item_Code = '" & QuoteHandler(Trim(TextBox1.Text)) & "' and A.Delivery_Date between #" & Format(DateTimePicker4.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM\/dd\/yyyy") & "# "
             Case 4
                 SQL = "Select A.*,B.* from Stock_Transfer_Master as A,Stock_Transfer_Details As B where A.s_no = B.S_no and Customer_Code = '" & QuoteHandler(Trim(TextBox2.Text)) & "'"
             Case 5
@@ -336,6 +336,7 @@ Head:
 
             Trans_To.Text = Reader("Trans_To") & ""
             txt_Address.Text = Reader("Address") & ""
+            dtp_Date.MaxDate = #12/31/9998# : dtp_Date.MinDate = #1/1/1753#
             dtp_Date.Text = Reader("Delivery_Date") & ""
             dtp_expiration_date.Text = Reader("Expiration_Date") & ""
             cmb_Sale_Type.Text = Reader("Sale_Type") & ""
