@@ -17,6 +17,7 @@ Partial Public Class Frm_Stock_Transfer
             SQL = "Delete From SUMMERY_Saving Where Transaction_Type ='STOCK TRANSFER' and S_No = ?"
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
             Cmd.Parameters.AddWithValue("@S_No", Trim(lbl_serial.Text))
+            Cmd.ExecuteNonQuery()
         End If
 
         Call OpenConnection()
@@ -124,7 +125,7 @@ errhandle:
         ' voucher again replaces its stock rows instead of doubling them.
         SQL = "Delete * from Stock_Record where Transaction = 'STOCK TRANSFER' and S_No  = " & Val(lbl_serial.Text) & ""
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
-        Reader = Cmd.ExecuteReader
+        Cmd.ExecuteNonQuery()
 
         Dim i As Integer
         ' Row 0 is the header and the last row is the blank entry row, so only rows 1 to Rows-2
@@ -133,24 +134,24 @@ errhandle:
             ' Outgoing rows for the source store (cmb_customer) carry negative Qty and Amount.
             ' Rate is not negated or scaled. With qty 3, amount 30 and Conv_Rate 2, this writes -3
             ' and -60.
-            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",?,#" & dtp_Date.Value.Date & "#,?,?," & Val(Grid1.TextMatrix(i, 3)) * (-1) & "," & Val(Grid1.TextMatrix(i, 5)) & "," & Val(Grid1.TextMatrix(i, 6)) * Conv_Rate * (-1) & ",'STOCK TRANSFER')"
+            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",?,#" & dtp_Date.Value.Date.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture) & "#,?,?," & Val(Grid1.TextMatrix(i, 3)) * (-1) & "," & Val(Grid1.TextMatrix(i, 5)) & "," & Val(Grid1.TextMatrix(i, 6)) * Conv_Rate * (-1) & ",'STOCK TRANSFER')"
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
             Cmd.Parameters.AddWithValue("@Store_Name", cmb_customer.Text)
             Cmd.Parameters.AddWithValue("@Item_Code", Grid1.TextMatrix(i, 1))
             Cmd.Parameters.AddWithValue("@Item_Description", Grid1.TextMatrix(i, 2))
-            Reader = Cmd.ExecuteReader
+            Cmd.ExecuteNonQuery()
         Next
 
         For i = 1 To Grid1.Rows - 2
             ' Incoming rows mirror the outgoing ones under Trans_To with positive signs, so qty 3
             ' and amount 30 at Conv_Rate 2 give 3 and 60. A transfer therefore nets to zero stock
             ' across both stores.
-            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",?,#" & dtp_Date.Value.Date & "#,?,?," & Val(Grid1.TextMatrix(i, 3)) & "," & Val(Grid1.TextMatrix(i, 5)) & "," & Val(Grid1.TextMatrix(i, 6)) * Conv_Rate & ",'STOCK TRANSFER')"
+            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",?,#" & dtp_Date.Value.Date.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture) & "#,?,?," & Val(Grid1.TextMatrix(i, 3)) & "," & Val(Grid1.TextMatrix(i, 5)) & "," & Val(Grid1.TextMatrix(i, 6)) * Conv_Rate & ",'STOCK TRANSFER')"
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
             Cmd.Parameters.AddWithValue("@Store_Name", Trans_To.Text)
             Cmd.Parameters.AddWithValue("@Item_Code", Grid1.TextMatrix(i, 1))
             Cmd.Parameters.AddWithValue("@Item_Description", Grid1.TextMatrix(i, 2))
-            Reader = Cmd.ExecuteReader
+            Cmd.ExecuteNonQuery()
 
 
         Next
