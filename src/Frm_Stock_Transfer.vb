@@ -378,9 +378,9 @@ err_button_setting:
             Else
                 For I = 1 To (Grid1.Rows - 2)
                     ' Stock is checked at the source store (cmb_customer), and any True aborts the
-                    ' whole save before anything is written. CInt rounds the quantity half to
-                    ' even, so 2.5 is checked as 2 and 3.5 as 4.
-                    If Check_item_Stock(Grid1.get_TextMatrix(I, 1), CInt(Val(Grid1.get_TextMatrix(I, 3))), cmb_customer.Text) = True Then
+                    ' whole save before anything is written. The quantity is checked as
+                    ' entered, without rounding.
+                    If Check_item_Stock(Grid1.get_TextMatrix(I, 1), Val(Grid1.get_TextMatrix(I, 3)), cmb_customer.Text) = True Then
                         Exit Sub
                     End If
                 Next

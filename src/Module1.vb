@@ -2371,7 +2371,7 @@ Label2:
 
 
 #End Region
-    Public Function Check_item_Stock(ByVal ITCODE As String, ByVal Currval As Integer, ByVal Storename As String) As Boolean
+    Public Function Check_item_Stock(ByVal ITCODE As String, ByVal Currval As Double, ByVal Storename As String) As Boolean
         On Error Resume Next
         Dim rs5 As OdbcDataReader
         OpenConnection()
