@@ -148,6 +148,7 @@ err:
             Cmd.ExecuteReader()
         Else
             If User_Rights(3) = False Then Exit Sub
+            Reader.Close()
             SQL = "Update Store_Group_Creation set Store_Group ='" & QuoteHandler(Trim(txt_Store_group.Text)) & "',Nature ='" & QuoteHandler(txt_primary.Text) & "',Under= '" & QuoteHandler(Under) & "',Comments ='" & QuoteHandler(txt_comments.Text) & "' where s_no =" & Val(lbl_serial.Text) & ""
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
             Cmd.ExecuteReader()
