@@ -287,6 +287,7 @@ Handler:
             SQL = "Insert into Bill_Sundry_Master(S_no,Sundry_Name,Default_Value,Nature,Amount_Type,Percentage,Comments,Amt_Type,Group_Name,Super_Group) VALUES(" & m_no & ",'" & QuoteHandler(Trim(txt_Bill_Sundry.Text)) & "'," & Val(txt_Default_val.Text) & ",'" & QuoteHandler(txt_nature.Text) & "','" & QuoteHandler(txt_Amount_type.Text) & "'," & Val(txt_per.Text) & ",'" & QuoteHandler(txt_comments.Text) & "','" & QuoteHandler(Trim(cmb_add.Text)) & "','" & QuoteHandler(group_name) & "','" & QuoteHandler(account_type) & "')"
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
             Cmd.ExecuteReader()
+            lbl_serial.Text = CStr(m_no)
         Else
             If User_Rights(3) = False Then
                 Exit Sub
