@@ -233,7 +233,7 @@ Public Class Frm_User_Creation
                 ' Removes permission rows stored under this ID before the new row is written.
                 SQL = "Delete from User_Permission where User_ID = ?"
                 Cmd = New Odbc.OdbcCommand(SQL, Conn)
-                Cmd.Parameters.AddWithValue("@User_ID", txt_user_id.Text)
+                Cmd.Parameters.AddWithValue("@User_ID", Trim(txt_user_id.Text))
                 Cmd.ExecuteReader()
 
                 OpenConnection()
