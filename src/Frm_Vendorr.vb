@@ -430,6 +430,8 @@ L0:
             txt_shipping.Text = Reader("Shiping_Address") & ""
             txt_phone.Text = Reader("Phone") & ""
             txt_fax.Text = Reader("Fax") & ""
+            dtp_date.MaxDate = New Date(9998, 12, 31)
+            dtp_date.MinDate = New Date(1753, 1, 1)
             dtp_date.Value = Reader("Dated")
             txt_balance.Text = Format(Math.Abs(Val(Reader("Opening_Balance") & "")), Currformat)
             txt_credit.Text = Format(Val(Reader("Credit_limit") & ""), Currformat)
