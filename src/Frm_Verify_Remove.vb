@@ -36,6 +36,7 @@ Public Class Frm_Verify_Remove
                     ' column count as blank.
                     If Trim(Reader.Item("User_Name") & "") = "" Then
                         If MsgBox("Are you sure want to delete the company ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Financial Accounting (Enterprise Edition)") = vbNo Then
+                            Reader.Close()
                             Exit Sub
                         Else
                             ' A nonzero rcrd marks success so the invalid-credentials message
@@ -51,16 +52,18 @@ Public Class Frm_Verify_Remove
                             Cmd = New OdbcCommand(SQL, Conn)
                             ' The company selected elsewhere is matched on Folder_Name.
                             Cmd.Parameters.AddWithValue("Folder_Name", Str_Company_ID)
-                            Cmd.ExecuteReader()
+                            Cmd.ExecuteNonQuery()
                             MsgBox("Company successfully deleted.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
                             Me.Close()
                         End If
                     Else
                         MsgBox("You do not have the permission to delete the company.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
+                        Reader.Close()
                         Exit Sub
                     End If
                 End If
             End If
+            Reader.Close()
             ' rcrd stays 0 only when no row was found or the credentials did not match; the other
             ' paths exit or set it first.
             If rcrd = 0 Then
