@@ -54,6 +54,7 @@ Public Class Frm_Verify_Removec
             End If
 
         End If
+        Reader.Close()
         ' Still zero when no row was found or the password did not match, so both cases give the
         ' same message.
         If counter = 0 Then
