@@ -14,6 +14,7 @@ Public Class Frm_Voucher
     End Sub
     Private Sub Frm_Voucher_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         button_setting(1)
+        Adding = True
         ' The list panel is placed at design time at x 618. It is moved here so that, when shown,
         ' it covers the edit panel.
         GroupBox3.Location = New Point(-1, -5)
@@ -83,7 +84,7 @@ PROCERR:
             txt_vouchertype.Focus()
             Exit Sub
         End If
-        ' Adding is set by Cmd_Add and cleared by Show_Record, and it chooses between insert and
+        ' Adding is set on load and by Cmd_Add and cleared by Show_Record, and it chooses between insert and
         ' update. Adding a new record checks right 1, and saving an edit checks right 3.
         If Adding = True Then
             'For login user rights
@@ -94,7 +95,7 @@ PROCERR:
             ' name in grid column 1. Two rows with the same name would make it open the first
             ' match.
             Cmd = New OdbcCommand("Select * from Voucher_Creation where Voucher_Name = ?", Conn)
-            Cmd.Parameters.AddWithValue("@Voucher_Name", txt_vouchername.Text)
+            Cmd.Parameters.AddWithValue("@Voucher_Name", Trim(txt_vouchername.Text))
             Reader = Cmd.ExecuteReader
             If Reader.Read = True Then
                 Call MsgBox("Voucher Name already exist.", MsgBoxStyle.Exclamation, "Financial Accounting (Enterprise Edition)")
@@ -121,14 +122,24 @@ PROCERR:
             Cmd.Parameters.AddWithValue("@Prefix", Trim(txt_prefix.Text))
             Cmd.Parameters.AddWithValue("@Postfix", Trim(txt_postfix.Text))
             Cmd.ExecuteReader()
+            lbl_serial.Text = serial
         Else
             If Not User_Rights(3) Then Exit Sub
+            Call OpenConnection()
+            Cmd = New OdbcCommand("Select * from Voucher_Creation where Voucher_Name = ? and S_no <> " & Val(lbl_serial.Text) & "", Conn)
+            Cmd.Parameters.AddWithValue("@Voucher_Name", Trim(txt_vouchername.Text))
+            Reader = Cmd.ExecuteReader
+            If Reader.Read = True Then
+                Call MsgBox("Voucher Name already exist.", MsgBoxStyle.Exclamation, "Financial Accounting (Enterprise Edition)")
+                txt_vouchername.Focus()
+                Exit Sub
+            End If
             Call OpenConnection()
             ' The row to update is found by S_no from the hidden lbl_serial, which Show_Record
             ' fills. Adding is False only after a record has been opened from the list.
             SQL = "update Voucher_Creation set Voucher_name = ?,Voucher_type=?,voucher_numbering = ?,Comments = ?,Prefix = ?,Postfix =?,Start_From = '" & Val(Txt_startfrom.Text) & "' where S_no= " & Val(lbl_serial.Text) & ""
             Cmd = New OdbcCommand(SQL, Conn)
-            Cmd.Parameters.AddWithValue("@Voucher_name", txt_vouchername.Text)
+            Cmd.Parameters.AddWithValue("@Voucher_name", Trim(txt_vouchername.Text))
             Cmd.Parameters.AddWithValue("@Voucher_type", txt_vouchertype.Text)
             Cmd.Parameters.AddWithValue("@voucher_numbering", cmb_voucher.Text)
             Cmd.Parameters.AddWithValue("@Comments", txt_comments.Text)
@@ -259,7 +270,7 @@ PROCERR:
         If MsgBox("Are you want to delete this record.", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, " Financial Accounting (Enterprise Edition)") = MsgBoxResult.Yes Then
             Call OpenConnection()
             ' Delete uses the same hidden S_no as the update path, so a record must have been
-            ' opened first.
+            ' opened or saved first.
             SQL = "delete from voucher_creation where s_no = " & Val(lbl_serial.Text) & ""
             Cmd = New OdbcCommand(SQL, Conn)
             Cmd.ExecuteReader()
