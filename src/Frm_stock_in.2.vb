@@ -202,7 +202,7 @@ Partial Public Class Frm_stock_in
                     Grid2.TextMatrix(Grid2.Row, 2) = ""
                     Grid2.TextMatrix(Grid2.Row, 3) = Amount_Type
                 End If
-                Rate = Reader("Percentage") & ""
+                Rate = Val(Reader("Percentage") & "")
             End If
             Grid2.Focus()
         End If
