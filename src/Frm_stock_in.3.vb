@@ -17,11 +17,11 @@ Partial Public Class Frm_stock_in
             Case 2
                 ' Dates are written as #MM/dd/yyyy# literals, month first whatever the user's
                 ' locale, and BETWEEN keeps both end days.
-                SQL = "Select A.*,B.* from Stock_in_Master as A,Stock_in_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM/dd/yyyy") & "#"
+                SQL = "Select A.*,B.* from Stock_in_Master as A,Stock_in_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM\/dd\/yyyy") & "#"
             Case 3
                 ' The item search also needs the date range, with DateTimePicker4 as the start
                 ' and DateTimePicker3 as the end.
-                SQL = "Select A.*,B.* from Stock_in_Master as A,Stock_in_Details as B where A.S_No = b.S_No and B.Item_Code = '" & QuoteHandler(Trim(TextBox1.Text)) & "' and A.Delivery_Date between #" & Format(DateTimePicker4.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM/dd/yyyy") & "# "
+                SQL = "Select A.*,B.* from Stock_in_Master as A,Stock_in_Details as B where A.S_No = b.S_No and B.Item_Code = '" & QuoteHandler(Trim(TextBox1.Text)) & "' and A.Delivery_Date between #" & Format(DateTimePicker4.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM\/dd\/yyyy") & "# "
             Case 4
                 SQL = "Select A.*,B.* from Stock_in_Master as A,Stock_in_Details As B where A.s_no = B.S_no and Customer_Code = '" & QuoteHandler(Trim(TextBox2.Text)) & "'"
             Case 5
@@ -358,6 +358,8 @@ LABEL:
             cmb_customer.Text = Reader!Receive_From & ""
             ComboBox1.Text = Reader!Receive_To & ""
             txt_Address.Text = Reader!Address & ""
+            Me.dtp_Date.MaxDate = #12/31/9998#
+            Me.dtp_Date.MinDate = #1/1/1753#
             dtp_Date.Text = Reader!Delivery_Date & ""
             dtp_expiration_date.Text = Reader!Expiration_Date & ""
             cmb_Sale_Type.Text = Reader!Sale_Type & ""
