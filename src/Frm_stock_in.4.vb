@@ -69,7 +69,7 @@ Partial Public Class Frm_stock_in
         ' again replaces its rows instead of doubling them.
         SQL = "Delete * from Stock_Record where Transaction = 'STOCK IN' and S_No  = " & Val(lbl_serial.Text) & ""
         Cmd = New OdbcCommand(SQL, Conn)
-        Cmd.ExecuteReader()
+        Cmd.ExecuteNonQuery()
         Dim I As Integer
         ' Row 0 is the header and the last row is always the blank entry row that CMD_READ_Click
         ' leaves behind, so only rows 1 to Rows-2 hold items.
@@ -88,7 +88,7 @@ Partial Public Class Frm_stock_in
             ' entering store.
             Cmd.Parameters.AddWithValue("@Amount", -Val(Grid1.get_TextMatrix(I, 6)) * Conv_Rate)
             Cmd.Parameters.AddWithValue("@Transaction", "STOCK IN")
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
         Next
         For I = 1 To Grid1.Rows - 2
             SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (?,?,?,?,?,?,?,?,?)"
@@ -102,7 +102,7 @@ Partial Public Class Frm_stock_in
             Cmd.Parameters.AddWithValue("@Rate", Val(Grid1.get_TextMatrix(I, 5)))
             Cmd.Parameters.AddWithValue("@Amount", Val(Grid1.get_TextMatrix(I, 6)) * Conv_Rate)
             Cmd.Parameters.AddWithValue("@Transaction", "STOCK IN")
-            Cmd.ExecuteReader()
+            Cmd.ExecuteNonQuery()
         Next
     End Sub
     ''' <summary>
