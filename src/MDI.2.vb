@@ -235,6 +235,7 @@ Partial Public Class MDI
         If Reader.Read Then
             sd = Reader("Fine_Year") & ""
         End If
+        Reader.Close()
         ' Str_Exit is reset to "NO" after the welcome dialog returns, as it is before each later
         ' showing.
         Frm_welcome.Str_Exit = "NO"
