@@ -307,7 +307,7 @@ ByVal cbDescriptionMax As Short, ByRef pcbDescription As Short) As Short
         For check_value As Integer = 0 To 8
             set_check_total = set_check_total + (10 - check_value) * ISBN.Substring(check_value, 1)
         Next
-        Dim last_dig As Integer = 11 - (set_check_total Mod 11) ' get the last digit.
+        Dim last_dig As Integer = (11 - (set_check_total Mod 11)) Mod 11 ' get the last digit.
         If last_dig = 10 Then 'dose the check disit equal to 10.
             Return "X" ' if yes then return "X".
         Else
@@ -976,6 +976,7 @@ ErrorHandle:
             MsgBox("Please set Current Date First.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
             Get_Todays_date = Today.Date.Date
         End If
+        Reader.Close()
     End Function
 
     Public Function Check_Financial_Date(ByVal DATED As Date) As Boolean
@@ -1168,6 +1169,7 @@ ErrorHandle:
         On Error GoTo Opens
         Dim constring As String
         constring = (System.Windows.Forms.Application.StartupPath & "\Reporter.mdb")
+        If Conn IsNot Nothing Then Conn.Close()
         Conn = New OdbcConnection
         If Conn.State = ConnectionState.Closed Then
             Conn.ConnectionTimeout = 200
@@ -1181,7 +1183,8 @@ ErrorHandle:
         End If
         Exit Function
 Opens:
-        Open_Report_Connection()
+        MsgBox(Err.Description, MsgBoxStyle.Critical, Err.Number)
+        Return 0
     End Function
 
     Public Function Get_List_values(ByVal LIST As System.Windows.Forms.CheckedListBox) As String
@@ -1450,7 +1453,7 @@ err_Renamed:
 
 
         SQL = "Insert into Summery_Record(ID,Dated,Party_Code,Party_Name,Sale_Type,Bill_No,Transaction_Type,Amount,Account_Group,Super_Group,Under,Narration) " & _
-      " Values(" & Val(VARid) & ",#" & VDated & "#,'" & QuoteHandler(Account_code) & "','" & QuoteHandler(Account_Name) & "','" & QuoteHandler(Sale_Type) & "','" & QuoteHandler(Bill_no) & "','" & QuoteHandler(transaction_type) & "'," & Amount & ",'" & QuoteHandler(Account_Group) & "','" & QuoteHandler(Super_Group) & "','" & QuoteHandler(Under) & "','" & QuoteHandler(Narration) & "')"
+      " Values(" & Val(VARid) & ",#" & VDated.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#,'" & QuoteHandler(Account_code) & "','" & QuoteHandler(Account_Name) & "','" & QuoteHandler(Sale_Type) & "','" & QuoteHandler(Bill_no) & "','" & QuoteHandler(transaction_type) & "'," & Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & QuoteHandler(Account_Group) & "','" & QuoteHandler(Super_Group) & "','" & QuoteHandler(Under) & "','" & QuoteHandler(Narration) & "')"
         Cmd = New OdbcCommand(SQL, Conn)
         Cmd.ExecuteReader()
         Summery_Saving = True
@@ -1616,14 +1619,15 @@ er1:    MsgBox(Err.Description, MsgBoxStyle.Information Or MsgBoxStyle.Critical,
         Dim sEXT As String
         Dim iOFF As Boolean
         Dim sTEMP As String
-        iOFF = True
+        iOFF = False
         sEXT = strEmail
         Do While InStr(1, sEXT, ".") <> 0
             sEXT = Right(sEXT, Len(sEXT) - InStr(1, sEXT, "."))
         Loop
 
+        ' iOFF marks a fault found; an empty address has none.
         If strEmail = "" Then
-            iOFF = True
+            iOFF = False
         Else
             'step 1 check the . sign, spaces and the position of @
             If InStr(1, strEmail, ".") = 0 Then
@@ -1663,7 +1667,7 @@ er1:    MsgBox(Err.Description, MsgBoxStyle.Information Or MsgBoxStyle.Critical,
             End If
         End If
 
-        ValidateEmail = iOFF
+        ValidateEmail = Not iOFF
 
     End Function
 
