@@ -147,6 +147,8 @@ MyErrorHandler:
 
         Check_Connection = False
 
+        If Reader IsNot Nothing Then Reader.Close()
+        If Conn IsNot Nothing Then Conn.Close()
         Conn = New OdbcConnection
 
         If Conn.State = ConnectionState.Closed Then
@@ -168,11 +170,14 @@ MyErrorHandler:
 
             If Reader.Read Then
             Else
+                Reader.Close()
+                Conn.Close()
                 Exit Function
             End If
         End If
         Return True
 MyErrorHandler: 
+        If Conn IsNot Nothing Then Conn.Close()
         Exit Function
     End Function
 
