@@ -90,7 +90,7 @@ Public Class Frm_User_Permission
         OpenConnection()
         SQL = "Delete from User_Permission where User_ID = ?"
         Cmd = New OdbcCommand(SQL, Conn)
-        Cmd.Parameters.AddWithValue("?", Me.ComboBox1.Text)
+        Cmd.Parameters.AddWithValue("?", Trim(Me.ComboBox1.Text))
         Cmd.ExecuteReader()
         OpenConnection()
         SQL = "Insert into " & _
