@@ -89,6 +89,8 @@ Partial Public Class Frm_Bank
         If Reader.Read Then
             cmb_Voucher.Text = Reader.Item("Voucher_Type") & ""
             txt_voucher_no.Text = Reader.Item("Voucher_No") & ""
+            dtp_Date.MaxDate = #12/31/9998#
+            dtp_Date.MinDate = #1/1/1753#
             dtp_Date.Text = Reader.Item("Delivery_Date") & ""
             txt_narration.Text = Reader.Item("Narration") & ""
             cmb_currency.Text = Reader.Item("Currency") & ""

@@ -126,6 +126,8 @@ Partial Public Class Frm_Debit
         If Reader.Read Then
             cmb_Voucher.Text = Reader("Voucher_Type") & ""
             txt_voucher_no.Text = Reader("Voucher_No") & ""
+            dtp_Date.MaxDate = #12/31/9998#
+            dtp_Date.MinDate = #1/1/1753#
             dtp_Date.Text = (Reader("Delivery_Date") & "")
             txt_narration.Text = Reader("Narration") & ""
             cmb_currency.Text = Reader("Currency") & ""

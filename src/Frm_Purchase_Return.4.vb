@@ -19,6 +19,8 @@ Partial Public Class Frm_Purchase_Return
             txt_customer_name.Text = Reader("Customer_Name") & ""
             cmb_customer.Text = Reader("Customer_Code") & ""
             txt_Address.Text = Reader("Address") & ""
+            dtp_Date.MaxDate = #12/31/9998#
+            dtp_Date.MinDate = #1/1/1753#
             dtp_Date.Text = Reader("Delivery_Date") & ""
             dtp_expiration_date.Text = Reader("Expiration_Date") & ""
             cmb_Sale_Type.Text = Reader("Sale_Type") & ""

@@ -19,6 +19,8 @@ Partial Public Class Frm_Sales_Return
             txt_customer_name.Text = Reader.Item("Customer_Name") & ""
             cmb_customer.Text = Reader.Item("Customer_Code") & ""
             txt_Address.Text = Reader.Item("Address") & ""
+            dtp_Date.MaxDate = #12/31/9998#
+            dtp_Date.MinDate = #1/1/1753#
             dtp_Date.Text = Reader.Item("Delivery_Date") & ""
             dtp_expiration_date.Text = Reader.Item("Expiration_Date") & ""
             cmb_Sale_Type.Text = Reader.Item("Sale_Type") & ""
