@@ -347,6 +347,7 @@ Err_Handler:
 
 
     Private Sub Cmd_Print_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cmd_Print.Click
+        Dim BlankRemoved As Boolean
         Dim Pname As String, pNo As String
         Dim pAddress As String, pGST As String
         Dim ds As CRDataSet
@@ -375,14 +376,14 @@ Err_Handler:
             pAddress = Reader.Item("Street") & ""
             pAddress = Trim((pAddress & " ") & Reader.Item("Street2") & "" & " " & Reader.Item("City") & "" & " " & Reader.Item("Zip_Code") & "" & " " & Reader.Item("State") & "" & " " & Reader.Item("Country") & "")
         End If
-        If Grid1.Rows > 2 Then Grid1.RemoveItem(Grid1.Rows - 1)
+        If Grid1.Rows > 2 Then Grid1.RemoveItem(Grid1.Rows - 1) : BlankRemoved = True
 
         ds = New CRDataSet
         Call FillDataSetCBSE("Receipt Voucher", txt_voucher_no.Text, dtp_Date.Value.Date, lbl_qty.Text, lbl_amount.Text, txt_narration.Text, "", "", cmb_currency.Text, pName, pAddress, Label8.Text, Grid1, ds)
 
         Frm_Reporter.MainTableBindingSource.DataSource = ds
         Frm_Reporter.DetailTableBindingSource.DataSource = ds
-        Grid1.Rows = Grid1.Rows + 1
+        If BlankRemoved Then Grid1.Rows = Grid1.Rows + 1
         Frm_Reporter.ShowDialog(Me)
     End Sub
 

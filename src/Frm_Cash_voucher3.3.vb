@@ -381,6 +381,7 @@ L0:
     End Function
 
     Private Sub Cmd_Print_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cmd_Print.Click
+        Dim BlankRemoved As Boolean
         Dim pname, Compid, sstreet, scity As String
         ' An enabled Save button means there are unsaved changes. The user may cancel printing and
         ' return to Save.
@@ -415,6 +416,7 @@ L0:
         ' not print as an empty line. A row is added back after the dataset is filled.
         If Grid1.Rows > 2 Then
             Grid1.RemoveItem(Grid1.Rows - 1)
+            BlankRemoved = True
         End If
 
         Dim vcash As New CRDataSet
@@ -422,7 +424,7 @@ L0:
 
         Frm_Reporter.MainTableBindingSource.DataSource = vcash
         Frm_Reporter.DetailTableBindingSource.DataSource = vcash
-        Grid1.Rows = Grid1.Rows + 1
+        If BlankRemoved Then Grid1.Rows = Grid1.Rows + 1
         Frm_Reporter.ShowDialog(Me)
 
     End Sub

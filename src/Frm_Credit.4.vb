@@ -426,6 +426,7 @@ L0:
         Exit Function
     End Function
     Private Sub Cmd_Print_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Cmd_Print.Click
+        Dim BlankRemoved As Boolean
         ' Cmd_Save being enabled is taken to mean there are unsaved changes, so the user is asked
         ' before printing.
         If Cmd_Save.Enabled Then
@@ -459,12 +460,12 @@ L0:
         End If
         ' The trailing blank entry row is taken off so the report does not print an empty line,
         ' and a row is added back before the dialog opens.
-        If Me.Grid1.Rows > 2 Then Call Grid1.RemoveItem(Grid1.Rows - 1)
+        If Me.Grid1.Rows > 2 Then Call Grid1.RemoveItem(Grid1.Rows - 1) : BlankRemoved = True
         Dim Ds As CRDataSet = New CRDataSet
         Call FillDataSetCBSE("Credit Note", txt_voucher_no.Text, dtp_Date.Value.Date, lbl_qty.Text, lbl_amount.Text, txt_narration.Text, "", "", cmb_currency.Text, Company_Name, Address, Label8.Text, Grid1, Ds)
         Frm_Reporter.MainTableBindingSource.DataSource = Ds
         Frm_Reporter.DetailTableBindingSource.DataSource = Ds
-        Grid1.Rows = Grid1.Rows + 1
+        If BlankRemoved Then Grid1.Rows = Grid1.Rows + 1
         Frm_Reporter.ShowDialog(Me)
     End Sub
     Private Function Trans_Summery() As Boolean

@@ -458,6 +458,7 @@ L0:
     End Function
 
     Private Sub Cmd_Print_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cmd_Print.Click
+        Dim BlankRemoved As Boolean
 
         If Cmd_Save.Enabled = True Then
             ' Printing is allowed before saving only after the user confirms. Answering No returns
@@ -497,6 +498,7 @@ L0:
         ' after the dataset is filled.
         If Grid1.Rows > 2 Then
             Grid1.RemoveItem(Grid1.Rows - 1) 'Delete Blank Last Row 
+            BlankRemoved = True
         End If
         Dim ALL_Report_name As String
         ALL_Report_name = "Journal Voucher"
@@ -505,7 +507,7 @@ L0:
         Frm_Reporter.MainTableBindingSource.DataSource = S_ds
         Frm_Reporter.DetailTableBindingSource.DataSource = S_ds
 
-        Grid1.Rows = Grid1.Rows + 1
+        If BlankRemoved Then Grid1.Rows = Grid1.Rows + 1
         Frm_Reporter.ShowDialog(Me)
     End Sub
     ''' <summary>
