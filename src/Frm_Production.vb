@@ -12,10 +12,12 @@ Partial Public Class Frm_Production
         SQL = "Select * from Tax_Type where Tax_Type <> 'Purchase'"
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
         Reader = Cmd.ExecuteReader
+        Dim Sale_Type_Text As String = cmb_Sale_Type.Text
         cmb_Sale_Type.Items.Clear()
         While Reader.Read
             cmb_Sale_Type.Items.Add(Reader("Tax_name") & "")
         End While
+        cmb_Sale_Type.Text = Sale_Type_Text
     End Sub
 
     Private Sub Frm_Production_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

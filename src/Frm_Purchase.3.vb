@@ -11,11 +11,13 @@ Partial Public Class Frm_Purchase
         SQL = "Select * from Tax_Type where Tax_Type = 'Purchase'"
         Cmd = New OdbcCommand(SQL, Conn)
         Reader = Cmd.ExecuteReader
+        Dim Sale_Type_Text As String = cmb_Sale_Type.Text
         cmb_Sale_Type.Items.Clear()
         cmb_Sale_Type.Items.Add("")
         While Reader.Read
             cmb_Sale_Type.Items.Add(Reader.Item("Tax_name") & "")
         End While
+        cmb_Sale_Type.Text = Sale_Type_Text
     End Sub
 
     Private Sub Frm_Purchase_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

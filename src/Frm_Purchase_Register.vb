@@ -48,6 +48,7 @@ Partial Public Class Frm_Purchase_Register
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
         Reader = Cmd.ExecuteReader
 
+        Dim Sale_Type_Text As String = cmb_Sale_Type.Text
         cmb_Sale_Type.Items.Clear()
         ' The blank first entry lets the tax type be left unselected.
         cmb_Sale_Type.Items.Add("")
@@ -55,6 +56,7 @@ Partial Public Class Frm_Purchase_Register
             Dim Sale_Type As String = (Reader.Item("Tax_Type") & "")
             cmb_Sale_Type.Items.Add(Reader.Item("Tax_name") & "")
         End While
+        cmb_Sale_Type.Text = Sale_Type_Text
     End Sub
 
     Private Sub Frm_Sales_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

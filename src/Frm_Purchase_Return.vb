@@ -35,12 +35,14 @@ Partial Public Class Frm_Purchase_Return
         SQL = "Select * from Tax_Type where Tax_Type = 'Purchase'"
         Cmd = New OdbcCommand(SQL, Conn)
         Reader = Cmd.ExecuteReader
+        Dim Sale_Type_Text As String = cmb_Sale_Type.Text
         cmb_Sale_Type.Items.Clear()
         ' The blank first entry lets the tax type be left empty.
         cmb_Sale_Type.Items.Add("")
         While (Reader.Read = True)
             cmb_Sale_Type.Items.Add(Reader("Tax_name") & "")
         End While
+        cmb_Sale_Type.Text = Sale_Type_Text
     End Sub
     ''' <summary>
     ''' Escape closes the list panel and returns focus to GroupBox1. Other keys are ignored here.

@@ -43,20 +43,28 @@ Partial Public Class Frm_Sales
         SQL = "Select * from Tax_Type where Tax_Type <> 'Purchase'"
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
         Reader = Cmd.ExecuteReader
+        Dim Sale_Type_Text As String = cmb_Sale_Type.Text
         cmb_Sale_Type.Items.Clear()
         cmb_Sale_Type.Items.Add("")
         While Reader.Read = True
             cmb_Sale_Type.Items.Add(Reader.Item("Tax_name") & "")
         End While
+        cmb_Sale_Type.Text = Sale_Type_Text
         OpenConnection()
         SQL = "Select * From Account_Creation where under in ('27','28','11','14','12','14')"
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
         Reader = Cmd.ExecuteReader
+        Dim Customer_Text As String = cmb_customer.Text
+        Dim Customer_Name As String = txt_customer_name.Text
+        Dim Customer_Address As String = txt_Address.Text
         cmb_customer.Items.Clear()
         cmb_customer.Items.Add("")
         While Reader.Read = True
             cmb_customer.Items.Add("" & Reader.Item("Account_no") & "")
         End While
+        cmb_customer.Text = Customer_Text
+        txt_customer_name.Text = Customer_Name
+        txt_Address.Text = Customer_Address
     End Sub
 
     Private Sub Frm_Sales_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

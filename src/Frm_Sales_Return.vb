@@ -36,10 +36,12 @@ Partial Public Class Frm_Sales_Return
         SQL = "Select * from Tax_Type where Tax_Type <> 'Purchase'"
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
         Reader = Cmd.ExecuteReader
+        Dim Sale_Type_Text As String = cmb_Sale_Type.Text
         cmb_Sale_Type.Items.Clear()
         Do While Reader.Read = True
             cmb_Sale_Type.Items.Add(Reader.Item("Tax_name") & "")
         Loop
+        cmb_Sale_Type.Text = Sale_Type_Text
     End Sub
 
 

@@ -26,10 +26,12 @@ Partial Public Class Frm_Stock_Transfer
         SQL = "Select * from Tax_Type where Tax_Type <> 'Purchase'"
         Cmd = New OdbcCommand(SQL, Conn)
         Reader = Cmd.ExecuteReader
+        Dim Sale_Type_Text As String = cmb_Sale_Type.Text
         cmb_Sale_Type.Items.Clear()
         While Reader.Read
             cmb_Sale_Type.Items.Add(Reader("Tax_name") & "")
         End While
+        cmb_Sale_Type.Text = Sale_Type_Text
     End Sub
 
     ''' <summary>
