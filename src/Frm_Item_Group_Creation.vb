@@ -349,7 +349,7 @@ L0:
             CBSE_Name = Reader("Company_Name") & ""
             CBSE_sno = Reader("Company_id") & ""
             ' Trim removes the spaces left at the ends when address fields are empty.
-            CBSE_Address = Reader("Street") & "" & " " & Reader("Street2") & "" & Reader("City") & "" & " " & Reader("Zip_Code") & "" & " " & Reader("State") & " "
+            CBSE_Address = Reader("Street") & "" & " " & Reader("Street2") & "" & " " & Reader("City") & "" & " " & Reader("Zip_Code") & "" & " " & Reader("State") & " "
             CBSE_Address = Trim(CBSE_Address & " " & Reader("Country") & "")
         End If
         ' The report data is built from the company details plus whatever Grid1 currently shows.

@@ -229,7 +229,7 @@ L:      MsgBox(Err.Description, MsgBoxStyle.Critical, CStr(Err.Number))
             CompanyName = "" & Reader("Company_Name") & ""
             CompanyId = "" & Reader("Company_id") & ""
             CompanyAddress = "" & Reader("Street") & ""
-            CompanyAddress = Trim(CompanyAddress & Reader("Street2") & "" & " " & Reader("City") & "" & " " & Reader("Zip_Code") & "" & " " & Reader("State") & "" & " " & Reader("Country") & "")
+            CompanyAddress = Trim(CompanyAddress & " " & Reader("Street2") & "" & " " & Reader("City") & "" & " " & Reader("Zip_Code") & "" & " " & Reader("State") & "" & " " & Reader("Country") & "")
         End If
         If BARLABEL.Visible = False Then
             ' A hidden barcode is sent at font size 1 with an empty string, so the report has

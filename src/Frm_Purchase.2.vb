@@ -44,9 +44,9 @@ Partial Public Class Frm_Purchase
             Com_Address = Reader("Street") & ""
             Com_Country = Reader("Country") & ""
             Com_Address = Reader("Street") & ""
-            ' Street2 follows Street with no space between them. Trim strips the outer spaces left
+            ' Street2 follows Street after a space. Trim strips the outer spaces left
             ' when trailing fields are empty.
-            Com_Address = Trim(Com_Address & Reader("Street2") & "" & " " & Reader("City") & "" & " " & Reader("Zip_Code") & " " & Reader("State") & "" & " " & Reader("Country") & "")
+            Com_Address = Trim(Com_Address & " " & Reader("Street2") & "" & " " & Reader("City") & "" & " " & Reader("Zip_Code") & " " & Reader("State") & "" & " " & Reader("Country") & "")
         End If
         Dim cr As New CRDataSet
         ' When the barcode label is hidden, the printed order carries no barcode text.

@@ -207,7 +207,7 @@ Partial Public Class Frm_Purchase_Register
             Str_company_add1 = CStr(Reader.Item("Street") & "")
             Str_company_add2 = CStr(Reader.Item("Country") & "")
             Str_company_add1 = Reader.Item("Street") & ""
-            Str_company_add1 = Trim(CStr(Str_company_add1 & Reader.Item("Street2") & "" & " " & Reader.Item("City") & "" & " " & Reader.Item("Zip_Code") & "" & " " & Reader.Item("State") & "" & " " & Reader.Item("Country") & ""))
+            Str_company_add1 = Trim(CStr(Str_company_add1 & " " & Reader.Item("Street2") & "" & " " & Reader.Item("City") & "" & " " & Reader.Item("Zip_Code") & "" & " " & Reader.Item("State") & "" & " " & Reader.Item("Country") & ""))
         End If
         Dim ds As New CRDataSet
         ' A hidden barcode label sends an empty barcode string to the report.

@@ -272,9 +272,9 @@ ErrHandler:
             Co_ID = Reader("Company_id") & ""
             country = Reader("Country") & ""
             address = Reader("Street") & ""
-            ' Street and Street2 are joined with no space between them; the other parts are
-            ' separated by single spaces and the ends are trimmed.
-            address = Trim(address & Reader("Street2") & "" & " " & Reader("City") & "" & " " & Reader("Zip_Code") & " " & Reader("State") & "" & " " & Reader("Country") & "")
+            ' All parts, Street and Street2 too, are separated by single spaces and the ends are
+            ' trimmed.
+            address = Trim(address & " " & Reader("Street2") & "" & " " & Reader("City") & "" & " " & Reader("Zip_Code") & " " & Reader("State") & "" & " " & Reader("Country") & "")
         End If
 
 

@@ -202,7 +202,7 @@ Partial Public Class Frm_Sales_Register
             COMPANYNO = Reader.Item("Company_id") & ""
             COUNTRY = Reader.Item("Country") & ""
             ADDRESS = Reader.Item("Street") & ""
-            ADDRESS = Trim(ADDRESS & Reader.Item("Street2") & "" & " " & Reader.Item("City") & "" & " " & Reader.Item("Zip_Code") & " " & Reader.Item("State") & "" & " " & Reader.Item("Country") & "")
+            ADDRESS = Trim(ADDRESS & " " & Reader.Item("Street2") & "" & " " & Reader.Item("City") & "" & " " & Reader.Item("Zip_Code") & " " & Reader.Item("State") & "" & " " & Reader.Item("Country") & "")
         End If
 
         'GET DATATABLE 

@@ -73,7 +73,7 @@ errhandle:
             CompanyID = Reader!Company_id & ""
             CompanyCountry = Reader!Country & ""
             CompanyAddress = Reader!Street & ""
-            CompanyAddress = Trim(CompanyAddress & Reader.Item("Street2") & "" & " " & Reader.Item("City") & "" & " " & Reader.Item("Zip_Code") & " " & Reader.Item("State") & "" & " " & Reader.Item("Country") & "")
+            CompanyAddress = Trim(CompanyAddress & " " & Reader.Item("Street2") & "" & " " & Reader.Item("City") & "" & " " & Reader.Item("Zip_Code") & " " & Reader.Item("State") & "" & " " & Reader.Item("Country") & "")
         End If
 
         Dim DS = New CRDataSet

@@ -23,7 +23,7 @@ Partial Public Class Frm_stock_in
             Comp_Name = Reader.Item("Company_Name") & ""
             Comp_id = Reader.Item("Company_id") & ""
             Comp_Cell = Reader.Item("Street") & ""
-            Comp_Address = Reader.Item("Street") & "" & " " & Reader.Item("Street2") & "" & Reader.Item("City") & "" & Reader.Item("Zip_Code") & "" & Reader.Item("State") & "" & Reader.Item("Country") & ""
+            Comp_Address = Reader.Item("Street") & "" & " " & Reader.Item("Street2") & "" & " " & Reader.Item("City") & "" & " " & Reader.Item("Zip_Code") & "" & " " & Reader.Item("State") & "" & " " & Reader.Item("Country") & ""
         End If
         Dim DS As New CRDataSet
         ' The barcode text goes on the report only when the barcode label is visible.
