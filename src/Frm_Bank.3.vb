@@ -407,6 +407,9 @@ Err_Handler:
         Super_Group = ""
         Count = 0
         For Row = 1 To Grid1.Rows - 2
+            Account_Group = ""
+            Super_Group = ""
+            Remarks = ""
             SQL = "Select Account_Group,Super_Group,Under From Account_Creation wHere Account_No = '" & QuoteHandler(Trim(Grid1.TextMatrix(Row, 2))) & "'"
             Cmd = New OdbcCommand(SQL, Conn)
             Reader = Cmd.ExecuteReader

@@ -454,13 +454,14 @@ L0:
         ' Grid1 keeps a header in row 0 and a blank entry row last, so voucher lines are rows 1 to
         ' Rows-2. For example, three lines give Rows = 5 and the loop runs 1 to 3.
         For i = 1 To Grid1.Rows - 2
+            A_Group = ""
+            A_Nature = ""
+            A_Under = ""
             SQL = "Select Account_Group,Super_Group,Under From Account_Creation wHere Account_No = ?"
             Cmd = New OdbcCommand(SQL, Conn)
             Cmd.Parameters.AddWithValue("@Account_No", Trim(Grid1.get_TextMatrix(i, 2)))
             Reader = Cmd.ExecuteReader()
-            ' The group values are not reset for each line. An account missing from
-            ' Account_Creation takes the previous line's groups, or empty strings on the first
-            ' line.
+            ' An account missing from Account_Creation posts with empty groups.
             If Reader.Read() Then
                 A_Group = Reader("Account_Group") & ""
                 A_Nature = Reader("Super_Group") & ""

@@ -506,6 +506,9 @@ L0:
         ' For example, three loaded lines give Rows = 5, so rows 1 to 3 are posted. A grid holding
         ' only the blank row posts nothing.
         For I = 1 To Grid1.Rows - 2
+            Account_Group = ""
+            Super_Group = ""
+            Under = ""
             SQL = "Select Account_Group,Super_Group,Under From Account_Creation wHere Account_No = '" & QuoteHandler(Trim(Grid1.TextMatrix(I, 2))) & "'"
             Cmd = New OdbcCommand(SQL, Conn)
             Reader = Cmd.ExecuteReader

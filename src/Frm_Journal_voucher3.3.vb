@@ -540,6 +540,9 @@ L0:
         Counter = 0
         For i = 1 To Grid1.Rows - 2
             '=================================================
+            Nature = ""
+            TType = ""
+            Under = ""
             SQL = "Select Account_Group,Super_Group,Under From Account_Creation wHere Account_No = '" & QuoteHandler(Trim(Grid1.get_TextMatrix(i, 2))) & "'"
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
             Reader = Cmd.ExecuteReader
