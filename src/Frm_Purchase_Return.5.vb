@@ -229,7 +229,7 @@ Partial Public Class Frm_Purchase_Return
         Show_Qty_Amount()
         Exit Sub
 Err:
-        Button11_Click(Button11, eventArgs)
+        MsgBox(Err.Description, MsgBoxStyle.Critical, "Financial Accounting (Enterprise Edition)")
     End Sub
     Private Sub cmb_currency_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmb_currency.KeyDown
         Call sendKeyss(e)
