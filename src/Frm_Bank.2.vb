@@ -54,7 +54,7 @@ Partial Public Class Frm_Bank
                     Try
 
                         ' With an empty list the panel stays open and no search text is set.
-                        If lst_item_code.Items.Count = 0 Then Exit Sub
+                        If lst_item_code.Items.Count = 0 Then Frm_list.Visible = False : MsgBox("No Cash or Bank account exist.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)") : Exit Sub
                         ' Seeding the search box keeps the first typed character. Setting the text
                         ' raises TextChanged, which runs Find_Record.
                         txt_search.Text = Chr(e.keyAscii)

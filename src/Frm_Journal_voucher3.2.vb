@@ -43,7 +43,7 @@ Partial Public Class Frm_Journal_voucher3
                         Adding_Items_To_List(Me, lst_item_code, "Account_Creation", "Account_No", "Where Under Not in ('14')")
                     End If
                     Try
-                        If lst_item_code.Items.Count = 0 Then Exit Sub
+                        If lst_item_code.Items.Count = 0 Then Frm_list.Visible = False : MsgBox("No Cash or Bank account exist.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)") : Exit Sub
                         ' Assigning the typed key raises TextChanged, which runs Find_Record, so
                         ' the list search starts from that first character.
                         txt_search.Text = Chr(e.keyAscii)

@@ -325,7 +325,7 @@ L0:
                         Adding_Items_To_List(Me, lst_item_code, "Account_Creation", "Account_No", "where Account_group='BANK' or Account_Group ='CASH'")
                     End If
                     Try
-                        If lst_item_code.Items.Count = 0 Then Exit Sub
+                        If lst_item_code.Items.Count = 0 Then Frm_list.Visible = False : MsgBox("No Cash or Bank account exist.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)") : Exit Sub
                         ' The key that opened the list becomes the first search character.
                         txt_search.Text = Chr(e.keyAscii)
                     Catch
