@@ -3,6 +3,8 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 Partial Public Class Frm_Purchase
     Inherits System.Windows.Forms.Form
 
+    Private Txt_Grid2_Committing As Boolean
+
     ''' <summary>
     ''' Runs on every activation, so the tax-type list is cleared first.
     ''' </summary>
@@ -748,6 +750,7 @@ Button_Err:
     End Sub
 
     Private Sub Txt_Grid2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Grid2.LostFocus
+        If Txt_Grid2_Committing Then Exit Sub
         If Txt_Grid2.Visible = False Then Exit Sub
         If Grid2.Col = 2 And Val(Txt_Grid2.Text) >= 100 Then
             MsgBox("Please enter valid rate amount.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
@@ -755,8 +758,10 @@ Button_Err:
             Exit Sub
         End If
         Grid2.set_TextMatrix(Grid2.Row, Grid2.Col, Format(Val(Txt_Grid2.Text), Currformat))
+        Txt_Grid2_Committing = True
         Txt_Grid2.Visible = False
         Grid2.Focus()
+        Txt_Grid2_Committing = False
         Move_Next_Panal(Grid2)
         Grand_Total()
     End Sub

@@ -2,6 +2,8 @@ Imports System.Data.Odbc
 Partial Public Class Frm_Purchase_Return
     Inherits System.Windows.Forms.Form
 
+    Private Txt_Grid2_Committing As Boolean
+
     ''' <summary>
     ''' Chooses the Display_Records query: 1 voucher, 2 date range, 3 item, 4 account, 5 amount
     ''' range. Close resets it to 0.
@@ -32,8 +34,10 @@ Partial Public Class Frm_Purchase_Return
             End If
             ' Non-numeric text is stored as 0, formatted with Currformat.
             Grid2.set_TextMatrix(Grid2.Row, Grid2.Col, Format((Val(Txt_Grid2.Text)), Currformat))
+            Txt_Grid2_Committing = True
             Txt_Grid2.Visible = False
             Grid2.Focus()
+            Txt_Grid2_Committing = False
             Move_Next_Panal(Grid2)
             ' Runs after the cell is written, so the new value is already in the totals.
             Grand_Total()
@@ -120,6 +124,7 @@ Partial Public Class Frm_Purchase_Return
         On Error Resume Next
         ' Same check and write as the Enter path in Txt_Grid2_KeyDown. Keep the two in step so
         ' leaving the cell by mouse gives the same totals as pressing Enter.
+        If Txt_Grid2_Committing Then Exit Sub
         If Grid2.Col = 2 And Val(Txt_Grid2.Text) >= 100 Then
             MsgBox("Please enter valid rate amount.", vbOKOnly + MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
             Grid2.Focus()

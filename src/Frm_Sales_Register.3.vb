@@ -6,6 +6,8 @@ Imports System.Windows.Forms.PrintDialog
 Partial Public Class Frm_Sales_Register
     Inherits System.Windows.Forms.Form
 
+    Private Txt_Grid2_Committing As Boolean
+
     Private Sub Show_Qty_Amount()
         Dim Amount, Qty As Double
         For t = 1 To Grid1.Rows - 1
@@ -36,8 +38,10 @@ Partial Public Class Frm_Sales_Register
             End If
             ' Hides the editor, moves to the next cell and then recomputes the grand total, so
             ' totals follow every committed cell.
+            Txt_Grid2_Committing = True
             Txt_Grid2.Visible = False
             Grid2.Focus()
+            Txt_Grid2_Committing = False
             Call Move_Next_Panal(Grid2)
             Grand_Total()
         End If
@@ -116,6 +120,7 @@ Partial Public Class Frm_Sales_Register
     Private Sub Txt_Grid2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Grid2.LostFocus
         ' Leaving the editor commits the value the same way as pressing Enter.
         On Error Resume Next
+        If Txt_Grid2_Committing Then Exit Sub
         If Grid2.Col = 2 And Val(Txt_Grid2.Text) >= 100 Then
             MsgBox("Please enter valid rate amount.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
             Grid2.Focus()

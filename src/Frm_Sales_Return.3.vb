@@ -3,6 +3,8 @@ Imports System.Data.odbc
 Partial Public Class Frm_Sales_Return
     Inherits System.Windows.Forms.Form
 
+    Private Txt_Grid2_Committing As Boolean
+
     ''' <summary>
     ''' Search type used by Display_Records: 1 voucher, 2 date range, 3 item, 4 customer, 5 amount
     ''' range.
@@ -34,8 +36,10 @@ Partial Public Class Frm_Sales_Return
             ' The cell is stored in currency format, and the total is recomputed after every
             ' committed edit so lbl_total never lags the grid.
             Grid2.TextMatrix(Grid2.Row, Grid2.Col) = Format(Val(Txt_Grid2.Text), Currformat)
+            Txt_Grid2_Committing = True
             Txt_Grid2.Visible = False
             Grid2.Focus()
+            Txt_Grid2_Committing = False
             Call Move_Next_Panal(Grid2)
             Call Grand_Total()
         End If
@@ -123,6 +127,7 @@ Partial Public Class Frm_Sales_Return
     Private Sub Txt_Grid2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Grid2.LostFocus
         On Error Resume Next
         ' Same check as on Enter, so leaving the edit box cannot store a rate of 100 or more.
+        If Txt_Grid2_Committing Then Exit Sub
         If Grid2.Col = 2 And Val(Txt_Grid2.Text) >= 100 Then
             MsgBox("Please enter valid rate amount.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
             Grid2.Focus()
