@@ -303,7 +303,7 @@ Partial Public Class Frm_Credit
         Call OpenConnection()
         ' ODBC binds "?" markers by position, not by name. The AddWithValue calls must follow the
         ' order of the markers: Voucher_Type, Narration, Currency.
-        SQL = "Insert into Credit_Master(S_no,Voucher_no,Voucher_Type,Delivery_Date,Total_Qty,Total_Amount,Narration,GTotal,[Currency],Rate) values (" & Val(lbl_serial.Text) & "," & Val(txt_voucher_no.Text) & ",?,'" & dtp_Date.Value.Date & "'," & Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",?, " & Val(lbl_total.Text) & ",?," & Conv_Rate & ")"
+        SQL = "Insert into Credit_Master(S_no,Voucher_no,Voucher_Type,Delivery_Date,Total_Qty,Total_Amount,Narration,GTotal,[Currency],Rate) values (" & Val(lbl_serial.Text) & "," & Val(txt_voucher_no.Text) & ",?,'" & Format(dtp_Date.Value.Date, "MM\/dd\/yyyy") & "'," & Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",?, " & Val(lbl_total.Text) & ",?," & Conv_Rate & ")"
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
         Cmd.Parameters.AddWithValue("@Voucher_Type", cmb_Voucher.Text)
         Cmd.Parameters.AddWithValue("@Narration", txt_narration.Text)

@@ -290,7 +290,7 @@ Partial Public Class Frm_Debit
         ' The master row and every detail row share the S_no taken from lbl_serial.
         ' Display_Records joins the two tables on that key. Total_Amount stores the credit sum,
         ' and the amount-range search compares against it.
-        SQL = "Insert into Debit_Master(S_no,Voucher_no,Voucher_Type,Delivery_Date,Total_Qty,Total_Amount,Narration,GTotal,[Currency],Rate) values (" & Val(lbl_serial.Text) & "," & Val(txt_voucher_no.Text) & ", '" & QuoteHandler(cmb_Voucher.Text) & "','" & dtp_Date.Value.Date & "'," & Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",'" & QuoteHandler(txt_narration.Text) & "', " & Val(lbl_total.Text) & ",'" & QuoteHandler(cmb_currency.Text) & "'," & Conv_Rate & ")"
+        SQL = "Insert into Debit_Master(S_no,Voucher_no,Voucher_Type,Delivery_Date,Total_Qty,Total_Amount,Narration,GTotal,[Currency],Rate) values (" & Val(lbl_serial.Text) & "," & Val(txt_voucher_no.Text) & ", '" & QuoteHandler(cmb_Voucher.Text) & "','" & Format(dtp_Date.Value.Date, "MM\/dd\/yyyy") & "'," & Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",'" & QuoteHandler(txt_narration.Text) & "', " & Val(lbl_total.Text) & ",'" & QuoteHandler(cmb_currency.Text) & "'," & Conv_Rate & ")"
         Cmd = New OdbcCommand(SQL, Conn)
         Cmd.ExecuteNonQuery()
 

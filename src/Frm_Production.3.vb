@@ -319,12 +319,12 @@ L:      MsgBox(Err.Description, MsgBoxStyle.Critical, CStr(Err.Number))
             ' negative quantity and amount, so one voucher nets out in Stock_Record. The amount is
             ' multiplied by Conv_Rate but the rate is stored as entered: amount 100 at Conv_Rate 2
             ' stores 200, and if Conv_Rate is 0 every stored amount is 0.
-            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",'" & QuoteHandler(cmb_customer.Text) & "',#" & dtp_Date.Value.Date & "#,'" & QuoteHandler(Grid1.get_TextMatrix(i, 1)) & "','" & QuoteHandler(Grid1.get_TextMatrix(i, 2)) & "'," & Val(Grid1.get_TextMatrix(i, 3)) & "," & Val(Grid1.get_TextMatrix(i, 5)) & "," & Val(Grid1.get_TextMatrix(i, 6)) * Conv_Rate & ",'PRODUCTION')"
+            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",'" & QuoteHandler(cmb_customer.Text) & "',#" & Format(dtp_Date.Value.Date, "MM\/dd\/yyyy") & "#,'" & QuoteHandler(Grid1.get_TextMatrix(i, 1)) & "','" & QuoteHandler(Grid1.get_TextMatrix(i, 2)) & "'," & Val(Grid1.get_TextMatrix(i, 3)) & "," & Val(Grid1.get_TextMatrix(i, 5)) & "," & Val(Grid1.get_TextMatrix(i, 6)) * Conv_Rate & ",'PRODUCTION')"
             Cmd = New OdbcCommand(SQL, Conn)
             Cmd.ExecuteReader()
         Next
         For i As Integer = 1 To Grid2.Rows - 2
-            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",'" & QuoteHandler(cmb_customer.Text) & "',#" & dtp_Date.Value.Date & "#,'" & QuoteHandler(Grid2.get_TextMatrix(i, 1)) & "','" & QuoteHandler(Grid2.get_TextMatrix(i, 2)) & "'," & -Val(Grid2.get_TextMatrix(i, 3)) & "," & Val(Grid2.get_TextMatrix(i, 5)) & "," & -Val(Grid2.get_TextMatrix(i, 6)) * Conv_Rate & ",'PRODUCTION')"
+            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",'" & QuoteHandler(cmb_customer.Text) & "',#" & Format(dtp_Date.Value.Date, "MM\/dd\/yyyy") & "#,'" & QuoteHandler(Grid2.get_TextMatrix(i, 1)) & "','" & QuoteHandler(Grid2.get_TextMatrix(i, 2)) & "'," & -Val(Grid2.get_TextMatrix(i, 3)) & "," & Val(Grid2.get_TextMatrix(i, 5)) & "," & -Val(Grid2.get_TextMatrix(i, 6)) * Conv_Rate & ",'PRODUCTION')"
             Cmd = New OdbcCommand(SQL, Conn)
             Cmd.ExecuteReader()
         Next

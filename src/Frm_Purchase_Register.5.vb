@@ -15,7 +15,7 @@ Partial Public Class Frm_Purchase_Register
         For i As Integer = 1 To Grid1.Rows - 2
             ' Only the amount is multiplied by Conv_Rate; qty and rate are stored as they appear
             ' in the grid. With amount 100 and Conv_Rate 3, the stored amount is 300.
-            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",'" & QuoteHandler(cmb_store.Text) & "',#" & dtp_Date.Value.Date & "#,'" & QuoteHandler(Grid1.TextMatrix(i, 1)) & "','" & QuoteHandler(Grid1.TextMatrix(i, 2)) & "'," & Val(Grid1.TextMatrix(i, 3)) & "," & Val(Grid1.TextMatrix(i, 5)) & "," & Val(Grid1.TextMatrix(i, 6)) * Conv_Rate & ",'PURCHASE')"
+            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",'" & QuoteHandler(cmb_store.Text) & "',#" & Format(dtp_Date.Value.Date, "MM\/dd\/yyyy") & "#,'" & QuoteHandler(Grid1.TextMatrix(i, 1)) & "','" & QuoteHandler(Grid1.TextMatrix(i, 2)) & "'," & Val(Grid1.TextMatrix(i, 3)) & "," & Val(Grid1.TextMatrix(i, 5)) & "," & Val(Grid1.TextMatrix(i, 6)) * Conv_Rate & ",'PURCHASE')"
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
             Cmd.ExecuteNonQuery()
         Next

@@ -18,7 +18,7 @@ Partial Public Class Frm_Purchase_Return
         For ROW As Integer = 1 To Grid1.Rows - 2
             ' Quantity and amount are stored negated so the return reduces stock. For example, qty
             ' 3 and amount 150 at Conv_Rate 1 become Qty -3 and Amount -150.
-            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",'" & QuoteHandler(cmb_store.Text) & "',#" & dtp_Date.Value.Date & "#,'" & QuoteHandler(Grid1.TextMatrix(ROW, 1)) & "','" & QuoteHandler(Grid1.TextMatrix(ROW, 2)) & "'," & -Val(Grid1.TextMatrix(ROW, 3)) & "," & Val(Grid1.TextMatrix(ROW, 5)) & "," & -Val(Grid1.TextMatrix(ROW, 6)) * Conv_Rate & ",'PURCHASE RETURN')"
+            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",'" & QuoteHandler(cmb_store.Text) & "',#" & Format(dtp_Date.Value.Date, "MM\/dd\/yyyy") & "#,'" & QuoteHandler(Grid1.TextMatrix(ROW, 1)) & "','" & QuoteHandler(Grid1.TextMatrix(ROW, 2)) & "'," & -Val(Grid1.TextMatrix(ROW, 3)) & "," & Val(Grid1.TextMatrix(ROW, 5)) & "," & -Val(Grid1.TextMatrix(ROW, 6)) * Conv_Rate & ",'PURCHASE RETURN')"
             Cmd = New OdbcCommand(SQL, Conn)
             Cmd.ExecuteReader()
         Next

@@ -159,7 +159,7 @@ Partial Public Class Frm_Sales_Register
         ' Numbers and dates are built into the text, and the remaining fields use "?" markers. The
         ' ten parameters below must be added in the exact order of those markers: three customer
         ' fields, then Memo through currency. Shipping_Charge is always stored as 0.
-        SQL = "Insert into Sales_Master(S_no,Customer_Code,Customer_Name,Address,Voucher_Type,Voucher_no,Delivery_Date,Expiration_Date,Total_Qty,Total_Amount,Shipping_Charge,Grand_Total,Memo,Sale_Type,Store_name,Fontname,Forcol,Bakcol,[currency],Rate) values (" & Val(lbl_serial.Text) & ",?,?,?, " & Val(cmb_Voucher.Text) & "," & Val(txt_voucher_no.Text) & ",'" & dtp_Date.Value.Date & "','" & dtp_expiration_date.Value.Date & "'," & _
+        SQL = "Insert into Sales_Master(S_no,Customer_Code,Customer_Name,Address,Voucher_Type,Voucher_no,Delivery_Date,Expiration_Date,Total_Qty,Total_Amount,Shipping_Charge,Grand_Total,Memo,Sale_Type,Store_name,Fontname,Forcol,Bakcol,[currency],Rate) values (" & Val(lbl_serial.Text) & ",?,?,?, " & Val(cmb_Voucher.Text) & "," & Val(txt_voucher_no.Text) & ",'" & Format(dtp_Date.Value.Date, "MM\/dd\/yyyy") & "','" & Format(dtp_expiration_date.Value.Date, "MM\/dd\/yyyy") & "'," & _
         Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",0, " & Val(lbl_total.Text) & ",?,?,?,?,?,?,?," & Conv_Rate & ")"
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
         Cmd.Parameters.AddWithValue("@Customer_Code", cmb_customer.Text)

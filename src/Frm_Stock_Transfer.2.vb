@@ -426,7 +426,7 @@ Partial Public Class Frm_Stock_Transfer
         OpenConnection()
         ' The master row is written first, keyed by the serial in lbl_serial. Shipping_Charge is
         ' always stored as 0, and totals are taken from the labels as displayed.
-        SQL = "Insert into Stock_Transfer_Master(S_no,Trans_From,Trans_To,Address,Voucher_Type,Voucher_no,Delivery_Date,Expiration_Date,Total_Qty,Total_Amount,Shipping_Charge,Grand_Total,Memo,Sale_Type,Fontname,Forcol,Bakcol,[Currency],Rate) values (" & Val(lbl_serial.Text) & ",?,?,?,?," & Val(txt_voucher_no.Text) & ",'" & dtp_Date.Value.Date & "','" & dtp_expiration_date.Value.Date & "'," & Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",0, " & Val(lbl_total.Text) & ",?,?,?,?,?,?," & Conv_Rate & ")"
+        SQL = "Insert into Stock_Transfer_Master(S_no,Trans_From,Trans_To,Address,Voucher_Type,Voucher_no,Delivery_Date,Expiration_Date,Total_Qty,Total_Amount,Shipping_Charge,Grand_Total,Memo,Sale_Type,Fontname,Forcol,Bakcol,[Currency],Rate) values (" & Val(lbl_serial.Text) & ",?,?,?,?," & Val(txt_voucher_no.Text) & ",'" & Format(dtp_Date.Value.Date, "MM\/dd\/yyyy") & "','" & Format(dtp_expiration_date.Value.Date, "MM\/dd\/yyyy") & "'," & Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",0, " & Val(lbl_total.Text) & ",?,?,?,?,?,?," & Conv_Rate & ")"
         Cmd = New OdbcCommand(SQL, Conn)
         Cmd.Parameters.AddWithValue("@Trans_From", cmb_customer.Text)
         Cmd.Parameters.AddWithValue("@Trans_To", Trans_To.Text)

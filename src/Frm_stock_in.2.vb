@@ -384,7 +384,7 @@ Partial Public Class Frm_stock_in
         ' current before saving.
         SQL = "Insert into Stock_in_Master(S_no,Receive_From,Receive_To,Address,Voucher_Type,Voucher_no,Delivery_Date,Expiration_Date,Total_Qty,Total_Amount,Shipping_Charge,Grand_Total,Memo,Sale_Type,Fontname,Forcol,Bakcol,[Currency],Rate) " & _
         "values (" & Val(lbl_serial.Text) & ",'" & QuoteHandler(Me.cmb_customer.Text) & "','" & QuoteHandler(ComboBox1.Text) & "','" & QuoteHandler(Me.txt_Address.Text) & "', '" & QuoteHandler(Me.cmb_Voucher.Text) & "'," & _
-              Val(Me.txt_voucher_no.Text) & ",'" & dtp_Date.Value.Date & "','" & dtp_expiration_date.Value.Date & "'," & _
+              Val(Me.txt_voucher_no.Text) & ",'" & Format(dtp_Date.Value.Date, "MM\/dd\/yyyy") & "','" & Format(dtp_expiration_date.Value.Date, "MM\/dd\/yyyy") & "'," & _
               Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",0, " & Val(lbl_total.Text) & ",'" & QuoteHandler(txt_narration.Text) & "','" & QuoteHandler(Trim(cmb_Sale_Type.Text)) & "', '" & QuoteHandler(Image_Symbology) & "', '" & Symbol_Color & "', '" & Back_Color & "','" & QuoteHandler(Me.cmb_currency.Text) & "'," & Conv_Rate & ")"
 
         Cmd = New OdbcCommand(SQL, Conn)

@@ -158,7 +158,7 @@ Public Class Rpt_Purchase_Report
     OpenConnection()
     ' ODBC markers are positional: one "?" per checked vendor, bound in the same order as Codes.
     ' The dates are placed between # delimiters as date literals, not bound as parameters.
-    SQL = "Select a.Customer_Code,a.Delivery_date,a.Voucher_No,a.rate as crate,a.currency,a.Customer_name,a.Grand_total From " & Voucher_Table & "_Master as a  where a.Customer_Code in(" & Placeholders & ") and a.Delivery_date between #" & Date_From.Value.Date & "# and #" & Date_To.Value.Date & "#"
+    SQL = "Select a.Customer_Code,a.Delivery_date,a.Voucher_No,a.rate as crate,a.currency,a.Customer_name,a.Grand_total From " & Voucher_Table & "_Master as a  where a.Customer_Code in(" & Placeholders & ") and a.Delivery_date between #" & Format(Date_From.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(Date_To.Value.Date, "MM\/dd\/yyyy") & "#"
     Cmd = New OdbcCommand(SQL, Conn)
     For Each Code As String In Codes
       ' The ODBC provider ignores the parameter name, so every parameter can share the name. Only
