@@ -316,7 +316,7 @@ Partial Public Class Frm_Debit
             Case 2
                 ' Dates go in as #MM/dd/yyyy# literals, which the database must accept in that
                 ' form.
-                SQL = "Select A.*,B.* from Debit_Master as A,Debit_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM/dd/yyyy") & "#"
+                SQL = "Select A.*,B.* from Debit_Master as A,Debit_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM\/dd\/yyyy") & "#"
             Case 3
                 SQL = "Select A.*,B.* from Debit_Master As A,Debit_Details as B where A.S_no = B.S_no and A.Total_amount >= " & Val(txt_amt_from.Text) & " and A.Total_amount <= " & Val(txt_amt_to.Text) & ""
         End Select

@@ -582,7 +582,7 @@ L0:
             Case 2
                 ' Dates are written month first between # delimiters; BETWEEN includes both end
                 ' dates.
-                SQL = "Select A.*,B.* from Payment_Voucher_Master as A,Payment_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM/dd/yyyy") & "#"
+                SQL = "Select A.*,B.* from Payment_Voucher_Master as A,Payment_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM\/dd\/yyyy") & "#"
             Case 3
                 ' Both bounds are inclusive and compare Total_Amount, the credit total. An empty
                 ' box reads as 0.

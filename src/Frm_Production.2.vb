@@ -221,10 +221,10 @@ Partial Public Class Frm_Production
                 SQL = "select a.*,b.* from Production_Master as a,Production_Details as b where a.S_no =b.s_no and a.voucher_no = " & Val(Rpt_voucher.Text) & ""
             Case 2
                 ' Dates use #MM/dd/yyyy# literals. BETWEEN includes both end dates.
-                SQL = "Select A.*,B.* from Production_Master as A,Production_Details as B where A.S_No = b.S_No and A.Dated between #" & Format(dtp1.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM/dd/yyyy") & "#"
+                SQL = "Select A.*,B.* from Production_Master as A,Production_Details as B where A.S_No = b.S_No and A.Dated between #" & Format(dtp1.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM\/dd\/yyyy") & "#"
             Case 3
                 ' DateTimePicker4 is the start date and DateTimePicker3 the end date.
-                SQL = "Select A.*,B.* from Production_Master as A,Production_Details as B where A.S_No = b.S_No and B.Item_Code = '" & QuoteHandler(TextBox1.Text) & "' and A.Dated between #" & Format(DateTimePicker4.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM/dd/yyyy") & "# "
+                SQL = "Select A.*,B.* from Production_Master as A,Production_Details as B where A.S_No = b.S_No and B.Item_Code = '" & QuoteHandler(TextBox1.Text) & "' and A.Dated between #" & Format(DateTimePicker4.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM\/dd\/yyyy") & "# "
             Case 4
                 ' Matches Store_Name, where the account is saved, against the text typed into the account box.
                 SQL = "Select A.*,B.* from Production_Master as A,Production_Details As B where A.s_no = B.S_no and A.Store_Name = '" & QuoteHandler(TextBox2.Text) & "'"

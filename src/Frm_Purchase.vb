@@ -51,10 +51,10 @@ Partial Public Class Frm_Purchase
                 ' Dates are written as #MM/dd/yyyy# literals with a fixed format, so the query
                 ' text does not depend on the regional date settings. BETWEEN includes both end
                 ' dates.
-                SQL = "Select A.*,B.* from Purchase_Order_Master as A,Purchase_Order_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM/dd/yyyy") & "#"
+                SQL = "Select A.*,B.* from Purchase_Order_Master as A,Purchase_Order_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM\/dd\/yyyy") & "#"
             Case 3
                 ' DateTimePicker4 is the start of the range and DateTimePicker3 is the end.
-                SQL = "Select A.*,B.* from Purchase_Order_Master as A,Purchase_Order_Details as B where A.S_No = b.S_No and B.Item_Code = '" & QuoteHandler(Trim(TextBox1.Text)) & "' and A.Delivery_Date between #" & Format(DateTimePicker4.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM/dd/yyyy") & "# "
+                SQL = "Select A.*,B.* from Purchase_Order_Master as A,Purchase_Order_Details as B where A.S_No = b.S_No and B.Item_Code = '" & QuoteHandler(Trim(TextBox1.Text)) & "' and A.Delivery_Date between #" & Format(DateTimePicker4.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM\/dd\/yyyy") & "# "
             Case 4
                 SQL = "Select A.*,B.* from Purchase_Order_Master as A,Purchase_Order_Details As B where A.s_no = B.S_no and Customer_Code = '" & QuoteHandler(Trim(TextBox2.Text)) & "'"
             Case 5

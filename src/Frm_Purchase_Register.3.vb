@@ -202,10 +202,10 @@ Partial Public Class Frm_Purchase_Register
             Case 2
                 ' Dates are written month first inside # delimiters, and BETWEEN includes both end
                 ' dates.
-                SQL = "Select A.*,B.* from Purchase_Master as A,Purchase_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM/dd/yyyy") & "#"
+                SQL = "Select A.*,B.* from Purchase_Master as A,Purchase_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM\/dd\/yyyy") & "#"
             Case 3
                 ' The item search runs from DateTimePicker4 to DateTimePicker3, in that order.
-                SQL = "Select A.*,B.* from Purchase_Master as A,Purchase_Details as B where A.S_No = b.S_No and B.Item_Code = '" & QuoteHandler(Trim(TextBox1.Text)) & "' and A.Delivery_Date between #" & Format(DateTimePicker4.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM/dd/yyyy") & "# "
+                SQL = "Select A.*,B.* from Purchase_Master as A,Purchase_Details as B where A.S_No = b.S_No and B.Item_Code = '" & QuoteHandler(Trim(TextBox1.Text)) & "' and A.Delivery_Date between #" & Format(DateTimePicker4.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM\/dd\/yyyy") & "# "
             Case 4
                 SQL = "Select A.*,B.* from Purchase_Master as A,Purchase_Details As B where A.s_no = B.S_no and Customer_Code = '" & QuoteHandler(Trim(TextBox2.Text)) & "'"
             Case 5

@@ -200,10 +200,10 @@ Partial Public Class Frm_Purchase_Return
             Case 2
                 ' The # delimiters with MM/dd/yyyy make an Access-style date literal. Both ends of
                 ' BETWEEN are inclusive.
-                SQL = "Select A.*,B.* from Purchase_Return_Master as A,Purchase_Return_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM/dd/yyyy") & "#"
+                SQL = "Select A.*,B.* from Purchase_Return_Master as A,Purchase_Return_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM\/dd\/yyyy") & "#"
             Case 3
                 ' DateTimePicker4 is the start date and DateTimePicker3 the end date.
-                SQL = "Select A.*,B.* from Purchase_Return_Master as A,Purchase_Return_Details as B where A.S_No = b.S_No and B.Item_Code = '" & QuoteHandler(Trim(TextBox1.Text)) & "' and A.Delivery_Date between #" & Format(DateTimePicker4.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM/dd/yyyy") & "# "
+                SQL = "Select A.*,B.* from Purchase_Return_Master as A,Purchase_Return_Details as B where A.S_No = b.S_No and B.Item_Code = '" & QuoteHandler(Trim(TextBox1.Text)) & "' and A.Delivery_Date between #" & Format(DateTimePicker4.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM\/dd\/yyyy") & "# "
             Case 4
                 SQL = "Select A.*,B.* from Purchase_Return_Master as A,Purchase_Return_Details As B where A.s_no = B.S_no and Customer_Code = '" & QuoteHandler(Trim(TextBox2.Text)) & "'"
             Case 5

@@ -263,11 +263,11 @@ Partial Public Class Frm_Sales
             Case 2  'datewise
                 ' Date literals are written month first between # signs, whatever the Windows date
                 ' format is.
-                SQL = "Select A.*,B.* from Sale_Order_Master as A,Sale_Order_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM/dd/yyyy") & "#"
+                SQL = "Select A.*,B.* from Sale_Order_Master as A,Sale_Order_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM\/dd\/yyyy") & "#"
 
             Case 3 'item_code
 
-                SQL = "Select A.*,B.* from Sale_Order_Master as A,Sale_Order_Details as B where A.S_No = b.S_No and B.Item_Code = '" & QuoteHandler(Trim(TextBox1.Text)) & "' and A.Delivery_Date between #" & Format(DateTimePicker4.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM/dd/yyyy") & "# "
+                SQL = "Select A.*,B.* from Sale_Order_Master as A,Sale_Order_Details as B where A.S_No = b.S_No and B.Item_Code = '" & QuoteHandler(Trim(TextBox1.Text)) & "' and A.Delivery_Date between #" & Format(DateTimePicker4.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM\/dd\/yyyy") & "# "
 
             Case 4 'customer_code
                 SQL = "Select A.*,B.* from Sale_Order_Master as A,Sale_Order_Details As B where A.s_no = B.S_no and Customer_Code = '" & QuoteHandler(Trim(TextBox2.Text)) & "'"

@@ -202,11 +202,11 @@ Partial Public Class Frm_Sales_Return
             Case 2
                 ' Filter 2: Delivery_Date range. Dates go inside # delimiters in month/day/year
                 ' order, and BETWEEN includes both ends.
-                SQL = "Select A.*,B.* from Sales_Return_master as A,Sales_Return_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM/dd/yyyy") & "#"
+                SQL = "Select A.*,B.* from Sales_Return_master as A,Sales_Return_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM\/dd\/yyyy") & "#"
             Case 3
                 ' Filter 3: one item code within a date range. DateTimePicker4 is the start and
                 ' DateTimePicker3 the end.
-                SQL = "Select A.*,B.* from Sales_Return_master as A,Sales_Return_Details as B where A.S_No = b.S_No and B.Item_Code = '" & QuoteHandler(Trim(TextBox1.Text)) & "' and A.Delivery_Date between #" & Format(DateTimePicker4.Value.Date, "MM/dd/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM/dd/yyyy") & "# "
+                SQL = "Select A.*,B.* from Sales_Return_master as A,Sales_Return_Details as B where A.S_No = b.S_No and B.Item_Code = '" & QuoteHandler(Trim(TextBox1.Text)) & "' and A.Delivery_Date between #" & Format(DateTimePicker4.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DateTimePicker3.Value.Date, "MM\/dd\/yyyy") & "# "
             Case 4
                 SQL = "Select A.*,B.* from Sales_Return_master as A,Sales_Return_Details As B where A.s_no = B.S_no and Customer_Code = '" & QuoteHandler(Trim(TextBox2.Text)) & "'"
             Case 5

@@ -1090,7 +1090,7 @@ ErrorHandle:
         OpenConnection()
         Dim strsql As String
         SummerySaving123 = False
-        strsql = "INSERT INTO SUMMERY_Saving(S_No,ID,Dated,Account_No,Account_Name,Voucher_No,Sale_Type,Account_Head,Transaction_Type,Debit,Credit,Narration,Super_Group) " & " VALUES (" & str_S_no & "," & strID & ",#" & Format(strVDate, "MM/dd/yyyy") & "#,'" & QuoteHandler(strAccount_No) & "','" & QuoteHandler(strAccountName) & "','" & QuoteHandler(Voucher_No) & "','" & QuoteHandler(Str_Sale_Type) & "','" & QuoteHandler(Str_Account_Head) & "','" & QuoteHandler(strTransType) & "',    " & dblDebit & "," & DblCredit & ",  '" & QuoteHandler(Str_Narration) & "','" & QuoteHandler(Str_Super_Group) & "')"
+        strsql = "INSERT INTO SUMMERY_Saving(S_No,ID,Dated,Account_No,Account_Name,Voucher_No,Sale_Type,Account_Head,Transaction_Type,Debit,Credit,Narration,Super_Group) " & " VALUES (" & str_S_no & "," & strID & ",#" & Format(strVDate, "MM\/dd\/yyyy") & "#,'" & QuoteHandler(strAccount_No) & "','" & QuoteHandler(strAccountName) & "','" & QuoteHandler(Voucher_No) & "','" & QuoteHandler(Str_Sale_Type) & "','" & QuoteHandler(Str_Account_Head) & "','" & QuoteHandler(strTransType) & "',    " & dblDebit & "," & DblCredit & ",  '" & QuoteHandler(Str_Narration) & "','" & QuoteHandler(Str_Super_Group) & "')"
         Cmd = New OdbcCommand(strsql, Conn)
         Cmd.ExecuteReader()
         SummerySaving123 = True
