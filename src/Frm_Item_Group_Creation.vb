@@ -92,6 +92,7 @@ L0:
     End Sub
     Private Sub Cmd_Add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Add.Click
         Call Clear_all()
+        lbl_serial.Text = ""
         Call button_setting(1)
         GroupBox1.Enabled = True
         Adding = True
