@@ -175,6 +175,7 @@ ErrHandler:
             SQL = "insert into Account_Group_Master(S_no,Group_name,Account_Type,Comments,Primary,UNDER,Superid) values (" & SNo & " ,'" & QuoteHandler(Trim(txt_groupname.Text)) & "','" & QuoteHandler(Trim(txt_accounttype.Text)) & "','" & QuoteHandler(txt_comments.Text) & "','" & QuoteHandler(Var_Primary) & "'," & Val(Var_Under) & "," & Val(Primary_super_ID) & ")"
             Cmd = New OdbcCommand(SQL, Conn)
             Cmd.ExecuteReader()
+            LBl_Serial.Text = SNo
         Else
             If User_Rights(3) = False Then Exit Sub
             ' The update is keyed on the serial in LBl_Serial, which show_Records fills.
