@@ -152,7 +152,9 @@ Public Class MastersTests
             f.txt_accountgroup.Text = "Purchase" : f.txt_Customer_name.Text = "Acme" : f.txt_customer_id.Text = "V1" : f.txt_balance.Text = "500" : f.chk_status.Checked = True
             Click(f.Cmd_Save)
             Click(f.Cmd_Add)
-            f.txt_accountgroup.Text = "Purchase" : f.txt_Customer_name.Text = "Brill" : f.txt_customer_id.Text = "V2"
+            f.txt_accountgroup.Text = "Purchase" : f.txt_Customer_name.Text = "Brill" : f.txt_customer_id.Text = "V2" : f.txt_email.Text = "sales@brill"
+            Click(f.Cmd_Save)
+            f.txt_email.Text = "sales@brill.com"
             Click(f.Cmd_Save)
             Click(f.Cmd_Add)
             f.txt_accountgroup.Text = "Purchase" : f.txt_Customer_name.Text = "Crest" : f.txt_customer_id.Text = "V1"
@@ -169,7 +171,7 @@ Public Class MastersTests
             Click(f.Cmd_delete)
             Click(f.Button3)
             Dim printed = Print(u, f.Button1, 2)
-            Assert.Equal({"Account Number already exist.", "Are you sure want to Delete ?"}, u.Messages)
+            Assert.Equal({"Your email address does not have an . sign.", "Account Number already exist.", "Are you sure want to Delete ?"}, u.Messages)
             Assert.Equal({"Acme Traders"}, printed)
             u.Reply("Yes")
             EscapeTwice(f)
@@ -365,6 +367,8 @@ Public Class MastersTests
             Click(f.Cmd_Add)
             f.txt_currency_name.Text = "Rupiah" : f.txt_currency_symbol.Text = "Rs."
             Click(f.Cmd_Save)
+            f.txt_currency_name.Text = "Euro" : f.txt_currency_symbol.Text = "EUR"
+            Click(f.Cmd_Save)
             Click(f.Cmd_Cancel)
             Click(f.Button3)
             Pick(f.Grid1, 2)
@@ -376,7 +380,7 @@ Public Class MastersTests
             Click(f.Cmd_delete)
             Click(f.Button3)
             Dim printed = Print(u, f.Button2)
-            Assert.Equal({"Currency already exist.", "Are you want to Delete ?"}, u.Messages)
+            Assert.Equal({"Currency already exist.", "Currency already exist.", "Are you want to Delete ?"}, u.Messages)
             Assert.Equal({"Rupee", "Dollar"}, printed)
             EscapeTwice(f)
         End Using
@@ -437,9 +441,14 @@ Public Class MastersTests
             Pick(f.Grid1, 2)
             u.Reply("Yes")
             Click(f.Cmd_delete)
+            Click(f.Cmd_Add)
+            f.txt_Bill_Sundry.Text = "Octroi" : f.txt_nature.Text = "Others" : f.txt_Amount_type.Text = "Fix Amount"
+            Click(f.Cmd_Save)
+            u.Reply("Yes")
+            Click(f.Cmd_delete)
             Click(f.Button1)
             Dim printed = Print(u, f.Button2)
-            Assert.Equal({"Bill Sundry already exist.", "Are you want to Delete ?"}, u.Messages)
+            Assert.Equal({"Bill Sundry already exist.", "Are you want to Delete ?", "Are you want to Delete ?"}, u.Messages)
             Assert.Equal({"VAT"}, printed)
             EscapeTwice(f)
         End Using

@@ -248,6 +248,14 @@ Public Class StockTests
             Assert.Equal({"Stock of Item P1 going on Negative." & vbCr & "Would you like to Continue?"}, u.Messages)
         End Using
         Assert.Equal(0, CInt(Scalar("select count(*) from Stock_Transfer_Master")) + CInt(Scalar("select count(*) from Stock_Record")))
+        ' With 2 in stock, a quantity of 2.5 is still more than the store holds.
+        Exec("insert into Stock_Record(S_No,Store_Name,Item_Code,Qty,""Transaction"") values (1,'Main','P1',2,'STOCK IN')")
+        SetQty(f, "Grid1", 1, "2.5")
+        Using u As New User("No")
+            Click(f, "Cmd_Save")
+            Assert.Equal({"Stock of Item P1 going on Negative." & vbCr & "Would you like to Continue?"}, u.Messages)
+        End Using
+        Assert.Equal(0, CInt(Scalar("select count(*) from Stock_Transfer_Master")))
         f.Close()
     End Sub
 
