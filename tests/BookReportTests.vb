@@ -3,7 +3,7 @@ Imports AxMSFlexGridLib
 Imports Financial_Accounting.My.MyProject
 
 ''' <summary>
-''' Issue 11: the books, account statement, trial balance, balance sheet, note, production and sale
+''' The books, account statement, trial balance, balance sheet, note, production and sale
 ''' reports, each opened from its menu item (or toolbar button) over vouchers entered through their
 ''' forms on accounts made in Account Creation: some dated the first day of the financial year,
 ''' outside the range shown, the others the day after, inside it. Show lists them; Print hands the

@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' The Access databases (issue 3): the program's own SQL through OpenConnection and the driver
+''' The Access databases: the program's own SQL through OpenConnection and the driver
 ''' stand-in, on SQLite files made from the shipped schema.
 ''' </summary>
 Public Class DataTests

@@ -3,7 +3,7 @@ Imports AxMSFlexGridLib
 Imports Financial_Accounting.My.MyProject
 
 ''' <summary>
-''' Issue 8: purchase order (Frm_Purchase), purchase invoice (Frm_Purchase_Register) and purchase
+''' Purchase order (Frm_Purchase), purchase invoice (Frm_Purchase_Register) and purchase
 ''' return (Frm_Purchase_Return), opened from their menu items and worked as a user works them: the
 ''' vendor from its list, items through the pick-list by code or name with the quantity typed over
 ''' the cell, bill sundries in Grid2, the form's buttons and search panels.

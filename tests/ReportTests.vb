@@ -3,7 +3,7 @@ Imports AxMSFlexGridLib
 Imports Financial_Accounting.My.MyProject
 
 ''' <summary>
-''' Issue 10: the Reports menu's profit and loss (with its drill-down and the closing stock), stock
+''' The Reports menu's profit and loss (with its drill-down and the closing stock), stock
 ''' report and purchase report, and the print preview they hand their rows to. The figures come
 ''' from a sale and a purchase entered through their forms inside the range and one of each
 ''' outside it.

@@ -3,7 +3,7 @@ Imports AxMSFlexGridLib
 Imports Financial_Accounting.My.MyProject
 
 ''' <summary>
-''' Issue 7: sale order (Frm_Sales), sale invoice (Frm_Sales_Register) and sale return
+''' Sale order (Frm_Sales), sale invoice (Frm_Sales_Register) and sale return
 ''' (Frm_Sales_Return) on a company of the test's own, entered as a user enters them: the party from
 ''' its list, an item through the pick-list with its quantity typed over the cell, an item by its
 ''' barcode, a bill sundry in Grid2; then found, loaded, changed, printed and deleted.

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports Financial_Accounting.My.MyProject
 
 ''' <summary>
-''' Settings and Help (issue 12), logged in as the administrator on a company of the test's own.
+''' Settings and Help, logged in as the administrator on a company of the test's own.
 ''' </summary>
 Public Class SettingsTests
     Implements IDisposable

@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' The start (issue 4): behind the trial dialog, the welcome screen's jobs and the Company menu.
+''' The start: behind the trial dialog, the welcome screen's jobs and the Company menu.
 ''' </summary>
 Public Class StartTests
     Implements IDisposable

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports AxMSFlexGridLib
 
 ''' <summary>
-''' Issue 9: stock transfer, material in and production, entered as a user enters them: items
+''' Stock transfer, material in and production, entered as a user enters them: items
 ''' through the pick-list or the barcode box, quantities through txt_grid, the Edit panel's searches.
 ''' </summary>
 Public Class StockTests

@@ -3,7 +3,7 @@ Imports AxMSFlexGridLib
 Imports Financial_Accounting.My.MyProject
 
 ''' <summary>
-''' Issue 6: the payment, receipt, journal, debit note and credit note vouchers, entered as a user
+''' The payment, receipt, journal, debit note and credit note vouchers, entered as a user
 ''' enters them: Grid1 through cmb_nature, the account pick-list and the amount editor.
 ''' </summary>
 Public Class VoucherTests
