@@ -96,14 +96,14 @@ Partial Public Class Frm_Bank
     Dim Filter As Integer
     Dim Conv_Rate As Double
 
-    Private Sub Frm_Sales_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub Frm_Bank_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Call OpenConnection()
         SQL = "Select * from Tax_Type where Tax_Type <> 'Purchase'"
         Cmd = New OdbcCommand(SQL, Conn)
         Reader = Cmd.ExecuteReader
 
     End Sub
-    Private Sub Frm_Sales_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Frm_Bank_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Escape closes the lookup list and returns focus to the entry group.
         If e.KeyCode = 27 Then
 
@@ -118,7 +118,7 @@ Partial Public Class Frm_Bank
 
         End If
     End Sub
-    Private Sub Frm_Sales_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_Bank_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Adding = True
         dtp_Date.Value = Get_Todays_date()
 

@@ -97,7 +97,7 @@ Partial Public Class Frm_Cash_voucher3
     Dim Filter As Integer
     Dim Conv_Rate As Double
 
-    Private Sub Frm_Sales_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub Frm_Cash_voucher3_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         OpenConnection()
         SQL = "Select * from Tax_Type where Tax_Type <> 'Purchase'"
         Cmd = New OdbcCommand(SQL, Conn)
@@ -105,7 +105,7 @@ Partial Public Class Frm_Cash_voucher3
 
     End Sub
 
-    Private Sub Frm_Sales_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Frm_Cash_voucher3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         ' Escape (key 27) closes the pick list if it is open; other keys are ignored here.
         If e.KeyCode = 27 Then
@@ -122,7 +122,7 @@ Partial Public Class Frm_Cash_voucher3
 
     End Sub
 
-    Private Sub Frm_Sales_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_Cash_voucher3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Adding = True
         dtp_Date.Value = Get_Todays_date()

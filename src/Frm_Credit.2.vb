@@ -3,14 +3,14 @@ Imports AxMSFlexGridLib.AxMSFlexGrid
 Partial Public Class Frm_Credit
     Inherits System.Windows.Forms.Form
 
-    Private Sub Frm_Sales_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub Frm_Credit_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Call OpenConnection()
         SQL = "Select * from Tax_Type where Tax_Type <> 'Purchase'"
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
         Reader = Cmd.ExecuteReader
     End Sub
 
-    Private Sub Frm_Sales_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Frm_Credit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If Frm_list.Visible = True Then
                 Frm_list.Visible = False
@@ -21,7 +21,7 @@ Partial Public Class Frm_Credit
         End If
     End Sub
 
-    Private Sub Frm_Sales_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_Credit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The form opens in add mode, matching button state 1.
         Adding = True
         dtp_Date.Value = Get_Todays_date()

@@ -106,7 +106,7 @@ Partial Public Class Frm_Debit
     ''' <summary>
     ''' This runs every time the form regains focus, not only the first time.
     ''' </summary>
-    Private Sub Frm_Sales_Activated(ByVal sender As Object, _
+    Private Sub Frm_Debit_Activated(ByVal sender As Object, _
             ByVal e As System.EventArgs) Handles Me.Activated
 
         OpenConnection()
@@ -122,7 +122,7 @@ Partial Public Class Frm_Debit
 #End Region
 
 #Region "Form key Down"
-    Private Sub Frm_Sales_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Frm_Debit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.Escape Then
 
@@ -144,7 +144,7 @@ Partial Public Class Frm_Debit
 
 #Region "Form Load"
 
-    Private Sub Frm_Sales_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_Debit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         ' The form opens in new-voucher mode, matching button state 1.

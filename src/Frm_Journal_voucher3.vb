@@ -103,7 +103,7 @@ Partial Public Class Frm_Journal_voucher3
     Dim Filter As Integer
     Dim Conv_Rate As Double
 
-    Private Sub Frm_Sales_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
+    Private Sub Frm_Journal_voucher3_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
 
         OpenConnection()
         SQL = "Select * from Tax_Type where Tax_Type <> 'Purchase'"
@@ -112,7 +112,7 @@ Partial Public Class Frm_Journal_voucher3
 
     End Sub
 
-    Private Sub Frm_Sales_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub Frm_Journal_voucher3_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.Escape Then
             ' Escape only closes the lookup list when it is showing. Otherwise the key is ignored
@@ -127,7 +127,7 @@ Partial Public Class Frm_Journal_voucher3
 
     End Sub
 
-    Private Sub Frm_Sales_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub Frm_Journal_voucher3_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         Adding = True
         dtp_Date.Value = Get_Todays_date()

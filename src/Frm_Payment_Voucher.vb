@@ -27,7 +27,7 @@ Public Class Frm_Payment_Voucher
 
 #Region " Form Activate,KeyDown,Load "
     '****************** Start Form Activate *******************
-    Private Sub Frm_Sales_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub Frm_Payment_Voucher_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         OpenConnection()
         SQL = "Select * from Tax_Type where Tax_Type <> 'Purchase'"
         Cmd = New OdbcCommand(SQL, Conn)
@@ -35,7 +35,7 @@ Public Class Frm_Payment_Voucher
     End Sub
     '****************** End Form Activate *********************
     '****************** Start From Load ***********************
-    Private Sub Frm_Sales_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Frm_Payment_Voucher_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' KeyPreview is on, so Escape reaches the form even while the search box or list has
             ' focus, and closes the account list.
@@ -45,7 +45,7 @@ Public Class Frm_Payment_Voucher
             End If
         End If
     End Sub
-    Private Sub Frm_Sales_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub Frm_Payment_Voucher_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The form opens ready for a new voucher.
         Adding = True
         dtp_Date.Value = Get_Todays_date()

@@ -41,7 +41,7 @@ Partial Public Class Frm_Purchase_Register
     ''' This runs on every activation, not once, so the tax-type list is cleared first to keep
     ''' entries from piling up.
     ''' </summary>
-    Private Sub Frm_Sales_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub Frm_Purchase_Register_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         OpenConnection()
 
         SQL = "Select * from Tax_Type where Tax_Type = 'Purchase'"
@@ -59,7 +59,7 @@ Partial Public Class Frm_Purchase_Register
         cmb_Sale_Type.Text = Sale_Type_Text
     End Sub
 
-    Private Sub Frm_Sales_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Frm_Purchase_Register_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape only closes the list panel when it is showing, then returns focus to the
             ' header group.
@@ -70,7 +70,7 @@ Partial Public Class Frm_Purchase_Register
         End If
     End Sub
 
-    Private Sub Frm_Sales_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_Purchase_Register_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         dtp_Date.Value = Get_Todays_date()
         dtp_expiration_date.Value = Get_Todays_date()
         Adding = True

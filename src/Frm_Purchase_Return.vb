@@ -30,7 +30,7 @@ Partial Public Class Frm_Purchase_Return
     ''' This runs on every activation, not only the first. Clearing the items first keeps the
     ''' purchase tax names from being added again each time.
     ''' </summary>
-    Private Sub Frm_Sales_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub Frm_Purchase_Return_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         OpenConnection()
         SQL = "Select * from Tax_Type where Tax_Type = 'Purchase'"
         Cmd = New OdbcCommand(SQL, Conn)
@@ -47,7 +47,7 @@ Partial Public Class Frm_Purchase_Return
     ''' <summary>
     ''' Escape closes the list panel and returns focus to GroupBox1. Other keys are ignored here.
     ''' </summary>
-    Private Sub Frm_Sales_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Frm_Purchase_Return_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If Frm_list.Visible = True Then
                 Frm_list.Visible = False
@@ -58,7 +58,7 @@ Partial Public Class Frm_Purchase_Return
 
         End If
     End Sub
-    Private Sub Frm_Sales_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_Purchase_Return_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Both dates start at today's date from Get_Todays_date.
         dtp_Date.Value = Get_Todays_date()

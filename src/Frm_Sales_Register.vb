@@ -38,7 +38,7 @@ Partial Public Class Frm_Sales_Register
     ''' Activated fires every time the form regains focus, so both lists are rebuilt each time.
     ''' Clearing first keeps entries from piling up.
     ''' </summary>
-    Private Sub Frm_Sales_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub Frm_Sales_Register_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         OpenConnection()
         SQL = "Select * from Tax_Type where Tax_Type <> 'Purchase'"
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
@@ -74,7 +74,7 @@ Partial Public Class Frm_Sales_Register
 
     End Sub
   
-    Private Sub Frm_Sales_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Frm_Sales_Register_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If (e.KeyCode = Keys.Escape) Then
 
             ' Escape only acts while the list panel is open. Otherwise the key is ignored here.
@@ -87,7 +87,7 @@ Partial Public Class Frm_Sales_Register
         End If
     End Sub
 
-    Private Sub Frm_Sales_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_Sales_Register_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         Grid_Setting()

@@ -31,7 +31,7 @@ Partial Public Class Frm_Sales_Return
     ''' This runs every time the form gets focus, not only once. The list is cleared first so sale
     ''' types are not added again, and every tax type except 'Purchase' is offered.
     ''' </summary>
-    Private Sub Frm_Sales_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub Frm_Sales_Return_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Call OpenConnection()
         SQL = "Select * from Tax_Type where Tax_Type <> 'Purchase'"
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
@@ -45,7 +45,7 @@ Partial Public Class Frm_Sales_Return
     End Sub
 
 
-    Private Sub Frm_Sales_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Frm_Sales_Return_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape closes only the list box and returns focus to the entry group. It does
             ' nothing else.
@@ -58,7 +58,7 @@ Partial Public Class Frm_Sales_Return
         End If
     End Sub
 
-    Private Sub Frm_Sales_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_Sales_Return_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' An empty Show_Status opens the form in new-entry mode.
         If Show_Status = "" Then
             Adding = True

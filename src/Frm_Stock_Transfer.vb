@@ -21,7 +21,7 @@ Partial Public Class Frm_Stock_Transfer
     ''' Tax types are reloaded each time the form is activated. Clearing first stops the list from
     ''' growing.
     ''' </summary>
-    Private Sub Frm_Sales_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
+    Private Sub Frm_Stock_Transfer_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
         OpenConnection()
         SQL = "Select * from Tax_Type where Tax_Type <> 'Purchase'"
         Cmd = New OdbcCommand(SQL, Conn)
@@ -37,7 +37,7 @@ Partial Public Class Frm_Stock_Transfer
     ''' <summary>
     ''' Escape only closes the list when it is open; it does nothing otherwise.
     ''' </summary>
-    Private Sub Frm_Sales_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub Frm_Stock_Transfer_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If Frm_list.Visible = True Then
                 Frm_list.Visible = False
@@ -48,7 +48,7 @@ Partial Public Class Frm_Stock_Transfer
         End If
     End Sub
 
-    Private Sub Frm_Sales_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_Stock_Transfer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Adding = True
         dtp_Date.Value = Get_Todays_date()
         dtp_expiration_date.Value = Get_Todays_date()

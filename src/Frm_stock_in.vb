@@ -18,7 +18,7 @@ Partial Public Class Frm_stock_in
     Friend WithEvents Button12 As System.Windows.Forms.Button
     Friend WithEvents Button13 As System.Windows.Forms.Button
 
-    Private Sub Frm_Sales_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub Frm_stock_in_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 
         OpenConnection()
 
@@ -36,7 +36,7 @@ Partial Public Class Frm_stock_in
 
     End Sub
 
-    Private Sub Frm_Sales_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Frm_stock_in_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.Escape Then
 
@@ -55,7 +55,7 @@ Partial Public Class Frm_stock_in
     End Sub
 
 
-    Private Sub Frm_Sales_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_stock_in_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Adding = True
 
