@@ -306,7 +306,7 @@ Partial Public Class Frm_Cash_voucher3
         ' hashes, not quotes.
         SQL = "Insert into Cash_Master(S_no,Voucher_no,Voucher_Type,Delivery_Date,Total_Qty,Total_Amount,Narration,GTotal,[Currency],Rate) values (" & _
         Val(lbl_serial.Text) & ",'" & QuoteHandler(txt_voucher_no.Text) & "', '" & QuoteHandler(cmb_Voucher.Text) & _
-        "',#" & dtp_Date.Value.Date.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#," & Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",'" & QuoteHandler(txt_narration.Text) & "', " & Val(lbl_total.Text) & ",'" & QuoteHandler(cmb_currency.Text) & "'," & Conv_Rate & ")"
+        "',#" & Format(dtp_Date.Value.Date, "MM\/dd\/yyyy") & "#," & Val(lbl_qty.Text) & "," & Val(lbl_amount.Text) & ",'" & QuoteHandler(txt_narration.Text) & "', " & Val(lbl_total.Text) & ",'" & QuoteHandler(cmb_currency.Text) & "'," & Conv_Rate & ")"
         Cmd = New OdbcCommand(SQL, Conn)
         Cmd.ExecuteNonQuery()
         ' The upper bound is Rows - 2 so the trailing blank entry row is never saved.
@@ -330,7 +330,7 @@ Partial Public Class Frm_Cash_voucher3
                 ' line of a voucher.
                 SQL = "select a.*,b.* from Cash_Master as a,Cash_Details as b where a.S_no =b.s_no and a.voucher_no = " & Val(Rpt_voucher.Text) & ""
             Case 2
-                SQL = "Select A.*,B.* from Cash_Master as A,Cash_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & dtp1.Value.Date.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & DTP2.Value.Date.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
+                SQL = "Select A.*,B.* from Cash_Master as A,Cash_Details as B where A.S_No = b.S_No and A.Delivery_Date between #" & Format(dtp1.Value.Date, "MM\/dd\/yyyy") & "# and #" & Format(DTP2.Value.Date, "MM\/dd\/yyyy") & "#"
             Case 3
                 SQL = "Select A.*,B.* from Cash_Master As A,Cash_Details as B where A.S_no = B.S_no and A.Total_amount >= " & Val(txt_amt_from.Text) & " and A.Total_amount <= " & Val(txt_amt_to.Text) & ""
         End Select

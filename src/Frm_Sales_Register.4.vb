@@ -340,7 +340,7 @@ ErrHand:
         For I = 1 To Grid1.Rows - 2
             ' Qty and Amount are negated to record goods going out. Only Amount is converted with
             ' Conv_Rate. For example, 3 units worth 150 at rate 2 store -3 and -300.
-            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",'" & QuoteHandler(cmb_store.Text) & "',#" & dtp_Date.Value.Date.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#,'" & QuoteHandler(Grid1.get_TextMatrix(I, 1)) & "','" & QuoteHandler(Grid1.get_TextMatrix(I, 2)) & "'," & -Val(Grid1.get_TextMatrix(I, 3)) & "," & Val(Grid1.get_TextMatrix(I, 5)) & "," & -Val(Grid1.get_TextMatrix(I, 6)) * Conv_Rate & ",'SALE')"
+            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",'" & QuoteHandler(cmb_store.Text) & "',#" & Format(dtp_Date.Value.Date, "MM\/dd\/yyyy") & "#,'" & QuoteHandler(Grid1.get_TextMatrix(I, 1)) & "','" & QuoteHandler(Grid1.get_TextMatrix(I, 2)) & "'," & -Val(Grid1.get_TextMatrix(I, 3)) & "," & Val(Grid1.get_TextMatrix(I, 5)) & "," & -Val(Grid1.get_TextMatrix(I, 6)) * Conv_Rate & ",'SALE')"
             Cmd = New OdbcCommand(SQL, Conn)
             Cmd.ExecuteReader()
         Next

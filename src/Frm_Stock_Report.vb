@@ -132,8 +132,8 @@ Public Class Frm_Stock_Report
         OpenConnection()
         ' BETWEEN includes both end dates.
         SQL = "Select * from Stock_Record where Item_Code in (" & Materials & ") and Store_name  in (" & Stores & ") and Dated between #" & _
-        Format(DTP1.Value.Date, "yyyy-MM-dd") & "# and #" & _
-        Format(DTP2.Value.Date, "yyyy-MM-dd") & "#"
+        Format(DTP1.Value.Date, "MM\/dd\/yyyy") & "# and #" & _
+        Format(DTP2.Value.Date, "MM\/dd\/yyyy") & "#"
         Cmd = New Odbc.OdbcCommand(SQL, Conn)
         Reader = Cmd.ExecuteReader
         Dim i As Integer = 1

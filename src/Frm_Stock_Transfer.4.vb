@@ -134,7 +134,7 @@ errhandle:
             ' Outgoing rows for the source store (cmb_customer) carry negative Qty and Amount.
             ' Rate is not negated or scaled. With qty 3, amount 30 and Conv_Rate 2, this writes -3
             ' and -60.
-            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",?,#" & dtp_Date.Value.Date.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture) & "#,?,?," & Val(Grid1.TextMatrix(i, 3)) * (-1) & "," & Val(Grid1.TextMatrix(i, 5)) & "," & Val(Grid1.TextMatrix(i, 6)) * Conv_Rate * (-1) & ",'STOCK TRANSFER')"
+            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",?,#" & Format(dtp_Date.Value.Date, "MM\/dd\/yyyy") & "#,?,?," & Val(Grid1.TextMatrix(i, 3)) * (-1) & "," & Val(Grid1.TextMatrix(i, 5)) & "," & Val(Grid1.TextMatrix(i, 6)) * Conv_Rate * (-1) & ",'STOCK TRANSFER')"
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
             Cmd.Parameters.AddWithValue("@Store_Name", cmb_customer.Text)
             Cmd.Parameters.AddWithValue("@Item_Code", Grid1.TextMatrix(i, 1))
@@ -146,7 +146,7 @@ errhandle:
             ' Incoming rows mirror the outgoing ones under Trans_To with positive signs, so qty 3
             ' and amount 30 at Conv_Rate 2 give 3 and 60. A transfer therefore nets to zero stock
             ' across both stores.
-            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",?,#" & dtp_Date.Value.Date.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture) & "#,?,?," & Val(Grid1.TextMatrix(i, 3)) & "," & Val(Grid1.TextMatrix(i, 5)) & "," & Val(Grid1.TextMatrix(i, 6)) * Conv_Rate & ",'STOCK TRANSFER')"
+            SQL = "Insert into Stock_Record(S_No,Store_Name,Dated,Item_Code,Item_Description,Qty,Rate,Amount,Transaction) values (" & Val(lbl_serial.Text) & ",?,#" & Format(dtp_Date.Value.Date, "MM\/dd\/yyyy") & "#,?,?," & Val(Grid1.TextMatrix(i, 3)) & "," & Val(Grid1.TextMatrix(i, 5)) & "," & Val(Grid1.TextMatrix(i, 6)) * Conv_Rate & ",'STOCK TRANSFER')"
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
             Cmd.Parameters.AddWithValue("@Store_Name", Trans_To.Text)
             Cmd.Parameters.AddWithValue("@Item_Code", Grid1.TextMatrix(i, 1))

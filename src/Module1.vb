@@ -1453,7 +1453,7 @@ err_Renamed:
 
 
         SQL = "Insert into Summery_Record(ID,Dated,Party_Code,Party_Name,Sale_Type,Bill_No,Transaction_Type,Amount,Account_Group,Super_Group,Under,Narration) " & _
-      " Values(" & Val(VARid) & ",#" & VDated.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#,'" & QuoteHandler(Account_code) & "','" & QuoteHandler(Account_Name) & "','" & QuoteHandler(Sale_Type) & "','" & QuoteHandler(Bill_no) & "','" & QuoteHandler(transaction_type) & "'," & Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & QuoteHandler(Account_Group) & "','" & QuoteHandler(Super_Group) & "','" & QuoteHandler(Under) & "','" & QuoteHandler(Narration) & "')"
+      " Values(" & Val(VARid) & ",#" & Format(VDated, "MM\/dd\/yyyy") & "#,'" & QuoteHandler(Account_code) & "','" & QuoteHandler(Account_Name) & "','" & QuoteHandler(Sale_Type) & "','" & QuoteHandler(Bill_no) & "','" & QuoteHandler(transaction_type) & "'," & Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & QuoteHandler(Account_Group) & "','" & QuoteHandler(Super_Group) & "','" & QuoteHandler(Under) & "','" & QuoteHandler(Narration) & "')"
         Cmd = New OdbcCommand(SQL, Conn)
         Cmd.ExecuteReader()
         Summery_Saving = True
