@@ -194,14 +194,7 @@ Partial Public Class Frm_Bank
     End Sub
     Private Sub cmb_nature_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_nature.LostFocus
         On Error Resume Next
-        If Grid1.TextMatrix(Grid1.Row, 1) <> cmb_nature.Text Then
-            Grid1.TextMatrix(Grid1.Row, 1) = cmb_nature.Text
-            Grid1.TextMatrix(Grid1.Row, 2) = ""
-            Grid1.TextMatrix(Grid1.Row, 3) = ""
-            Grid1.TextMatrix(Grid1.Row, 4) = ""
-            Grid1.TextMatrix(Grid1.Row, 5) = ""
-            Grid1.TextMatrix(Grid1.Row, 6) = ""
-        End If
+        Set_Line_Nature(Grid1, cmb_nature.Text)
         cmb_nature.Visible = False
 
     End Sub

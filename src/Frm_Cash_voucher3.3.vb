@@ -215,14 +215,7 @@ Partial Public Class Frm_Cash_voucher3
         On Error Resume Next
         ' Here the nature is always written to column 1, while the Enter handler writes to the
         ' current column.
-        If Grid1.get_TextMatrix(Grid1.Row, 1) <> cmb_nature.Text Then
-            Grid1.set_TextMatrix(Grid1.Row, 1, cmb_nature.Text)
-            Grid1.set_TextMatrix(Grid1.Row, 2, "")
-            Grid1.set_TextMatrix(Grid1.Row, 3, "")
-            Grid1.set_TextMatrix(Grid1.Row, 4, "")
-            Grid1.set_TextMatrix(Grid1.Row, 5, "")
-            Grid1.set_TextMatrix(Grid1.Row, 6, "")
-        End If
+        Set_Line_Nature(Grid1, cmb_nature.Text)
         cmb_nature.Visible = False
     End Sub
     Private Sub Grid1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid1.Enter

@@ -273,14 +273,7 @@ Partial Public Class Frm_Debit
         ' The cell is committed when focus leaves. Errors here are ignored so that leaving the
         ' editor never stops the user.
         On Error Resume Next
-        If Grid1.get_TextMatrix(Grid1.Row, 1) <> cmb_nature.Text Then
-            Grid1.set_TextMatrix(Grid1.Row, 1, cmb_nature.Text)
-            Grid1.set_TextMatrix(Grid1.Row, 2, "")
-            Grid1.set_TextMatrix(Grid1.Row, 3, "")
-            Grid1.set_TextMatrix(Grid1.Row, 4, "")
-            Grid1.set_TextMatrix(Grid1.Row, 5, "")
-            Grid1.set_TextMatrix(Grid1.Row, 6, "")
-        End If
+        Set_Line_Nature(Grid1, cmb_nature.Text)
         cmb_nature.Visible = False
     End Sub
 

@@ -299,6 +299,18 @@ ByVal cbDescriptionMax As Short, ByRef pcbDescription As Short) As Short
         End If
         Move_Next_Panal = 0
     End Function
+
+    ''' <summary>
+    ''' Writes the nature picked for a voucher line into column 1. Only a changed nature blanks the
+    ''' line's account, name, debit, credit and narration (columns 2 to 6), which belonged to the old one.
+    ''' </summary>
+    Public Sub Set_Line_Nature(ByVal Grid As AxMSFlexGridLib.AxMSFlexGrid, ByVal Nature As String)
+        If Grid.get_TextMatrix(Grid.Row, 1) = Nature Then Exit Sub
+        Grid.set_TextMatrix(Grid.Row, 1, Nature)
+        For Col As Integer = 2 To 6
+            Grid.set_TextMatrix(Grid.Row, Col, "")
+        Next
+    End Sub
 #End Region
 
 #Region "File Functions"
