@@ -43,6 +43,7 @@ Public Class Frm_Accounts_l
         ' new row.
         Call button_setting(1)
         Call clearall()
+        lbl_serial.Text = ""
         Call OpenConnection()
         Me.GroupBox1.Enabled = True
         Adding = True
@@ -182,7 +183,7 @@ errhdr:
                     Call OpenConnection()
                     ' ODBC parameters bind by position, so the AddWithValue calls must stay in the
                     ' same order as the '?' marks. The names passed are ignored.
-                    SQL = "insert into Account_Creation(S_no,Account_name,Account_no,Account_Group,Status,Opening_balance,dated,Comments) values (" & max_num & " ,?,?,?,'" & Val(chk_status.Checked) & "'," & Val(txt_openingbalance.Text) & ",'" & dtp_date.Value & "',? )"
+                    SQL = "insert into Account_Creation(S_no,Account_name,Account_no,Account_Group,Status,Opening_balance,dated,Comments) values (" & max_num & " ,?,?,?,'" & Val(chk_status.Checked) & "'," & Val(txt_openingbalance.Text) & ",'" & Format(dtp_date.Value, "MM\/dd\/yyyy HH:mm:ss") & "',? )"
                     Cmd = New OdbcCommand(SQL, Conn)
                     Cmd.Parameters.AddWithValue("@Account_name", Trim(txt_accountname.Text))
                     Cmd.Parameters.AddWithValue("@Account_no", Trim(txt_accountno.Text))
@@ -192,7 +193,7 @@ errhdr:
                 Else
                     ' Name, number, group and comments go in the same parameter order as the '?'
                     ' marks. The row is chosen by lbl_serial, which Show_Record filled.
-                    SQL = "update Account_Creation set Account_name = ?,Account_No=?,Account_Group = ?,Status  = '" & Val(chk_status.Checked) & "',Opening_balance = " & Val(txt_openingbalance.Text) & ",dated = '" & dtp_date.Value & "',Comments = ? where S_no= " & Val(lbl_serial.Text) & ""
+                    SQL = "update Account_Creation set Account_name = ?,Account_No=?,Account_Group = ?,Status  = '" & Val(chk_status.Checked) & "',Opening_balance = " & Val(txt_openingbalance.Text) & ",dated = '" & Format(dtp_date.Value, "MM\/dd\/yyyy HH:mm:ss") & "',Comments = ? where S_no= " & Val(lbl_serial.Text) & ""
                     Cmd = New OdbcCommand(SQL, Conn)
                     Cmd.Parameters.AddWithValue("@Account_name", txt_accountname.Text)
                     Cmd.Parameters.AddWithValue("@Account_No", txt_accountno.Text)

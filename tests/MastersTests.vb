@@ -116,9 +116,17 @@ Public Class MastersTests
         Dim f = Open(Of Frm_Accounts_l)(Function(m) m.mnuaccount)
         Using u As New User()
             f.txt_accountname.Text = "Rent" : f.txt_accountno.Text = "A1" : f.txt_accountgroup.Text = "Indirect Expenses" : f.txt_openingbalance.Text = "100"
+            ' Saved under a day-first regional setting.
+            f.dtp_date.Value = #2/5/2026#
+            Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
             Click(f.Cmd_Save)
+            Threading.Thread.CurrentThread.CurrentCulture = culture
             Click(f.Cmd_Add)
             f.txt_accountname.Text = "Wages" : f.txt_accountno.Text = "A2" : f.txt_accountgroup.Text = "Direct Expenses"
+            Click(f.Cmd_Save)
+            Click(f.Cmd_Add)
+            f.txt_accountname.Text = "Wages" : f.txt_accountno.Text = "A3"
             Click(f.Cmd_Save)
             Click(f.Cmd_Add)
             f.txt_accountname.Text = "Rent" : f.txt_accountno.Text = "A3"
@@ -135,11 +143,12 @@ Public Class MastersTests
             Click(f.Cmd_delete)
             Click(f.Cmd_update)
             Dim printed = Print(u, f.Cmd_Print)
-            Assert.Equal({"Account Name already exist.", "Are you sure want to delete the record."}, u.Messages)
+            Assert.Equal({"Account Name already exist.", "Account Name already exist.", "Are you sure want to delete the record."}, u.Messages)
             Assert.Equal({"Office Rent"}, printed)
             EscapeTwice(f)
         End Using
         Assert.Equal("Office Rent|A1|Bank OD A/c|100|13|6", String.Join("|", Rows("select Account_Name,Account_No,Account_Group,Opening_Balance,Under,Super_Group from Account_Creation").Rows(0).ItemArray))
+        Assert.Equal(#2/5/2026#, CDate(Scalar("select Dated from Account_Creation")))
         Assert.Equal(1, Rows("select * from Account_Creation").Rows.Count)
     End Sub
 
