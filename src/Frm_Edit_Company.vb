@@ -20,15 +20,11 @@ Public Class Frm_Edit_Company
 
         Dim CP As String = ""
         Dim DT As Date
-        ' The year after the financial start picks the length of the period. It is 366 when that
-        ' year divides by 4, otherwise 365. For a start of 1 Apr 2023 that year is 2024, so idate
-        ' is 366 and the end is 1 Apr 2024.
+        ' The period runs to the same day a year on, so its length counts the days between: for a
+        ' start of 1 Apr 2023 idate is 366 and the end is 1 Apr 2024, for 1 Jan 2024 it is 366 and
+        ' the end is 1 Jan 2025.
         DT = dtpFinancial.Value.AddYears(1)
-        If DT.Year Mod 4 = 0 Then
-            idate = 366
-        Else
-            idate = 365
-        End If
+        idate = DateDiff(DateInterval.Day, dtpFinancial.Value.Date, DT.Date)
 
         If Trim(txtcompanyname.Text) = "" Then
             MsgBox("Please enter company name.", MsgBoxStyle.Information, "Financial Accounting (Enterprise Edition)")
@@ -505,8 +501,8 @@ L0:
         SQL = "UPDATE Company_Creation Set S_No =1,Company_Name= '" & QuoteHandler(Trim(txtcompanyname.Text)) & "',Company_Id  ='" & QuoteHandler(Trim(txtlegalname.Text)) & "',Street = '" & QuoteHandler(Trim(txtstreet.Text)) & "',Street2= '" _
        & QuoteHandler(Trim(txt_street2.Text)) & "',City= '" & QuoteHandler(Trim(txtcity.Text)) & "',State = '" & QuoteHandler(Trim(TextBox1.Text)) & "',Zip_Code = '" & _
        QuoteHandler(TextBox2.Text) & "',Country = '" & QuoteHandler(ComboBox1.Text) & "',Phone = '" & QuoteHandler(txtphone.Text) & "',Fax= '" & QuoteHandler(Trim(txt_fax.Text)) & "',E_Mail = '" & QuoteHandler(Trim(txt_email.Text)) & "',Web_Site = '" & _
-       QuoteHandler(Trim(txt_website.Text)) & "',Fine_Year= #" & CDate(dtpFinancial.Value.Date) & "#,Book_From=#" & CDate(dtpbooks.Value.Date) & "#,BUSINESS_TYPE='" & _
-       QuoteHandler(Trim(cmbbusinesstype.Text)) & "',ANNUAL_REVENUE='" & QuoteHandler(cmb_annual_revenue.Text) & "',Fine_To=#" & CDate(dtpFinancial.Value.AddDays(idate).Date) & "#,Book_To=#" & CDate(dtpbooks.Value.AddDays(idate).Date) & "#"
+       QuoteHandler(Trim(txt_website.Text)) & "',Fine_Year= #" & Format(dtpFinancial.Value.Date, "MM\/dd\/yyyy") & "#,Book_From=#" & Format(dtpbooks.Value.Date, "MM\/dd\/yyyy") & "#,BUSINESS_TYPE='" & _
+       QuoteHandler(Trim(cmbbusinesstype.Text)) & "',ANNUAL_REVENUE='" & QuoteHandler(cmb_annual_revenue.Text) & "',Fine_To=#" & Format(dtpFinancial.Value.AddDays(idate).Date, "MM\/dd\/yyyy") & "#,Book_To=#" & Format(dtpbooks.Value.AddDays(idate).Date, "MM\/dd\/yyyy") & "#"
 
 
         Cmd = New OdbcCommand(SQL, Conn)

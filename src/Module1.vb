@@ -1476,7 +1476,7 @@ err_Renamed:
         OpenConnection()
         SQL = "Insert into Stock_Transfer(" & _
        "S_no,Dated,Voucher_No,Item_Code,Item_Description,Amount,Store_Name,Narration) values(" & _
-        Var_id & ",#" & Var_Date & "#,'" & QuoteHandler(Voucher_No) & "','" & QuoteHandler(Var_Item_Code) & "','" & QuoteHandler(Var_Item_Description) & "'," & val_Amount & ",'" & QuoteHandler(STR_Store) & "','" & QuoteHandler(Narration) & "' )"
+        Var_id & ",#" & Format(Var_Date, "MM\/dd\/yyyy") & "#,'" & QuoteHandler(Voucher_No) & "','" & QuoteHandler(Var_Item_Code) & "','" & QuoteHandler(Var_Item_Description) & "'," & val_Amount & ",'" & QuoteHandler(STR_Store) & "','" & QuoteHandler(Narration) & "' )"
         Cmd = New OdbcCommand(SQL, Conn)
         Cmd.ExecuteReader()
         Stock_Transfer = True

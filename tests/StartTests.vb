@@ -97,12 +97,18 @@ Public Class StartTests
         Str_Company_ID = folder
         Dim c As Frm_Edit_Company = Forms.Frm_Edit_Company
         c.Show()
+        ' A day-first regional setting, and a year that starts in February before a leap day.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
         Using u As New User("Yes")
             c.txtcompanyname.Text = name & " Renamed"
+            c.dtpFinancial.Value = #2/5/2024# : c.dtpbooks.Value = #2/5/2024#
             c.cmdnext.PerformClick()
             c.cmdfinish.PerformClick()
         End Using
+        Threading.Thread.CurrentThread.CurrentCulture = culture
         Assert.Equal(name & " Renamed", Scalar("select Company_Name from Company_Creation"))
+        Assert.Equal({#2/5/2024#, #2/5/2025#, #2/5/2024#, #2/5/2025#}, Rows("select Fine_Year,Fine_To,Book_From,Book_To from Company_Creation").Rows(0).ItemArray.Select(Function(d) CDate(d)))
         Assert.Equal(folder, FolderOf(name & " Renamed"))
     End Sub
 
