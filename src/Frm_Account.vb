@@ -138,6 +138,17 @@ ErrHandler:
                 Var_Under = Val(Reader("VER1") & "") + 1
                 Primary_super_ID = Val(Reader("VER2") & "") + 1
             End If
+            ' A group that is already primary keeps its own Under and SuperID on edit, since its
+            ' sub-groups and accounts copied them.
+            If Adding = False Then
+                Cmd = New OdbcCommand("select Under,SuperID from Account_Group_Master where S_no = ? and Primary = 'Y'", Conn)
+                Cmd.Parameters.AddWithValue("@S_no", Val(LBl_Serial.Text))
+                Reader = Cmd.ExecuteReader
+                If Reader.Read Then
+                    Var_Under = Val(Reader("Under") & "")
+                    Primary_super_ID = Val(Reader("SuperID") & "")
+                End If
+            End If
         Else
             Var_Primary = ""
             OpenConnection()

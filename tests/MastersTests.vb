@@ -96,6 +96,13 @@ Public Class MastersTests
             Assert.Equal({"Shop Expenses", "Indirect Expenses", "False"}, {f.txt_groupname.Text, f.txt_accounttype.Text, f.CheckBox1.Checked & ""})
             f.txt_groupname.Text = "Shop Costs"
             Click(f.Cmd_Save)
+            Dim branch As Func(Of String) = Function() String.Join("|", Rows("select Under,Superid from Account_Group_Master where S_no = 30").Rows(0).ItemArray)
+            Dim saved As String = branch()
+            Click(f.Button2)
+            Pick(f.Grid1, 30)
+            f.txt_comments.Text = "Head office"
+            Click(f.Cmd_Save)
+            Assert.Equal(saved, branch())
             Click(f.Button2)
             Pick(f.Grid1, 30)
             u.Reply("Yes")
