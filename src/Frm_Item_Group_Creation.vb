@@ -159,6 +159,13 @@ L0:
             If User_Rights(3) = False Then Exit Sub
             If txt_undergroup.Visible = True Then str = txt_undergroup.Text Else str = ""
             Call OpenConnection()
+            ' Sub-groups (Under) and items (Item_Group) name the group, so they follow a rename.
+            For Each Rename As String In {"Update Item_Group_Creation Set Under = ? where Under", "Update Item_Creation Set Item_Group = ? where Item_Group"}
+                Cmd = New Odbc.OdbcCommand(Rename & " = (select Item_Group from Item_Group_Creation where S_no = ?)", Conn)
+                Cmd.Parameters.AddWithValue("@New", Trim(txt_itemgroup.Text))
+                Cmd.Parameters.AddWithValue("@S_no", Val(lbl_serial.Text))
+                Cmd.ExecuteNonQuery()
+            Next
             SQL = "Update Item_group_Creation Set Item_Group = '" & QuoteHandler(Trim(txt_itemgroup.Text)) & "',Nature = '" & QuoteHandler(txt_primary.Text) & "',Under='" & QuoteHandler(Trim(str)) & "',Comments ='" & QuoteHandler(txt_comments.Text) & "' where s_no = " & Val(lbl_serial.Text) & " "
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
             Dim Reader As Odbc.OdbcDataReader = Cmd.ExecuteReader()

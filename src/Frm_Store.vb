@@ -149,6 +149,13 @@ err:
         Else
             If User_Rights(3) = False Then Exit Sub
             Reader.Close()
+            ' Sub-groups (Under) and stores (Group_Name) name the group, so they follow a rename.
+            For Each Rename As String In {"Update Store_Group_Creation Set Under = ? where Under", "Update Store_Creation Set Group_Name = ? where Group_Name"}
+                Cmd = New Odbc.OdbcCommand(Rename & " = (select Store_Group from Store_Group_Creation where S_no = ?)", Conn)
+                Cmd.Parameters.AddWithValue("@New", Trim(txt_Store_group.Text))
+                Cmd.Parameters.AddWithValue("@S_no", Val(lbl_serial.Text))
+                Cmd.ExecuteNonQuery()
+            Next
             SQL = "Update Store_Group_Creation set Store_Group ='" & QuoteHandler(Trim(txt_Store_group.Text)) & "',Nature ='" & QuoteHandler(txt_primary.Text) & "',Under= '" & QuoteHandler(Under) & "',Comments ='" & QuoteHandler(txt_comments.Text) & "' where s_no =" & Val(lbl_serial.Text) & ""
             Cmd = New Odbc.OdbcCommand(SQL, Conn)
             Cmd.ExecuteReader()

@@ -261,6 +261,11 @@ Public Class MastersTests
             Pick(f.Grid1, 2)
             f.txt_itemgroup.Text = "Soap Bars"
             Click(f.Cmd_Save)
+            Exec("insert into Item_Creation (S_no,Item_Code,Item_Name,Item_Group) values (1,'S1','Soap','Goods')")
+            Click(f.Button1)
+            Pick(f.Grid1, 1)
+            f.txt_itemgroup.Text = "Home Goods"
+            Click(f.Cmd_Save)
             Click(f.Button1)
             Pick(f.Grid1, 1)
             u.Reply("Yes")
@@ -271,7 +276,8 @@ Public Class MastersTests
             Assert.Equal({"Soap Bars"}, printed)
             EscapeTwice(f)
         End Using
-        Assert.Equal("Soap Bars|No|Goods", String.Join("|", Rows("select Item_Group,Nature,Under from Item_Group_Creation").Rows(0).ItemArray))
+        Assert.Equal("Soap Bars|No|Home Goods", String.Join("|", Rows("select Item_Group,Nature,Under from Item_Group_Creation").Rows(0).ItemArray))
+        Assert.Equal("Home Goods", Scalar("select Item_Group from Item_Creation"))
     End Sub
 
     <Fact>
@@ -320,9 +326,11 @@ Public Class MastersTests
             f.txt_Store_group.Text = "Counters"
             Click(f.Cmd_Save)
             Click(f.Cmd_Cancel)
+            Exec("insert into Store_Group_Creation (S_No,Store_Group,Nature,Under) values (9,'Cold Rooms','No','Warehouses')")
+            Exec("insert into Store_Creation (S_No,Store_Name,Group_Name) values (1,'Main','Warehouses')")
             Click(f.Button1)
             Pick(f.Grid1, 1)
-            f.txt_comments.Text = "Bulk stock"
+            f.txt_comments.Text = "Bulk stock" : f.txt_Store_group.Text = "Depots"
             Click(f.Cmd_Save)
             Click(f.Button1)
             Pick(f.Grid1, 2)
@@ -331,11 +339,13 @@ Public Class MastersTests
             Click(f.Button1)
             Dim printed = Print(u, f.cmd_prnt)
             Assert.Equal({"Store group already exist.", "Are you sure want to delete."}, u.Messages)
-            Assert.Equal({"Warehouses"}, printed)
+            Assert.Equal({"Depots", "Cold Rooms"}, printed)
             u.Reply("Yes")
             EscapeTwice(f)
         End Using
-        Assert.Equal("Warehouses|Yes|Bulk stock", String.Join("|", Rows("select Store_Group,Nature,Comments from Store_Group_Creation").Rows(0).ItemArray))
+        Assert.Equal("Depots|Yes|Bulk stock", String.Join("|", Rows("select Store_Group,Nature,Comments from Store_Group_Creation").Rows(0).ItemArray))
+        Assert.Equal("Depots", Scalar("select Under from Store_Group_Creation where S_No = 9"))
+        Assert.Equal("Depots", Scalar("select Group_Name from Store_Creation"))
     End Sub
 
     <Fact>
