@@ -18,9 +18,9 @@ Public Class Frm_SETTING
     Private Const REG_SZ = 1
     Private Const KEY_ALL_ACCESS = 131135
     Private Const HKEY_CURRENT_USER = -2147483647
-    Private Declare Function RegCloseKey Lib "advapi32" (ByVal hKey As Long) As Long
-    Private Declare Function RegOpenKeyEx Lib "advapi32" Alias "RegOpenKeyExA" (ByVal hKey As Long, ByVal lpSubKey As String, ByVal ulOptions As Long, ByVal samDesired As Long, ByRef phkResult As Long) As Long
-    Private Declare Function RegQueryValueEx Lib "advapi32" Alias "RegQueryValueExA" (ByVal hKey As Long, ByVal lpValueName As String, ByVal lpReserved As Long, ByRef lpType As Long, ByVal lpData As String, ByRef lpcbData As Long) As Long
+    Private Declare Function RegCloseKey Lib "advapi32" (ByVal hKey As IntPtr) As Integer
+    Private Declare Function RegOpenKeyEx Lib "advapi32" Alias "RegOpenKeyExA" (ByVal hKey As IntPtr, ByVal lpSubKey As String, ByVal ulOptions As Integer, ByVal samDesired As Integer, ByRef phkResult As IntPtr) As Integer
+    Private Declare Function RegQueryValueEx Lib "advapi32" Alias "RegQueryValueExA" (ByVal hKey As IntPtr, ByVal lpValueName As String, ByVal lpReserved As Integer, ByRef lpType As Integer, ByVal lpData As String, ByRef lpcbData As Integer) As Integer
 
     Private ci As CultureInfo
     Private SDriver As String = "Microsoft Access Driver (*.mdb)"

@@ -148,8 +148,8 @@ Module Module1
     Public Declare Function FindWindow Lib "user32" Alias "FindWindowA" (ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
     Public Declare Function sndPlaySound Lib "winmm.dll" Alias "sndPlaySoundA" (ByVal lpszSoundName As String, ByVal uFlags As Integer) As Integer
     Private Const SND_ASYNC As Short = 1
-    Private Declare Function SQLConfigDataSource Lib "ODBCCP32.DLL" (ByVal hwndParent As Long, ByVal fRequest As Long, ByVal lpszDriver As String, ByVal lpszAttributes As String) As Long
-    Private Declare Function RegCloseKey Lib "advapi32" (ByVal hKey As Long) As Long
+    Private Declare Function SQLConfigDataSource Lib "ODBCCP32.DLL" (ByVal hwndParent As Integer, ByVal fRequest As Integer, ByVal lpszDriver As String, ByVal lpszAttributes As String) As Integer
+    Private Declare Function RegCloseKey Lib "advapi32" (ByVal hKey As IntPtr) As Integer
     Const HKEY_CLASSES_ROOT = &H80000000
     Const HKEY_CURRENT_USER = &H80000001
     Const HKEY_LOCAL_MACHINE = &H80000002
@@ -160,15 +160,15 @@ Module Module1
     Public Const ODBC_ADD_DSN As Integer = 1
     Public Const ODBC_REMOVE_DSN As Integer = 3
     Private Declare Function RegOpenKeyEx Lib "advapi32" Alias _
-                "RegOpenKeyExA" (ByVal hKey As Long, _
-                ByVal lpSubKey As String, ByVal ulOptions As Long, _
-                ByVal samDesired As Long, ByRef phkResult As Long) As Long
+                "RegOpenKeyExA" (ByVal hKey As IntPtr, _
+                ByVal lpSubKey As String, ByVal ulOptions As Integer, _
+                ByVal samDesired As Integer, ByRef phkResult As IntPtr) As Integer
 
     Private Declare Function RegQueryValueEx Lib "advapi32" Alias _
-                "RegQueryValueExA" (ByVal hKey As Long, _
+                "RegQueryValueExA" (ByVal hKey As IntPtr, _
                 ByVal lpValueName As String, ByVal lpReserved _
-                As Long, ByRef lpType As Long, ByVal lpData As String, _
-                ByRef lpcbData As Long) As Long
+                As Integer, ByRef lpType As Integer, ByVal lpData As String, _
+                ByRef lpcbData As Integer) As Integer
 
     Private Declare Function AlphaBlend Lib "msimg32.dll" (ByVal hdc2 As Long, ByVal lInt1 As Long, ByVal lInt2 As Long, ByVal lInt3 As Long, ByVal lInt4 As Long, ByVal hdc1 As Long, ByVal lInt5 As Long, ByVal lInt6 As Long, ByVal lInt7 As Long, ByVal lInt8 As Long, ByVal WFlags As Long) As Long
 
